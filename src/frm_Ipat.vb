@@ -3,12 +3,6 @@ Public Class frm_Ipat
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.Close()
     End Sub
-    Public Structure IpatLogin
-        Dim InetID As String
-        Dim UserNo As String
-        Dim PassNo As String
-        Dim ParsNo As String
-    End Structure
 
     Private Sub frm_Ipat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Each field shows empty when its value is absent. If the whole key is missing, GetValue
@@ -19,3 +13,10 @@ Public Class frm_Ipat
         Me.txt_PARS.Text = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PARS", ""))
     End Sub
 End Class
+
+Public Structure IpatLogin
+    Dim InetID As String
+    Dim UserNo As String
+    Dim PassNo As String
+    Dim ParsNo As String
+End Structure

@@ -8,7 +8,6 @@ Imports FarPoint.Win.Spread.CellType
 Partial Public Class frm_Main
     Inherits System.Windows.Forms.Form
 
-    Public Declare Ansi Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
 
     ''' <summary>
     ''' Writes one bet-file record per row of PFpRead for the given venue and race, and deducts each

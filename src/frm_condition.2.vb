@@ -253,7 +253,7 @@ Partial Public Class frm_condition
                 Do Until RsTmp.EOF
                     ' GroupNo must fit in a Short (-32768 to 32767); a larger value makes CShort
                     ' throw, leaving cmb_Group only partly filled.
-                    .cmb_Group.Items.Add(New ComboItem.ComboItemcmb_Group(RsTmp.Fields("GroupName").Value, CShort(RsTmp.Fields("GroupNo").Value)))
+                    .cmb_Group.Items.Add(New ComboItemComboItemcmb_Group(RsTmp.Fields("GroupName").Value, CShort(RsTmp.Fields("GroupNo").Value)))
 
                     RsTmp.MoveNext()
                     Application.DoEvents()

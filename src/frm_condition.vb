@@ -81,6 +81,29 @@ Partial Public Class frm_condition
 	Friend WithEvents RadioButton24 As System.Windows.Forms.RadioButton
 	Friend WithEvents Label30 As System.Windows.Forms.Label
 	Friend WithEvents txt_3Rt As System.Windows.Forms.TextBox
+	Friend WithEvents Button4 As System.Windows.Forms.Button
+	Friend WithEvents CheckWAKUETC As System.Windows.Forms.CheckBox
+	Friend WithEvents cmb_CloseTime As System.Windows.Forms.ComboBox
+	Friend WithEvents FpSpread1_Sheet1 As FarPoint.Win.Spread.SheetView
+	Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+	Friend WithEvents Label1 As System.Windows.Forms.Label
+	Friend WithEvents Label2 As System.Windows.Forms.Label
+	Friend WithEvents Label3 As System.Windows.Forms.Label
+	Friend WithEvents Label4 As System.Windows.Forms.Label
+	Friend WithEvents Label5 As System.Windows.Forms.Label
+	Friend WithEvents Label6 As System.Windows.Forms.Label
+	Friend WithEvents Label7 As System.Windows.Forms.Label
+	Friend WithEvents Label8 As System.Windows.Forms.Label
+	Friend WithEvents Label9 As System.Windows.Forms.Label
+	Friend WithEvents Label10 As System.Windows.Forms.Label
+	Friend WithEvents Label11 As System.Windows.Forms.Label
+	Friend WithEvents Label13 As System.Windows.Forms.Label
+	Friend WithEvents Label19 As System.Windows.Forms.Label
+	Friend WithEvents Label20 As System.Windows.Forms.Label
+	Friend WithEvents RichTextBox1 As System.Windows.Forms.RichTextBox
+	Friend WithEvents txt_IniMoney As System.Windows.Forms.TextBox
+	Friend WithEvents txt_Name As System.Windows.Forms.TextBox
+	Friend WithEvents txt_Profits As System.Windows.Forms.TextBox
 #End Region
 
 End Class
