@@ -1,6 +1,7 @@
 ' FarPoint Spread for Windows Forms の代替（スタンドイン）。本物の製品ではない。
 ' このファイル: シート（SheetView）とそのセル・列・行・見出しのデータ。
 ' 値は型ごとそのまま持つ。行は値とセルのスタイルを丸ごと持つので、並べ替えで行全体が動く。
+' 列・行・スタイルの設定は表示側が次の反映のときに読む（変更の知らせは値と行の増減だけ）。
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Globalization
@@ -17,29 +18,27 @@ Namespace FarPoint.Win.Spread
         Public CellType As ICellType
         Public HAlign As CellHorizontalAlignment = CellHorizontalAlignment.General
         Public VAlign As CellVerticalAlignment = CellVerticalAlignment.General
-        Public Value As Object      ' 見出しセルでラベル以外の行・列に入れた値
+        Public Value As Object      ' 見出しセルでラベル以外の位置に入れた値
     End Class
 
     ''' <summary>行: 高さ・ラベル・フォントと、その行のセルの値とスタイル。</summary>
     Public Class Row
-        Friend Owner As Rows
+        Private ReadOnly _owner As Rows
+        Private _height As Single = -1
         Friend Values() As Object
         Friend Styles() As CellStyleData
-        Private _height As Single = -1
-        Private _label As String
-        Private _font As Font
         Friend Sub New(owner As Rows, Optional height As Single = -1)
-            Me.Owner = owner
+            _owner = owner
             _height = height
         End Sub
+        ''' <summary>高さ。設定が無ければ Rows.Default の高さ。</summary>
         Public Property Height As Single
             Get
-                If _height >= 0 OrElse Owner Is Nothing OrElse Owner.DefaultRow Is Me Then Return Math.Max(_height, 0)
-                Return Owner.DefaultRow.Height
+                If _height >= 0 OrElse _owner.DefaultRow Is Nothing Then Return Math.Max(_height, 0)
+                Return _owner.DefaultRow.Height
             End Get
             Set(value As Single)
                 _height = value
-                Touch()
             End Set
         End Property
         Friend ReadOnly Property HasHeight As Boolean
@@ -48,31 +47,13 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
         Public Property Label As String
-            Get
-                Return _label
-            End Get
-            Set(value As String)
-                _label = value
-                Touch()
-            End Set
-        End Property
         Public Property Font As Font
-            Get
-                Return _font
-            End Get
-            Set(value As Font)
-                _font = value
-                Touch()
-            End Set
-        End Property
-        Public Property VisualStyles As FarPoint.Win.VisualStyles = FarPoint.Win.VisualStyles.Auto
-        Private Sub Touch()
-            If Owner IsNot Nothing AndAlso Owner.Sheet IsNot Nothing Then Owner.Sheet.NotifyChanged(True)
-        End Sub
+        Public Property VisualStyles As FarPoint.Win.VisualStyles
         Friend Function Style(col As Integer, create As Boolean) As CellStyleData
+            If col < 0 Then Return Nothing
             If Styles Is Nothing OrElse col >= Styles.Length Then
                 If Not create Then Return Nothing
-                ReDim Preserve Styles(Math.Max(col, If(Owner IsNot Nothing AndAlso Owner.Sheet IsNot Nothing, Owner.Sheet.ColumnCount - 1, col)))
+                ReDim Preserve Styles(col)
             End If
             If Styles(col) Is Nothing AndAlso create Then Styles(col) = New CellStyleData()
             Return Styles(col)
@@ -85,116 +66,39 @@ Namespace FarPoint.Win.Spread
 
     ''' <summary>列: 幅・ラベル・セル型・ロックなど、列の全セルに効く設定。</summary>
     Public Class Column
-        Friend Owner As Columns
+        Private ReadOnly _owner As Columns
         Private _width As Single = -1
-        Private _label As String
-        Private _cellType As ICellType
-        Private _locked As Boolean
-        Private _font As Font
-        Private _back As Color = Color.Empty
-        Private _h As CellHorizontalAlignment = CellHorizontalAlignment.General
-        Private _v As CellVerticalAlignment = CellVerticalAlignment.General
-        Private _resizable As Boolean = True
         Friend Sub New(owner As Columns, Optional width As Single = -1)
-            Me.Owner = owner
+            _owner = owner
             _width = width
         End Sub
+        ''' <summary>幅（ピクセル）。設定が無ければ Columns.Default の幅。0 なら表示しない。</summary>
         Public Property Width As Single
             Get
-                If _width >= 0 OrElse Owner Is Nothing OrElse Owner.DefaultColumn Is Me Then Return Math.Max(_width, 0)
-                Return Owner.DefaultColumn.Width
+                If _width >= 0 OrElse _owner.DefaultColumn Is Nothing Then Return Math.Max(_width, 0)
+                Return _owner.DefaultColumn.Width
             End Get
             Set(value As Single)
                 _width = value
-                Touch()
             End Set
         End Property
         Public Property Label As String
-            Get
-                Return _label
-            End Get
-            Set(value As String)
-                _label = value
-                Touch()
-            End Set
-        End Property
         Public Property CellType As ICellType
-            Get
-                Return _cellType
-            End Get
-            Set(value As ICellType)
-                _cellType = value
-                Touch()
-            End Set
-        End Property
         Public Property Locked As Boolean
-            Get
-                Return _locked
-            End Get
-            Set(value As Boolean)
-                _locked = value
-                Touch()
-            End Set
-        End Property
         Public Property Font As Font
-            Get
-                Return _font
-            End Get
-            Set(value As Font)
-                _font = value
-                Touch()
-            End Set
-        End Property
-        Public Property BackColor As Color
-            Get
-                Return _back
-            End Get
-            Set(value As Color)
-                _back = value
-                Touch()
-            End Set
-        End Property
+        Public Property BackColor As Color = Color.Empty
         Public Property HorizontalAlignment As CellHorizontalAlignment
-            Get
-                Return _h
-            End Get
-            Set(value As CellHorizontalAlignment)
-                _h = value
-                Touch()
-            End Set
-        End Property
         Public Property VerticalAlignment As CellVerticalAlignment
-            Get
-                Return _v
-            End Get
-            Set(value As CellVerticalAlignment)
-                _v = value
-                Touch()
-            End Set
-        End Property
-        Public Property Resizable As Boolean
-            Get
-                Return _resizable
-            End Get
-            Set(value As Boolean)
-                _resizable = value
-                Touch()
-            End Set
-        End Property
+        Public Property Resizable As Boolean = True
         Public Property DataField As String
-        Public Property VisualStyles As FarPoint.Win.VisualStyles = FarPoint.Win.VisualStyles.Auto
-        Private Sub Touch()
-            If Owner IsNot Nothing AndAlso Owner.Sheet IsNot Nothing Then Owner.Sheet.NotifyChanged(True)
-        End Sub
+        Public Property VisualStyles As FarPoint.Win.VisualStyles
     End Class
 
     ''' <summary>列の集まり（シートと列見出しでは同じもの、行見出しでは見出し列 1 つ）。</summary>
     Public Class Columns
-        Friend ReadOnly Sheet As SheetView
         Friend ReadOnly Items As New List(Of Column)
         Friend ReadOnly DefaultColumn As Column
-        Friend Sub New(sheet As SheetView, defaultWidth As Single)
-            Me.Sheet = sheet
+        Friend Sub New(defaultWidth As Single)
             DefaultColumn = New Column(Me, defaultWidth)
         End Sub
         Public ReadOnly Property [Default] As Column
@@ -210,18 +114,15 @@ Namespace FarPoint.Win.Spread
             Return Items(column)
         End Function
         Friend Function Peek(column As Integer) As Column
-            If column < 0 OrElse column >= Items.Count Then Return Nothing
-            Return Items(column)
+            Return If(column >= 0 AndAlso column < Items.Count, Items(column), Nothing)
         End Function
     End Class
 
     ''' <summary>行の集まり（シートと行見出しでは同じもの、列見出しでは見出し行 1 つ）。</summary>
     Public Class Rows
-        Friend ReadOnly Sheet As SheetView
         Friend ReadOnly Items As New List(Of Row)
         Friend ReadOnly DefaultRow As Row
-        Friend Sub New(sheet As SheetView, defaultHeight As Single)
-            Me.Sheet = sheet
+        Friend Sub New(defaultHeight As Single)
             DefaultRow = New Row(Me, defaultHeight)
         End Sub
         Public ReadOnly Property [Default] As Row
@@ -245,7 +146,7 @@ Namespace FarPoint.Win.Spread
     Public Class Cells
         Friend ReadOnly Sheet As SheetView
         Friend ReadOnly Area As CellArea
-        Friend ReadOnly Extra As New Dictionary(Of Long, CellStyleData)   ' 見出しセルの個別設定
+        Private ReadOnly _extra As New Dictionary(Of Long, CellStyleData)   ' 見出しセルの個別設定
         Friend Sub New(sheet As SheetView, area As CellArea)
             Me.Sheet = sheet
             Me.Area = area
@@ -261,9 +162,9 @@ Namespace FarPoint.Win.Spread
         Friend Function HeaderStyle(row As Integer, column As Integer, create As Boolean) As CellStyleData
             Dim key As Long = (CLng(row) << 32) Or (CLng(column) And &HFFFFFFFFL)
             Dim s As CellStyleData = Nothing
-            If Not Extra.TryGetValue(key, s) AndAlso create Then
+            If Not _extra.TryGetValue(key, s) AndAlso create Then
                 s = New CellStyleData()
-                Extra(key) = s
+                _extra(key) = s
             End If
             Return s
         End Function
@@ -284,186 +185,138 @@ Namespace FarPoint.Win.Spread
                 Return _cells.Sheet
             End Get
         End Property
+        Private ReadOnly Property IsData As Boolean
+            Get
+                Return _cells.Area = CellArea.Data
+            End Get
+        End Property
+        ''' <summary>見出しのラベルそのものに当たる位置か。</summary>
+        Private ReadOnly Property IsLabel As Boolean
+            Get
+                If _cells.Area = CellArea.ColumnHeader Then Return _row = 0 AndAlso _col >= 0
+                Return _cells.Area = CellArea.RowHeader AndAlso _col = 0 AndAlso _row >= 0 AndAlso _row < Sheet.RowCount
+            End Get
+        End Property
         Private Function Style(create As Boolean) As CellStyleData
-            If _cells.Area <> CellArea.Data Then Return _cells.HeaderStyle(_row, _col, create)
+            If Not IsData Then Return _cells.HeaderStyle(_row, _col, create)
             If _row < 0 OrElse _row >= Sheet.RowCount OrElse _col < 0 OrElse _col >= Sheet.ColumnCount Then Return Nothing
             Return Sheet.RowList(_row).Style(_col, create)
         End Function
-        Private Sub Changed()
-            Sheet.NotifyChanged(_cells.Area <> CellArea.Data)
+        Private Sub Edit(change As Action(Of CellStyleData))
+            Dim s As CellStyleData = Style(True)
+            If s Is Nothing Then Return
+            change(s)
+            Sheet.NotifyChanged(False)
         End Sub
 
         Public Property Value As Object
             Get
-                Select Case _cells.Area
-                    Case CellArea.ColumnHeader
-                        If _row = 0 Then Return Sheet.Columns.Get(_col).Label
-                    Case CellArea.RowHeader
-                        If _col = 0 AndAlso _row >= 0 AndAlso _row < Sheet.RowCount Then Return Sheet.RowList(_row).Label
-                    Case Else
-                        Return Sheet.GetValue(_row, _col)
-                End Select
-                Dim s As CellStyleData = Style(False)
-                Return If(s Is Nothing, Nothing, s.Value)
+                If IsData Then Return Sheet.GetValue(_row, _col)
+                If IsLabel Then Return If(_cells.Area = CellArea.ColumnHeader, Sheet.Columns.Get(_col).Label, Sheet.RowList(_row).Label)
+                Return Style(False)?.Value
             End Get
             Set(value As Object)
-                Select Case _cells.Area
-                    Case CellArea.ColumnHeader
-                        If _row = 0 Then Sheet.Columns.Get(_col).Label = SheetView.ValueToText(value) : Return
-                    Case CellArea.RowHeader
-                        If _col = 0 AndAlso _row >= 0 AndAlso _row < Sheet.RowCount Then Sheet.RowList(_row).Label = SheetView.ValueToText(value) : Return
-                    Case Else
-                        Sheet.SetValue(_row, _col, value)
-                        Return
-                End Select
-                Style(True).Value = value
-                Changed()
+                If IsData Then
+                    Sheet.SetValue(_row, _col, value)
+                ElseIf IsLabel Then
+                    Dim text As String = If(value Is Nothing, Nothing, SheetView.ValueToText(value))
+                    If _cells.Area = CellArea.ColumnHeader Then Sheet.Columns.Get(_col).Label = text Else Sheet.RowList(_row).Label = text
+                    Sheet.NotifyChanged(False)
+                Else
+                    Edit(Sub(s) s.Value = value)
+                End If
             End Set
         End Property
-        ''' <summary>表示される文字列。代入すると文字列が値になる。</summary>
+        ''' <summary>表示される文字列（セル型の書式つき）。代入すると文字列が値になる。</summary>
         Public Property Text As String
             Get
-                If _cells.Area = CellArea.Data Then Return Sheet.GetText(_row, _col)
-                Return SheetView.ValueToText(Value)
+                Return If(IsData, Sheet.GetText(_row, _col), SheetView.ValueToText(Value))
             End Get
             Set(value As String)
                 Me.Value = value
             End Set
         End Property
+        ''' <summary>セル自身の背景色、無ければ列の背景色（どちらも無ければ Color.Empty）。</summary>
         Public Property BackColor As Color
             Get
-                Dim s As CellStyleData = Style(False)
-                If s IsNot Nothing AndAlso Not s.BackColor.IsEmpty Then Return s.BackColor
-                If _cells.Area = CellArea.Data Then
-                    Dim c As Column = Sheet.Columns.Peek(_col)
-                    If c IsNot Nothing Then Return c.BackColor
-                End If
-                Return Color.Empty
+                Dim c As Color = If(Style(False)?.BackColor, Color.Empty)
+                If c.IsEmpty AndAlso IsData AndAlso Sheet.Columns.Peek(_col) IsNot Nothing Then c = Sheet.Columns.Peek(_col).BackColor
+                Return c
             End Get
             Set(value As Color)
-                Dim s As CellStyleData = Style(True)
-                If s IsNot Nothing Then s.BackColor = value : Changed()
+                Edit(Sub(s) s.BackColor = value)
             End Set
         End Property
         Public Property ForeColor As Color
             Get
-                Dim s As CellStyleData = Style(False)
-                Return If(s Is Nothing, Color.Empty, s.ForeColor)
+                Return If(Style(False)?.ForeColor, Color.Empty)
             End Get
             Set(value As Color)
-                Dim s As CellStyleData = Style(True)
-                If s IsNot Nothing Then s.ForeColor = value : Changed()
+                Edit(Sub(s) s.ForeColor = value)
             End Set
         End Property
         Public Property Font As Font
             Get
-                Dim s As CellStyleData = Style(False)
-                Return If(s Is Nothing, Nothing, s.Font)
+                Return Style(False)?.Font
             End Get
             Set(value As Font)
-                Dim s As CellStyleData = Style(True)
-                If s IsNot Nothing Then s.Font = value : Changed()
+                Edit(Sub(s) s.Font = value)
             End Set
         End Property
         ''' <summary>セル自身に設定があればそれ、無ければ列の Locked。</summary>
         Public Property Locked As Boolean
             Get
-                If _cells.Area <> CellArea.Data Then Return True
-                Return Sheet.IsLocked(_row, _col)
+                Return Not IsData OrElse Sheet.IsLocked(_row, _col)
             End Get
             Set(value As Boolean)
-                Dim s As CellStyleData = Style(True)
-                If s IsNot Nothing Then s.Locked = value : Changed()
+                Edit(Sub(s) s.Locked = value)
             End Set
         End Property
+        ''' <summary>セル自身のセル型、無ければ列のセル型。</summary>
         Public Property CellType As ICellType
             Get
-                If _cells.Area = CellArea.Data Then Return Sheet.CellTypeOf(_row, _col)
-                Dim s As CellStyleData = Style(False)
-                Return If(s Is Nothing, Nothing, s.CellType)
+                Return If(IsData, Sheet.CellTypeOf(_row, _col), Style(False)?.CellType)
             End Get
             Set(value As ICellType)
-                Dim s As CellStyleData = Style(True)
-                If s IsNot Nothing Then s.CellType = value : Changed()
+                Edit(Sub(s) s.CellType = value)
             End Set
         End Property
         Public Property HorizontalAlignment As CellHorizontalAlignment
             Get
-                Dim s As CellStyleData = Style(False)
-                Return If(s Is Nothing, CellHorizontalAlignment.General, s.HAlign)
+                Return If(Style(False)?.HAlign, CellHorizontalAlignment.General)
             End Get
             Set(value As CellHorizontalAlignment)
-                Dim s As CellStyleData = Style(True)
-                If s IsNot Nothing Then s.HAlign = value : Changed()
+                Edit(Sub(s) s.HAlign = value)
             End Set
         End Property
         Public Property VerticalAlignment As CellVerticalAlignment
             Get
-                Dim s As CellStyleData = Style(False)
-                Return If(s Is Nothing, CellVerticalAlignment.General, s.VAlign)
+                Return If(Style(False)?.VAlign, CellVerticalAlignment.General)
             End Get
             Set(value As CellVerticalAlignment)
-                Dim s As CellStyleData = Style(True)
-                If s IsNot Nothing Then s.VAlign = value : Changed()
+                Edit(Sub(s) s.VAlign = value)
             End Set
         End Property
     End Class
 
     ''' <summary>列見出しと行見出し（同じ形）。</summary>
     Public MustInherit Class HeaderBase
-        Private ReadOnly _cells As Cells
-        Private ReadOnly _columns As Columns
-        Private ReadOnly _rows As Rows
-        Private _style As StyleInfo
-        Private _visible As Boolean = True
-        Friend ReadOnly Sheet As SheetView
         Friend Sub New(sheet As SheetView, area As CellArea, columns As Columns, rows As Rows)
-            Me.Sheet = sheet
-            _cells = New Cells(sheet, area)
-            _columns = columns
-            _rows = rows
-            _style = New StyleInfo(sheet)
+            Me.Cells = New Cells(sheet, area)
+            Me.Columns = columns
+            Me.Rows = rows
         End Sub
         Public ReadOnly Property Cells As Cells
-            Get
-                Return _cells
-            End Get
-        End Property
         Public ReadOnly Property Columns As Columns
-            Get
-                Return _columns
-            End Get
-        End Property
         Public ReadOnly Property Rows As Rows
-            Get
-                Return _rows
-            End Get
-        End Property
-        Public Property DefaultStyle As StyleInfo
-            Get
-                Return _style
-            End Get
-            Set(value As StyleInfo)
-                _style = If(value, New StyleInfo())
-                _style.Owner = Sheet
-                Sheet.NotifyChanged(True)
-            End Set
-        End Property
-        Public Property Visible As Boolean
-            Get
-                Return _visible
-            End Get
-            Set(value As Boolean)
-                _visible = value
-                Sheet.NotifyChanged(True)
-            End Set
-        End Property
+        Public Property DefaultStyle As New StyleInfo()
+        Public Property Visible As Boolean = True
     End Class
 
     Public Class ColumnHeader
         Inherits HeaderBase
         Friend Sub New(sheet As SheetView)
-            MyBase.New(sheet, CellArea.ColumnHeader, sheet.Columns, New Rows(sheet, 20))
+            MyBase.New(sheet, CellArea.ColumnHeader, sheet.Columns, New Rows(20))
             Rows.Items.Add(New Row(Rows))
         End Sub
     End Class
@@ -471,7 +324,7 @@ Namespace FarPoint.Win.Spread
     Public Class RowHeader
         Inherits HeaderBase
         Friend Sub New(sheet As SheetView)
-            MyBase.New(sheet, CellArea.RowHeader, New Columns(sheet, 40), sheet.Rows)
+            MyBase.New(sheet, CellArea.RowHeader, New Columns(40), sheet.Rows)
             Columns.Items.Add(New Column(Columns))
         End Sub
     End Class
@@ -481,9 +334,8 @@ Namespace FarPoint.Win.Spread
         Inherits System.Collections.ObjectModel.Collection(Of SheetView)
         Friend Event ListChanged()
         Public Sub AddRange(sheets As SheetView())
-            If sheets Is Nothing Then Return
-            For Each s As SheetView In sheets
-                If s IsNot Nothing Then MyBase.Add(s)
+            For Each s As SheetView In If(sheets, New SheetView() {})
+                If s IsNot Nothing Then Add(s)
             Next
         End Sub
         Protected Overrides Sub InsertItem(index As Integer, item As SheetView)
@@ -505,23 +357,13 @@ Namespace FarPoint.Win.Spread
         Implements ISupportInitialize
 
         Friend RowList As List(Of Row)
-        Private _columns As Columns
-        Private _rows As Rows
-        Private _colHeader As ColumnHeader
-        Private _rowHeader As RowHeader
-        Private _cells As Cells
-        Private _defaultStyle As StyleInfo
-        Private _cornerStyle As StyleInfo
         Private _columnCount As Integer
         Private _activeRow As Integer = -1
         Private _skin As ISheetSkin
-        Private _opMode As OperationMode
         Private _initDepth As Integer
-        Private _pendingStructural As Boolean
-        Private _pendingAny As Boolean
 
-        ''' <summary>表示側（FpSpread）への知らせ。structural = 行数・列数・見出し・幅などが変わった。</summary>
-        Friend Event Changed(structural As Boolean)
+        ''' <summary>表示側への知らせ。rows = 行の並び・数や列数が変わった（False なら値や書式だけ）。</summary>
+        Friend Event Changed(rows As Boolean)
 
         Public Sub New()
             Reset()
@@ -529,25 +371,23 @@ Namespace FarPoint.Win.Spread
 
         ''' <summary>シートを既定の状態（行 0・列 0、設定なし）に戻す。</summary>
         Public Sub Reset()
-            _initDepth += 1
-            _columns = New Columns(Me, 60)
-            _rows = New Rows(Me, 20)
-            RowList = _rows.Items
+            _Columns = New Columns(60)
+            _Rows = New Rows(20)
+            RowList = _Rows.Items
             _columnCount = 0
-            _cells = New Cells(Me, CellArea.Data)
-            _colHeader = New ColumnHeader(Me)
-            _rowHeader = New RowHeader(Me)
-            _defaultStyle = New StyleInfo(Me)
-            _cornerStyle = New StyleInfo(Me)
+            _Cells = New Cells(Me, CellArea.Data)
+            _ColumnHeader = New ColumnHeader(Me)
+            _RowHeader = New RowHeader(Me)
+            DefaultStyle = New StyleInfo()
+            SheetCornerStyle = New StyleInfo()
             _activeRow = -1
             _skin = Nothing
-            _opMode = OperationMode.Normal
+            OperationMode = OperationMode.Normal
             SheetName = Nothing
             ReferenceStyle = Model.ReferenceStyle.A1
             AutoCalculation = True
             RestrictRows = False
             RestrictColumns = False
-            _initDepth -= 1
             NotifyChanged(True)
         End Sub
 
@@ -557,12 +397,11 @@ Namespace FarPoint.Win.Spread
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
             If _initDepth > 0 Then _initDepth -= 1
-            If _initDepth = 0 Then NotifyChanged(True)
+            NotifyChanged(True)
         End Sub
 
-        Friend Sub NotifyChanged(structural As Boolean)
-            If _initDepth > 0 Then Return
-            RaiseEvent Changed(structural)
+        Friend Sub NotifyChanged(rows As Boolean)
+            If _initDepth = 0 Then RaiseEvent Changed(rows)
         End Sub
 
         Public Property SheetName As String
@@ -570,16 +409,14 @@ Namespace FarPoint.Win.Spread
         Public Property AutoCalculation As Boolean
         Public Property RestrictRows As Boolean
         Public Property RestrictColumns As Boolean
-
         Public Property OperationMode As OperationMode
-            Get
-                Return _opMode
-            End Get
-            Set(value As OperationMode)
-                _opMode = value
-                NotifyChanged(True)
-            End Set
-        End Property
+        Public Property DefaultStyle As StyleInfo
+        Public Property SheetCornerStyle As StyleInfo
+        Public ReadOnly Property Cells As Cells
+        Public ReadOnly Property Columns As Columns
+        Public ReadOnly Property Rows As Rows
+        Public ReadOnly Property ColumnHeader As ColumnHeader
+        Public ReadOnly Property RowHeader As RowHeader
 
         ''' <summary>スキン。代入するとその配色を既定スタイルへ写す（後から個別に上書きできる）。</summary>
         Public Property ActiveSkin As ISheetSkin
@@ -589,56 +426,8 @@ Namespace FarPoint.Win.Spread
             Set(value As ISheetSkin)
                 _skin = value
                 If value IsNot Nothing Then value.Apply(Me)
-                NotifyChanged(True)
+                NotifyChanged(False)
             End Set
-        End Property
-
-        Public Property DefaultStyle As StyleInfo
-            Get
-                Return _defaultStyle
-            End Get
-            Set(value As StyleInfo)
-                _defaultStyle = If(value, New StyleInfo())
-                _defaultStyle.Owner = Me
-                NotifyChanged(True)
-            End Set
-        End Property
-
-        Public Property SheetCornerStyle As StyleInfo
-            Get
-                Return _cornerStyle
-            End Get
-            Set(value As StyleInfo)
-                _cornerStyle = If(value, New StyleInfo())
-                _cornerStyle.Owner = Me
-                NotifyChanged(True)
-            End Set
-        End Property
-
-        Public ReadOnly Property Cells As Cells
-            Get
-                Return _cells
-            End Get
-        End Property
-        Public ReadOnly Property Columns As Columns
-            Get
-                Return _columns
-            End Get
-        End Property
-        Public ReadOnly Property Rows As Rows
-            Get
-                Return _rows
-            End Get
-        End Property
-        Public ReadOnly Property ColumnHeader As ColumnHeader
-            Get
-                Return _colHeader
-            End Get
-        End Property
-        Public ReadOnly Property RowHeader As RowHeader
-            Get
-                Return _rowHeader
-            End Get
         End Property
 
         ''' <summary>行数。減らすと末尾の行（値とスタイル）を捨て、増やすと空の行を足す。</summary>
@@ -647,14 +436,14 @@ Namespace FarPoint.Win.Spread
                 Return RowList.Count
             End Get
             Set(value As Integer)
-                If value < 0 Then value = 0
+                value = Math.Max(0, value)
                 If value = RowList.Count Then Return
                 If value < RowList.Count Then
                     RowList.RemoveRange(value, RowList.Count - value)
                 Else
                     RowList.Capacity = Math.Max(RowList.Capacity, value)
                     While RowList.Count < value
-                        RowList.Add(New Row(_rows))
+                        RowList.Add(New Row(Rows))
                     End While
                 End If
                 ClampActiveRow()
@@ -668,20 +457,20 @@ Namespace FarPoint.Win.Spread
                 Return _columnCount
             End Get
             Set(value As Integer)
-                If value < 0 Then value = 0
+                value = Math.Max(0, value)
                 If value = _columnCount Then Return
                 If value < _columnCount Then
                     For Each r As Row In RowList
                         r.Truncate(value)
                     Next
-                    If _columns.Items.Count > value Then _columns.Items.RemoveRange(value, _columns.Items.Count - value)
+                    If Columns.Items.Count > value Then Columns.Items.RemoveRange(value, Columns.Items.Count - value)
                 End If
                 _columnCount = value
                 NotifyChanged(True)
             End Set
         End Property
 
-        ''' <summary>ユーザーが選んだ行。選ばれていなければ -1。</summary>
+        ''' <summary>ユーザーが選んだ行。選ばれていなければ -1。行が減ると最後の行までに詰める。</summary>
         Public Property ActiveRowIndex As Integer
             Get
                 Return _activeRow
@@ -693,15 +482,12 @@ Namespace FarPoint.Win.Spread
         End Property
 
         Private Sub ClampActiveRow()
-            If _activeRow >= RowList.Count Then _activeRow = RowList.Count - 1
-            If _activeRow < -1 Then _activeRow = -1
+            _activeRow = Math.Max(-1, Math.Min(_activeRow, RowList.Count - 1))
         End Sub
 
         Public Function GetValue(row As Integer, column As Integer) As Object
             If row < 0 OrElse row >= RowList.Count OrElse column < 0 OrElse column >= _columnCount Then Return Nothing
-            Dim v() As Object = RowList(row).Values
-            If v Is Nothing OrElse column >= v.Length Then Return Nothing
-            Return v(column)
+            Return CellOf(RowList(row), column)
         End Function
 
         ''' <summary>値を型ごと入れる。範囲外は何もしない。</summary>
@@ -734,17 +520,10 @@ Namespace FarPoint.Win.Spread
         Public Sub SortRows(row As Integer, count As Integer, sortInfo As SortInfo())
             If sortInfo Is Nothing OrElse row < 0 OrElse row >= RowList.Count Then Return
             count = Math.Min(count, RowList.Count - row)
-            If count < 2 Then Return
-            Dim keys As New List(Of SortInfo)
-            For Each k As SortInfo In sortInfo
-                If k IsNot Nothing AndAlso k.Index >= 0 AndAlso k.Index < _columnCount Then keys.Add(k)
-            Next
-            If keys.Count = 0 Then Return
-            Dim idx(count - 1) As Integer
-            For i As Integer = 0 To count - 1
-                idx(i) = i
-            Next
+            Dim keys As SortInfo() = sortInfo.Where(Function(k) k IsNot Nothing AndAlso k.Index >= 0 AndAlso k.Index < _columnCount).ToArray()
+            If count < 2 OrElse keys.Length = 0 Then Return
             Dim part As List(Of Row) = RowList.GetRange(row, count)
+            Dim idx() As Integer = Enumerable.Range(0, count).ToArray()
             Array.Sort(idx, Function(a As Integer, b As Integer) As Integer
                                 For Each k As SortInfo In keys
                                     Dim c As Integer = CompareValues(CellOf(part(a), k.Index), CellOf(part(b), k.Index), k.Ascending)
@@ -784,35 +563,29 @@ Namespace FarPoint.Win.Spread
         ' ---- 表示・書き出しのための解決（Friend） ----
 
         Friend Function IsLocked(row As Integer, column As Integer) As Boolean
-            If row >= 0 AndAlso row < RowList.Count Then
-                Dim s As CellStyleData = RowList(row).Style(column, False)
-                If s IsNot Nothing AndAlso s.Locked.HasValue Then Return s.Locked.Value
-            End If
-            Dim c As Column = _columns.Peek(column)
+            Dim s As CellStyleData = If(row >= 0 AndAlso row < RowList.Count, RowList(row).Style(column, False), Nothing)
+            If s IsNot Nothing AndAlso s.Locked.HasValue Then Return s.Locked.Value
+            Dim c As Column = Columns.Peek(column)
             Return c IsNot Nothing AndAlso c.Locked
         End Function
 
         Friend Function CellTypeOf(row As Integer, column As Integer) As ICellType
-            If row >= 0 AndAlso row < RowList.Count Then
-                Dim s As CellStyleData = RowList(row).Style(column, False)
-                If s IsNot Nothing AndAlso s.CellType IsNot Nothing Then Return s.CellType
-            End If
-            Dim c As Column = _columns.Peek(column)
-            Return If(c Is Nothing, Nothing, c.CellType)
+            Dim s As CellStyleData = If(row >= 0 AndAlso row < RowList.Count, RowList(row).Style(column, False), Nothing)
+            If s IsNot Nothing AndAlso s.CellType IsNot Nothing Then Return s.CellType
+            Return Columns.Peek(column)?.CellType
         End Function
 
         ''' <summary>セルの表示文字列（セル型の書式つき）。</summary>
         Friend Function GetText(row As Integer, column As Integer) As String
             Dim ct As ICellType = CellTypeOf(row, column)
             Dim v As Object = GetValue(row, column)
-            If ct Is Nothing Then Return ValueToText(v)
-            Return ct.FormatValue(v)
+            Return If(ct Is Nothing, ValueToText(v), ct.FormatValue(v))
         End Function
 
         ''' <summary>列見出しの表示文字列。ラベルが無ければ A, B, ...（R1C1 なら 1, 2, ...）。</summary>
         Friend Function ColumnLabel(column As Integer) As String
-            Dim c As Column = _columns.Peek(column)
-            If c IsNot Nothing AndAlso c.Label IsNot Nothing Then Return c.Label
+            Dim label As String = Columns.Peek(column)?.Label
+            If label IsNot Nothing Then Return label
             If ReferenceStyle = Model.ReferenceStyle.R1C1 Then Return (column + 1).ToString()
             Dim s As String = ""
             Dim n As Integer = column + 1
@@ -851,9 +624,9 @@ Namespace FarPoint.Win.Spread
                     Return True
                 Case TypeCode.String
                     Dim s As String = CStr(v).Trim()
-                    If s.Length = 0 Then Return False
-                    Return Double.TryParse(s, NumberStyles.Float Or NumberStyles.AllowThousands, CultureInfo.CurrentCulture, d) OrElse
-                           Double.TryParse(s, NumberStyles.Float Or NumberStyles.AllowThousands, CultureInfo.InvariantCulture, d)
+                    Const styles As NumberStyles = NumberStyles.Float Or NumberStyles.AllowThousands
+                    Return s.Length > 0 AndAlso (Double.TryParse(s, styles, CultureInfo.CurrentCulture, d) OrElse
+                                                 Double.TryParse(s, styles, CultureInfo.InvariantCulture, d))
             End Select
             Return False
         End Function

@@ -101,49 +101,13 @@ Namespace FarPoint.Win.Spread
         Public ReadOnly Property RowHeader As Boolean
     End Class
 
-    ''' <summary>既定スタイル（シート、列見出し、行見出し、左上隅）。変更はシートへ知らせる。</summary>
+    ''' <summary>既定スタイル（シート、列見出し、行見出し、左上隅）。</summary>
     Public Class StyleInfo
-        Friend Owner As SheetView
-        Private _back As Color = Color.Empty
-        Private _fore As Color = Color.Empty
-        Private _font As Font
-        Friend Sub New(owner As SheetView)
-            Me.Owner = owner
-        End Sub
-        Public Sub New()
-        End Sub
-        Public Property BackColor As Color
-            Get
-                Return _back
-            End Get
-            Set(value As Color)
-                _back = value
-                Touch()
-            End Set
-        End Property
-        Public Property ForeColor As Color
-            Get
-                Return _fore
-            End Get
-            Set(value As Color)
-                _fore = value
-                Touch()
-            End Set
-        End Property
+        Public Property BackColor As Color = Color.Empty
+        Public Property ForeColor As Color = Color.Empty
         Public Property Font As Font
-            Get
-                Return _font
-            End Get
-            Set(value As Font)
-                _font = value
-                Touch()
-            End Set
-        End Property
         Public Property Parent As String
-        Public Property VisualStyles As FarPoint.Win.VisualStyles = FarPoint.Win.VisualStyles.Auto
-        Private Sub Touch()
-            If Owner IsNot Nothing Then Owner.NotifyChanged(True)
-        End Sub
+        Public Property VisualStyles As FarPoint.Win.VisualStyles
     End Class
 
     ''' <summary>ActiveSkin が受け取るスキンの共通型。</summary>

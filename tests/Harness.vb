@@ -1,0 +1,179 @@
+Imports System.IO
+Imports System.Text
+Imports System.Threading
+
+' 画面はすべて一本の UI スレッドで動かす（My.Forms の既定インスタンスはスレッドごと）。
+' メッセージボックスはタイマーで拾い、文言を記録して Answer で閉じる。
+Public Module Ui
+    Private mCtl As Control
+    Private ReadOnly mMessages As New List(Of String)
+    Public Answer As DialogResult = DialogResult.OK
+
+    Private Sub EnsureStarted()
+        If mCtl IsNot Nothing Then Exit Sub
+        Dim ready As New ManualResetEvent(False)
+        Dim th As New Thread(Sub()
+                                 mCtl = New Control
+                                 mCtl.CreateControl()
+                                 Dim tm As New Windows.Forms.Timer With {.Interval = 100}
+                                 AddHandler tm.Tick, AddressOf AnswerBoxes
+                                 tm.Start()
+                                 ready.Set()
+                                 Application.Run()
+                             End Sub)
+        th.SetApartmentState(ApartmentState.STA)
+        th.IsBackground = True
+        th.Start()
+        ready.WaitOne()
+    End Sub
+
+    Private Sub AnswerBoxes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+            If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
+                SyncLock mMessages
+                    mMessages.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                End SyncLock
+                f.DialogResult = Answer
+            End If
+        Next
+    End Sub
+
+    Public Function Run(Of T)(ByVal f As Func(Of T)) As T
+        EnsureStarted()
+        Return CType(mCtl.Invoke(f), T)
+    End Function
+
+    Public Sub Run(ByVal a As Action)
+        EnsureStarted()
+        mCtl.Invoke(a)
+    End Sub
+
+    ' ボタン押下などモーダル画面を開き得る操作は投げっぱなしにする
+    Public Sub Post(ByVal a As Action)
+        EnsureStarted()
+        mCtl.BeginInvoke(a)
+    End Sub
+
+    Public Function WaitFor(ByVal cond As Func(Of Boolean), Optional ByVal seconds As Integer = 30) As Boolean
+        Dim limit As Date = Now.AddSeconds(seconds)
+        Do
+            If Run(cond) Then Return True
+            Thread.Sleep(100)
+        Loop While Now < limit
+        Return False
+    End Function
+
+    Public Function Messages() As String()
+        SyncLock mMessages
+            Return mMessages.ToArray
+        End SyncLock
+    End Function
+
+    Public Sub ClearMessages()
+        SyncLock mMessages
+            mMessages.Clear()
+        End SyncLock
+    End Sub
+
+    Public Function WaitMessage(ByVal text As String, Optional ByVal seconds As Integer = 30) As Boolean
+        Return WaitFor(Function() Messages.Any(Function(m) m.Contains(text)), seconds)
+    End Function
+End Module
+
+' 一件のテストの環境：一時フォルダに DB（src/Data.sql から sqlite3 で作成）、JV-Link データ、投票フォルダ、ipatgo
+Public Class AppEnv
+    Implements IDisposable
+
+    Public ReadOnly Dir As String = Path.Combine(Path.GetTempPath, "jrakjget-" & Guid.NewGuid.ToString("N"))
+    Public ReadOnly Db As String = Path.Combine(Dir, "Data.accdb")
+    Public ReadOnly JvData As String = Path.Combine(Dir, "jvdata")
+    Public ReadOnly BetDir As String = Path.Combine(Dir, "bet")
+    Public ReadOnly IpatDir As String = Path.Combine(Dir, "ipatgo") & "/"
+    Public ReadOnly LogDir As String = Path.Combine(Dir, "LOG")
+    Public Shared ReadOnly BinDir As String = AppDomain.CurrentDomain.BaseDirectory
+
+    Public Sub New()
+        Directory.CreateDirectory(JvData)
+        Directory.CreateDirectory(BetDir)
+        Directory.CreateDirectory(IpatDir)
+        Directory.CreateDirectory(LogDir)
+        Dim p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & Db & """ "".read '" & Path.Combine(BinDir, "Data.sql") & "'""") With {.UseShellExecute = False})
+        p.WaitForExit()
+        File.Copy(Path.Combine(BinDir, "..", "..", "..", "stubs", "ipatgo", "bin", "Debug", "ipatgo.exe"), IpatDir & "ipatgo.exe")
+        Environment.SetEnvironmentVariable("JVLINK_DATA", JvData)
+        Ui.Answer = DialogResult.OK
+        Ui.ClearMessages()
+    End Sub
+
+    ' SQL を直接流す（テストの前提データ）
+    Public Sub Sql(ByVal strSQL As String)
+        Dim p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & Db & """") With {.UseShellExecute = False, .RedirectStandardInput = True})
+        p.StandardInput.WriteLine(strSQL)
+        p.StandardInput.Close()
+        p.WaitForExit()
+    End Sub
+
+    Public Function Query(ByVal strSQL As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & Db & """ """ & strSQL & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim s As String = p.StandardOutput.ReadToEnd
+        p.WaitForExit()
+        Return s.Trim
+    End Function
+
+    ' JV-Link の蓄積データ（RACERCOV）を一ファイル置く
+    Public Sub AddRaceFile(ByVal ParamArray records As Byte()())
+        Dim d As String = Path.Combine(JvData, "RACERCOV")
+        Directory.CreateDirectory(d)
+        File.WriteAllBytes(Path.Combine(d, "RA" & Now.ToString("yyyyMMddHHmmss") & ".txt"), records.SelectMany(Function(r) r).ToArray)
+    End Sub
+
+    ' 起動：frm_Main の Load が frm_ini を出し、「設定」でメイン画面へ
+    Public Sub Start(Optional ByVal dbPath As String = Nothing)
+        Ui.Run(Sub()
+                   JRAKJGET.My.MySettings.Default.JraGet_activationlock = False
+                   JRAKJGET.My.MySettings.Default.Now_Date = ""
+                   JRAKJGET.My.MySettings.Default.FormTime_JVlink = ""
+                   JRAKJGET.My.MyProject.Computer.Registry.SetValue("HKEY_CURRENT_USER\JraJvGetString", "BetPath", BetDir)
+               End Sub)
+        Ui.Post(Sub() JRAKJGET.My.MyProject.Forms.frm_Main.Show())
+        Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_ini.Visible), "frm_ini")
+        Ui.Run(Sub()
+                   With JRAKJGET.My.MyProject.Forms.frm_ini
+                       .txt_DbPath.Text = If(dbPath, Db)
+                       .txt_CodeTable.Text = Path.Combine(BinDir, "CodeTable.csv")
+                       .txt_IPATGOPATH.Text = IpatDir
+                       .txt_INET.Text = "INET0001"
+                       .txt_KBANGO.Text = "12345678"
+                       .txt_PassNo.Text = "1234"
+                       .txt_PARS.Text = "5678"
+                       ' ログフォルダは exe の横（テストでは一時フォルダ）
+                       .lbl_LogPath.Text = LogDir
+                       .lbl_ErrLogPath.Text = LogDir
+                       JRAKJGET.My.MySettings.Default.JraGetLog_Path = LogDir
+                       JRAKJGET.My.MySettings.Default.JraGetErrLog_Path = LogDir
+                   End With
+               End Sub)
+        Ui.Post(Sub() JRAKJGET.My.MyProject.Forms.frm_ini.Button6.PerformClick())
+    End Sub
+
+    Public Sub StartMain()
+        Start()
+        Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_Main.lbl_Link.Text = "接続 Event監視中"), String.Join(" / ", Ui.Messages))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Run(Sub()
+                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+                       f.Dispose()
+                   Next
+                   With JRAKJGET.My.MyProject.Forms
+                       .frm_Main = Nothing : .frm_Race = Nothing : .frm_Oz = Nothing : .frm_Log = Nothing : .frm_PAY = Nothing
+                       .frm_ini = Nothing : .frm_condition = Nothing : .frm_Group = Nothing : .frm_Ipat = Nothing : .frm_Ruikei = Nothing
+                   End With
+               End Sub)
+        Try
+            Directory.Delete(Dir, True)
+        Catch
+        End Try
+    End Sub
+End Class
