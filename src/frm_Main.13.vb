@@ -191,10 +191,10 @@ Partial Public Class frm_Main
                         Case Is <= -180
                             strTime = String.Format("{0:00}", CInt(wk_ary(0))) & ":" & String.Format("{0:00}", CInt(wk_ary(1)) - 4) & ":" & String.Format("{0:00}", shCloseTime + 180)
 
-                        Case Is <= -120
+                        Case Is < -60
                             strTime = String.Format("{0:00}", CInt(wk_ary(0))) & ":" & String.Format("{0:00}", CInt(wk_ary(1)) - 3) & ":" & String.Format("{0:00}", shCloseTime + 120)
 
-                        Case Is <= -60
+                        Case Is >= -60
                             strTime = String.Format("{0:00}", CInt(wk_ary(0))) & ":" & String.Format("{0:00}", CInt(wk_ary(1)) - 2) & ":" & String.Format("{0:00}", shCloseTime + 60)
 
                     End Select

@@ -193,7 +193,7 @@ Partial Public Class frm_Main
                                                         wk_End = String.Format("{0:00}", CInt(wk_Item(0))) & ":" & String.Format("{0:00}", CInt(wk_Item(1)) - 5) & ":" & String.Format("{0:00}", (wk_Min + 240))
                                                     Case Is <= -180
                                                         wk_End = String.Format("{0:00}", CInt(wk_Item(0))) & ":" & String.Format("{0:00}", CInt(wk_Item(1)) - 4) & ":" & String.Format("{0:00}", (wk_Min + 180))
-                                                    Case Is <= -120
+                                                    Case Is < -60
                                                         wk_End = String.Format("{0:00}", CInt(wk_Item(0))) & ":" & String.Format("{0:00}", CInt(wk_Item(1)) - 3) & ":" & String.Format("{0:00}", (wk_Min + 120))
                                                     Case Is >= -60
                                                         wk_End = String.Format("{0:00}", CInt(wk_Item(0))) & ":" & String.Format("{0:00}", CInt(wk_Item(1)) - 2) & ":" & String.Format("{0:00}", (wk_Min + 60))

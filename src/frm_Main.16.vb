@@ -448,6 +448,36 @@ Partial Public Class frm_Main
     End Sub
 
     ''' <summary>
+    ''' 累計損益金額設定：投票待ちのジョブ（取得・投票待機）のグループと条件ごとに一行、累計賭金1 を
+    ''' 金額と変更金額に入れて frm_Ruikei を開く。変更は frm_Ruikei の「変更」が反映する。
+    ''' </summary>
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        Dim s As Short
+        Dim r As Integer
+
+        With frm_Ruikei.spr_Ruikei.ActiveSheet
+            .RowCount = 0
+            For s = 0 To frm_Race.spr_job.ActiveSheet.RowCount - 1
+                If frm_Race.spr_job.ActiveSheet.GetValue(s, 2) = "取得" Or frm_Race.spr_job.ActiveSheet.GetValue(s, 2) = "投票待機" Then
+                    For r = 0 To .RowCount - 1
+                        If .GetValue(r, 0) = frm_Race.spr_job.ActiveSheet.GetValue(s, 9) And .GetValue(r, 1) = frm_Race.spr_job.ActiveSheet.GetValue(s, 10) Then Exit For
+                    Next
+                    If r = .RowCount Then
+                        .RowCount += 1
+                        .SetValue(r, 0, frm_Race.spr_job.ActiveSheet.GetValue(s, 9))
+                        .SetValue(r, 1, frm_Race.spr_job.ActiveSheet.GetValue(s, 10))
+                        .SetValue(r, 2, frm_Race.spr_job.ActiveSheet.GetValue(s, 27))
+                        .SetValue(r, 3, frm_Race.spr_job.ActiveSheet.GetValue(s, 27))
+                    End If
+                End If
+            Next
+        End With
+
+        frm_Ruikei.ShowDialog()
+        frm_Ruikei.Dispose()
+    End Sub
+
+    ''' <summary>
     ''' Shows or hides the extra tools together with the check box.
     ''' </summary>
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged

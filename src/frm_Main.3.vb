@@ -982,18 +982,18 @@ Partial Public Class frm_Main
 
                             If Get_Stat(strC_IPATPATH, objIPAT_Login, objStat_Info) = 0 Then
 
-                                ' The balance figures fill rows 0 and 2 to 8 of column 1. Row 1 is
-                                ' not written.
+                                ' The balance figures fill rows 0 to 7 of column 0, each beside its
+                                ' row label.
                                 With frm_PAY.FpSpread1.ActiveSheet
 
-                                    .SetValue(0, 1, objStat_Info.stat_date)
-                                    .SetValue(2, 1, objStat_Info.stat_time)
-                                    .SetValue(3, 1, objStat_Info.total_vote_amount)
-                                    .SetValue(4, 1, objStat_Info.total_repayment)
-                                    .SetValue(5, 1, objStat_Info.daily_vote_amount)
-                                    .SetValue(6, 1, objStat_Info.daily_repayment)
-                                    .SetValue(7, 1, objStat_Info.limit_vote_amount)
-                                    .SetValue(8, 1, objStat_Info.limit_vote_count)
+                                    .SetValue(0, 0, objStat_Info.stat_date)
+                                    .SetValue(1, 0, objStat_Info.stat_time)
+                                    .SetValue(2, 0, objStat_Info.total_vote_amount)
+                                    .SetValue(3, 0, objStat_Info.total_repayment)
+                                    .SetValue(4, 0, objStat_Info.daily_vote_amount)
+                                    .SetValue(5, 0, objStat_Info.daily_repayment)
+                                    .SetValue(6, 0, objStat_Info.limit_vote_amount)
+                                    .SetValue(7, 0, objStat_Info.limit_vote_count)
 
                                 End With
 

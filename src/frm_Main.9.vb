@@ -522,9 +522,7 @@ Partial Public Class frm_Main
                                     ' field plus a seconds remainder. With post time 15:30:00 and
                                     ' offset -20, the last case applies: minutes 30-2 = 28,
                                     ' seconds -20+60 = 40, so the cell gets 15:28:40. With offset
-                                    ' -120, minutes 30-3 = 27 and seconds 0, giving 15:27:00. If
-                                    ' no case matches, w_punStr keeps the value from the previous
-                                    ' row, or "00:00" on the first.
+                                    ' -120, minutes 30-3 = 27 and seconds 0, giving 15:27:00.
                                     Select Case w_punTimer
                                         Case Is <= -300
                                             w_punStr = String.Format("{0:00}", CInt(w_str2(0))) & ":" & String.Format("{0:00}", CInt(w_str2(1)) - 6) & ":" & String.Format("{0:00}", w_Int + 300)
@@ -532,7 +530,7 @@ Partial Public Class frm_Main
                                             w_punStr = String.Format("{0:00}", CInt(w_str2(0))) & ":" & String.Format("{0:00}", CInt(w_str2(1)) - 5) & ":" & String.Format("{0:00}", w_Int + 240)
                                         Case Is <= -180
                                             w_punStr = String.Format("{0:00}", CInt(w_str2(0))) & ":" & String.Format("{0:00}", CInt(w_str2(1)) - 4) & ":" & String.Format("{0:00}", w_Int + 180)
-                                        Case Is <= -120
+                                        Case Is < -60
                                             w_punStr = String.Format("{0:00}", CInt(w_str2(0))) & ":" & String.Format("{0:00}", CInt(w_str2(1)) - 3) & ":" & String.Format("{0:00}", w_Int + 120)
                                         Case Is >= -60
                                             w_punStr = String.Format("{0:00}", CInt(w_str2(0))) & ":" & String.Format("{0:00}", CInt(w_str2(1)) - 2) & ":" & String.Format("{0:00}", w_Int + 60)

@@ -56,7 +56,7 @@ Partial Public Class frm_condition
     'マックス条件Noの読み込み
 
 
-    Private Sub frm_condition_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub frm_condition_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         Dim Cnt As Integer
         Dim RsTmp As New ADODB.Recordset '140326ADO化

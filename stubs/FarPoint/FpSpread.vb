@@ -1,7 +1,7 @@
 ' FarPoint Spread for Windows Forms の代替（スタンドイン）。本物の製品ではない。
 ' このファイル: 画面部品 FpSpread。アクティブシートを、仮想モードの DataGridView で見せる。
-' シートの変更は「要更新」の印を付けるだけにして、UI スレッドで 1 回だけまとめて反映する
-' （プログラムは SetValue を何千回も呼ぶため、呼び出しごとに作り直さない）。
+' シートの変更は「要更新」の印を付けるだけにして、UI スレッドのタイマーでまとめて反映する
+' （プログラムは SetValue を何千回も呼び、行ごとに DoEvents もするため、呼び出しごとには描き直さない）。
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Globalization
@@ -16,33 +16,32 @@ Namespace FarPoint.Win.Spread
         Inherits Control
         Implements ISupportInitialize
 
-        Private WithEvents _grid As SheetGrid
+        Private WithEvents _grid As New SheetGrid()
         Private WithEvents _sheets As New SheetViewCollection()
         Private WithEvents _sheet As SheetView
         Private _initDepth As Integer
-        Private _structDirty As Boolean = True
-        Private _pending As Boolean
+        Private _rowsDirty As Boolean = True
+        Private WithEvents _timer As New System.Windows.Forms.Timer() With {.Interval = 50}
         Private _syncing As Boolean
         Private _topRow As Integer = -1
-        Private _hPolicy As ScrollBarPolicy
-        Private _vPolicy As ScrollBarPolicy
 
         Public Event CellClick As CellClickEventHandler
 
         Public Sub New()
-            _grid = New SheetGrid() With {
-                .Dock = DockStyle.Fill,
-                .VirtualMode = True,
-                .AllowUserToAddRows = False,
-                .AllowUserToDeleteRows = False,
-                .AllowUserToResizeRows = False,
-                .AllowUserToOrderColumns = False,
-                .EnableHeadersVisualStyles = False,
-                .ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing,
-                .RowHeadersWidthSizeMode = DataGridViewRowHeadersWidthSizeMode.DisableResizing,
-                .MultiSelect = False,
-                .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2,
-                .StandardTab = True}
+            With _grid
+                .Dock = DockStyle.Fill
+                .VirtualMode = True
+                .AllowUserToAddRows = False
+                .AllowUserToDeleteRows = False
+                .AllowUserToResizeRows = False
+                .AllowUserToOrderColumns = False
+                .EnableHeadersVisualStyles = False
+                .ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+                .RowHeadersWidthSizeMode = DataGridViewRowHeadersWidthSizeMode.DisableResizing
+                .MultiSelect = False
+                .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
+                .StandardTab = True
+            End With
             Controls.Add(_grid)
         End Sub
 
@@ -52,7 +51,7 @@ Namespace FarPoint.Win.Spread
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
             If _initDepth > 0 Then _initDepth -= 1
-            If _initDepth = 0 Then MarkDirty(True)
+            MarkDirty(True)
         End Sub
 
         Public ReadOnly Property Sheets As SheetViewCollection
@@ -68,39 +67,19 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(value As SheetView)
                 If value IsNot Nothing AndAlso Not _sheets.Contains(value) Then _sheets.Add(value)
-                Attach(value)
+                _sheet = value
+                MarkDirty(True)
             End Set
         End Property
 
+        ''' <summary>スクロールバーの出し方（Never で出さない。次の反映で効く）。</summary>
         Public Property HorizontalScrollBarPolicy As ScrollBarPolicy
-            Get
-                Return _hPolicy
-            End Get
-            Set(value As ScrollBarPolicy)
-                _hPolicy = value
-                ApplyScrollBars()
-            End Set
-        End Property
-
         Public Property VerticalScrollBarPolicy As ScrollBarPolicy
-            Get
-                Return _vPolicy
-            End Get
-            Set(value As ScrollBarPolicy)
-                _vPolicy = value
-                ApplyScrollBars()
-            End Set
-        End Property
-
-        Private Sub ApplyScrollBars()
-            Dim h As Boolean = _hPolicy <> ScrollBarPolicy.Never, v As Boolean = _vPolicy <> ScrollBarPolicy.Never
-            _grid.ScrollBars = If(h AndAlso v, ScrollBars.Both, If(h, ScrollBars.Horizontal, If(v, ScrollBars.Vertical, ScrollBars.None)))
-        End Sub
 
         ''' <summary>表示の一番上に来る行を決める（viewportIndex は 0 だけ）。</summary>
         Public Sub SetViewportTopRow(viewportIndex As Integer, row As Integer)
             _topRow = row
-            If _structDirty Then SyncStructure()
+            If _rowsDirty Then Sync()
             ApplyTopRow()
         End Sub
 
@@ -116,158 +95,119 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Private Sub Sheets_ListChanged() Handles _sheets.ListChanged
-            If _sheet Is Nothing OrElse Not _sheets.Contains(_sheet) Then
-                Attach(If(_sheets.Count > 0, _sheets(0), Nothing))
-            End If
+            If _sheet Is Nothing OrElse Not _sheets.Contains(_sheet) Then ActiveSheet = If(_sheets.Count > 0, _sheets(0), Nothing)
         End Sub
 
-        Private Sub Attach(sheet As SheetView)
-            If sheet Is _sheet Then Return
-            _sheet = sheet
-            MarkDirty(True)
+        Private Sub Sheet_Changed(rows As Boolean) Handles _sheet.Changed
+            MarkDirty(rows)
         End Sub
 
-        Private Sub Sheet_Changed(structural As Boolean) Handles _sheet.Changed
-            MarkDirty(structural)
-        End Sub
-
-        ''' <summary>印を付け、UI スレッドで 1 回だけ反映する。</summary>
-        Private Sub MarkDirty(structural As Boolean)
-            If structural Then _structDirty = True
-            If _pending OrElse _initDepth > 0 OrElse Not IsHandleCreated OrElse IsDisposed Then Return
-            _pending = True
-            Try
-                BeginInvoke(New MethodInvoker(AddressOf Flush))
-            Catch ex As Exception
-                _pending = False
-            End Try
-        End Sub
-
-        Private Sub Flush()
-            _pending = False
-            If IsDisposed Then Return
-            If _structDirty Then
-                SyncStructure()
+        ''' <summary>印を付け、50 ミリ秒後に UI スレッドでまとめて反映する（どのスレッドから呼ばれてもよい）。</summary>
+        Private Sub MarkDirty(rows As Boolean)
+            If rows Then _rowsDirty = True
+            If _initDepth > 0 OrElse Not IsHandleCreated OrElse IsDisposed Then Return
+            If Not InvokeRequired Then
+                _timer.Start()
             Else
-                _grid.Invalidate()
+                Try
+                    BeginInvoke(New MethodInvoker(Sub() _timer.Start()))
+                Catch ex As Exception
+                    ' 閉じかけのときは反映しない
+                End Try
             End If
+        End Sub
+
+        Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
+            _timer.Stop()
+            If Not IsDisposed Then Sync()
         End Sub
 
         Protected Overrides Sub OnHandleCreated(e As EventArgs)
             MyBase.OnHandleCreated(e)
-            _pending = False
-            MarkDirty(True)
+            _rowsDirty = True
+            If _initDepth = 0 Then Sync()
         End Sub
 
-        ''' <summary>列・行の数、見出し、幅、色を DataGridView へ写す。</summary>
-        Private Sub SyncStructure()
-            _structDirty = False
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then _timer.Dispose()
+            MyBase.Dispose(disposing)
+        End Sub
+
+        ''' <summary>
+        ''' シートを DataGridView へ写す。列・見出し・色は毎回（列の数だけの手間）、
+        ''' 行の数・高さ・選択は行が変わったときだけ写す。値そのものは描画のときに読む。
+        ''' </summary>
+        Private Sub Sync()
             If _syncing Then Return
             _syncing = True
+            Dim rows As Boolean = _rowsDirty
+            _rowsDirty = False
             Try
                 Dim sh As SheetView = _sheet
+                Dim n As Integer = If(sh Is Nothing, 0, sh.ColumnCount)
+                Dim h As Boolean = HorizontalScrollBarPolicy <> ScrollBarPolicy.Never, v As Boolean = VerticalScrollBarPolicy <> ScrollBarPolicy.Never
+                Dim bars As ScrollBars = If(h AndAlso v, ScrollBars.Both, If(h, ScrollBars.Horizontal, If(v, ScrollBars.Vertical, ScrollBars.None)))
+                If _grid.ScrollBars <> bars Then _grid.ScrollBars = bars
+                If n = 0 Then _grid.RowCount = 0
                 If sh Is Nothing Then
-                    _grid.RowCount = 0
                     _grid.Columns.Clear()
                     Return
                 End If
-                If _grid.IsCurrentCellInEditMode Then _grid.EndEdit()
-                Dim skin As SheetSkin = TryCast(sh.ActiveSkin, SheetSkin)
-                ApplyScrollBars()
+                Dim ro As Boolean = sh.OperationMode = OperationMode.ReadOnly
+                If _grid.ReadOnly <> ro Then _grid.ReadOnly = ro
 
-                _grid.ReadOnly = sh.OperationMode = OperationMode.ReadOnly
-                ' 列（CheckBoxCellType の列はチェックボックス列）
-                Dim n As Integer = sh.ColumnCount
-                If n = 0 Then _grid.RowCount = 0
+                ' 列（CheckBoxCellType の列はチェックボックス列。値の反転はこの部品がする）
                 While _grid.Columns.Count > n
                     _grid.Columns.RemoveAt(_grid.Columns.Count - 1)
                 End While
                 For c As Integer = 0 To n - 1
                     Dim col As Column = sh.Columns.Peek(c)
-                    Dim wantCheck As Boolean = col IsNot Nothing AndAlso TypeOf col.CellType Is CheckBoxCellType
+                    Dim check As Boolean = TypeOf col?.CellType Is CheckBoxCellType
                     Dim g As DataGridViewColumn = If(c < _grid.Columns.Count, _grid.Columns(c), Nothing)
-                    If g Is Nothing OrElse (TypeOf g Is DataGridViewCheckBoxColumn) <> wantCheck Then
-                        Dim ng As DataGridViewColumn
-                        If wantCheck Then ng = New DataGridViewCheckBoxColumn() Else ng = New DataGridViewTextBoxColumn()
-                        ng.SortMode = DataGridViewColumnSortMode.NotSortable
-                        If g Is Nothing Then
-                            _grid.Columns.Add(ng)
-                        Else
-                            _grid.Columns.RemoveAt(c)
-                            _grid.Columns.Insert(c, ng)
-                        End If
-                        g = ng
+                    If g Is Nothing OrElse (TypeOf g Is DataGridViewCheckBoxColumn) <> check Then
+                        If _grid.IsCurrentCellInEditMode Then _grid.EndEdit()
+                        If g IsNot Nothing Then _grid.Columns.RemoveAt(c)
+                        g = If(check, CType(New DataGridViewCheckBoxColumn(), DataGridViewColumn), New DataGridViewTextBoxColumn())
+                        g.SortMode = DataGridViewColumnSortMode.NotSortable
+                        _grid.Columns.Insert(c, g)
                     End If
-                    g.ReadOnly = wantCheck
+                    If check AndAlso Not g.ReadOnly Then g.ReadOnly = True
                     g.HeaderText = sh.ColumnLabel(c)
-                    Dim w As Single = If(col IsNot Nothing, col.Width, sh.Columns.Default.Width)
+                    Dim w As Single = If(col Is Nothing, sh.Columns.Default.Width, col.Width)
                     g.Visible = w > 0
                     If w > 0 Then g.Width = Math.Max(2, CInt(w))
                     g.Resizable = If(col Is Nothing OrElse col.Resizable, DataGridViewTriState.True, DataGridViewTriState.False)
                     Dim hs As CellStyleData = sh.ColumnHeader.Cells.HeaderStyle(0, c, False)
-                    g.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-                    If hs IsNot Nothing Then
-                        If hs.HAlign <> CellHorizontalAlignment.General OrElse hs.VAlign <> CellVerticalAlignment.General Then
-                            g.HeaderCell.Style.Alignment = ToAlignment(If(hs.HAlign = CellHorizontalAlignment.General, CellHorizontalAlignment.Center, hs.HAlign), hs.VAlign)
-                        End If
-                        If hs.Font IsNot Nothing Then g.HeaderCell.Style.Font = hs.Font
-                    End If
+                    Dim ha As CellHorizontalAlignment = If(hs Is Nothing OrElse hs.HAlign = CellHorizontalAlignment.General, CellHorizontalAlignment.Center, hs.HAlign)
+                    g.HeaderCell.Style.Alignment = ToAlignment(ha, If(hs?.VAlign, CellVerticalAlignment.General))
+                    If hs?.Font IsNot Nothing Then g.HeaderCell.Style.Font = hs.Font
                 Next
 
-                ' 見出し・既定の色
-                Dim ch As StyleInfo = sh.ColumnHeader.DefaultStyle
-                _grid.ColumnHeadersVisible = sh.ColumnHeader.Visible
-                _grid.ColumnHeadersHeight = Math.Max(4, CInt(sh.ColumnHeader.Rows.Items(0).Height))
-                _grid.ColumnHeadersDefaultCellStyle.BackColor = OrDefault(ch.BackColor, SystemColors.Control)
-                _grid.ColumnHeadersDefaultCellStyle.ForeColor = OrDefault(ch.ForeColor, SystemColors.ControlText)
-                If ch.Font IsNot Nothing Then _grid.ColumnHeadersDefaultCellStyle.Font = ch.Font
+                ' 見出し・既定の色（スキンの色は ActiveSkin を入れたときに既定スタイルへ写してある）
+                Dim skin As SheetSkin = TryCast(sh.ActiveSkin, SheetSkin)
+                If _grid.ColumnHeadersVisible <> sh.ColumnHeader.Visible Then _grid.ColumnHeadersVisible = sh.ColumnHeader.Visible
+                Dim hh As Integer = Math.Max(4, CInt(sh.ColumnHeader.Rows.Items(0).Height))
+                If _grid.ColumnHeadersHeight <> hh Then _grid.ColumnHeadersHeight = hh
+                CopyStyle(_grid.ColumnHeadersDefaultCellStyle, sh.ColumnHeader.DefaultStyle, SystemColors.Control, SystemColors.ControlText)
                 _grid.ColumnHeadersDefaultCellStyle.SelectionBackColor = _grid.ColumnHeadersDefaultCellStyle.BackColor
-                Dim rh As StyleInfo = sh.RowHeader.DefaultStyle
-                _grid.RowHeadersVisible = sh.RowHeader.Visible
-                _grid.RowHeadersWidth = Math.Max(4, CInt(sh.RowHeader.Columns.Get(0).Width))
-                _grid.RowHeadersDefaultCellStyle.BackColor = OrDefault(rh.BackColor, SystemColors.Control)
-                _grid.RowHeadersDefaultCellStyle.ForeColor = OrDefault(rh.ForeColor, SystemColors.ControlText)
-                If rh.Font IsNot Nothing Then _grid.RowHeadersDefaultCellStyle.Font = rh.Font
+                If _grid.RowHeadersVisible <> sh.RowHeader.Visible Then _grid.RowHeadersVisible = sh.RowHeader.Visible
+                Dim hw As Integer = Math.Max(4, CInt(sh.RowHeader.Columns.Get(0).Width))
+                If _grid.RowHeadersWidth <> hw Then _grid.RowHeadersWidth = hw
+                CopyStyle(_grid.RowHeadersDefaultCellStyle, sh.RowHeader.DefaultStyle, SystemColors.Control, SystemColors.ControlText)
                 _grid.TopLeftHeaderCell.Style.BackColor = OrDefault(sh.SheetCornerStyle.BackColor, _grid.RowHeadersDefaultCellStyle.BackColor)
-                _grid.DefaultCellStyle.BackColor = OrDefault(sh.DefaultStyle.BackColor, SystemColors.Window)
-                _grid.DefaultCellStyle.ForeColor = OrDefault(sh.DefaultStyle.ForeColor, SystemColors.WindowText)
-                If sh.DefaultStyle.Font IsNot Nothing Then _grid.DefaultCellStyle.Font = sh.DefaultStyle.Font
-                If skin IsNot Nothing Then
-                    _grid.BackgroundColor = OrDefault(skin.BackColor, SystemColors.AppWorkspace)
-                    _grid.GridColor = OrDefault(skin.GridLineColor, SystemColors.ControlDark)
-                    Select Case skin.GridLines
-                        Case GridLines.None : _grid.CellBorderStyle = DataGridViewCellBorderStyle.None
-                        Case GridLines.Horizontal : _grid.CellBorderStyle = DataGridViewCellBorderStyle.SingleHorizontal
-                        Case GridLines.Vertical : _grid.CellBorderStyle = DataGridViewCellBorderStyle.SingleVertical
-                        Case Else : _grid.CellBorderStyle = DataGridViewCellBorderStyle.Single
-                    End Select
-                    If Not skin.SelectionBackColor.IsEmpty Then _grid.DefaultCellStyle.SelectionBackColor = skin.SelectionBackColor
-                    If Not skin.SelectionForeColor.IsEmpty Then _grid.DefaultCellStyle.SelectionForeColor = skin.SelectionForeColor
-                End If
-                _grid.SelectionMode = If(sh.OperationMode = OperationMode.Normal, DataGridViewSelectionMode.CellSelect, DataGridViewSelectionMode.FullRowSelect)
-
-                ' 行（高さを個別に決めた行だけ高さを写す）
+                CopyStyle(_grid.DefaultCellStyle, sh.DefaultStyle, SystemColors.Window, SystemColors.WindowText)
+                _grid.BackgroundColor = OrDefault(skin?.BackColor, SystemColors.AppWorkspace)
+                _grid.GridColor = OrDefault(skin?.GridLineColor, SystemColors.ControlDark)
+                Dim borders() As DataGridViewCellBorderStyle = {DataGridViewCellBorderStyle.None, DataGridViewCellBorderStyle.SingleHorizontal,
+                                                                DataGridViewCellBorderStyle.SingleVertical, DataGridViewCellBorderStyle.Single}
+                Dim border As DataGridViewCellBorderStyle = borders(If(skin Is Nothing, GridLines.Both, skin.GridLines))
+                If _grid.CellBorderStyle <> border Then _grid.CellBorderStyle = border
+                _grid.DefaultCellStyle.SelectionBackColor = OrDefault(skin?.SelectionBackColor, SystemColors.Highlight)
+                _grid.DefaultCellStyle.SelectionForeColor = OrDefault(skin?.SelectionForeColor, SystemColors.HighlightText)
+                Dim mode As DataGridViewSelectionMode = If(sh.OperationMode = OperationMode.Normal, DataGridViewSelectionMode.CellSelect, DataGridViewSelectionMode.FullRowSelect)
+                If _grid.SelectionMode <> mode Then _grid.SelectionMode = mode
                 _grid.RowTemplate.Height = Math.Max(4, CInt(sh.Rows.Default.Height))
-                Dim rc As Integer = If(n = 0, 0, sh.RowCount)
-                If _grid.RowCount <> rc Then _grid.RowCount = rc
-                For r As Integer = 0 To rc - 1
-                    Dim row As Row = sh.RowList(r)
-                    Dim h As Integer = Math.Max(4, CInt(row.Height))
-                    If row.HasHeight OrElse _grid.Rows.SharedRow(r).Height <> h Then
-                        If _grid.Rows(r).Height <> h Then _grid.Rows(r).Height = h
-                    End If
-                Next
-
-                ' 選択の見た目を ActiveRowIndex に合わせる
-                Dim active As Integer = sh.ActiveRowIndex
-                If active < 0 OrElse active >= rc Then
-                    _grid.ClearSelection()
-                ElseIf _grid.CurrentCell Is Nothing OrElse _grid.CurrentCell.RowIndex <> active Then
-                    _grid.ClearSelection()
-                    If _grid.SelectionMode = DataGridViewSelectionMode.FullRowSelect Then _grid.Rows(active).Selected = True
-                End If
-                If _topRow < 0 Then _grid.ClampScroll()
-                ApplyTopRow()
+                If rows Then SyncRows(sh, n)
                 _grid.Invalidate()
             Catch ex As Exception
                 Trace.WriteLine("FpSpread: " & ex.ToString())
@@ -276,8 +216,34 @@ Namespace FarPoint.Win.Spread
             End Try
         End Sub
 
-        Private Shared Function OrDefault(c As Color, d As Color) As Color
-            Return If(c.IsEmpty, d, c)
+        ''' <summary>行の数・個別の高さ・選択の見た目（ActiveRowIndex）を写す。</summary>
+        Private Sub SyncRows(sh As SheetView, columns As Integer)
+            Dim rc As Integer = If(columns = 0, 0, sh.RowCount)
+            If _grid.RowCount <> rc Then _grid.RowCount = rc
+            For r As Integer = 0 To rc - 1
+                Dim row As Row = sh.RowList(r)
+                Dim h As Integer = Math.Max(4, CInt(row.Height))
+                If (row.HasHeight OrElse _grid.Rows.SharedRow(r).Height <> h) AndAlso _grid.Rows(r).Height <> h Then _grid.Rows(r).Height = h
+            Next
+            Dim active As Integer = sh.ActiveRowIndex
+            If active < 0 OrElse active >= rc Then
+                _grid.ClearSelection()
+            ElseIf _grid.CurrentCell Is Nothing OrElse _grid.CurrentCell.RowIndex <> active Then
+                _grid.ClearSelection()
+                If _grid.SelectionMode = DataGridViewSelectionMode.FullRowSelect Then _grid.Rows(active).Selected = True
+            End If
+            If _topRow < 0 Then _grid.ClampScroll()
+            ApplyTopRow()
+        End Sub
+
+        Private Shared Sub CopyStyle(target As DataGridViewCellStyle, st As StyleInfo, back As Color, fore As Color)
+            target.BackColor = OrDefault(st.BackColor, back)
+            target.ForeColor = OrDefault(st.ForeColor, fore)
+            If st.Font IsNot Nothing Then target.Font = st.Font
+        End Sub
+
+        Private Shared Function OrDefault(c As Color?, d As Color) As Color
+            Return If(c.HasValue AndAlso Not c.Value.IsEmpty, c.Value, d)
         End Function
 
         Private Shared Function ToAlignment(h As CellHorizontalAlignment, v As CellVerticalAlignment) As DataGridViewContentAlignment
@@ -286,29 +252,30 @@ Namespace FarPoint.Win.Spread
             Return CType(1 << (row * 4 + col), DataGridViewContentAlignment)
         End Function
 
+        Private Function IsCheckColumn(column As Integer) As Boolean
+            Return column >= 0 AndAlso column < _grid.Columns.Count AndAlso TypeOf _grid.Columns(column) Is DataGridViewCheckBoxColumn
+        End Function
+
         ' ---- DataGridView のイベント ----
 
         Private Sub Grid_CellValueNeeded(sender As Object, e As DataGridViewCellValueEventArgs) Handles _grid.CellValueNeeded
-            Dim sh As SheetView = _sheet
-            If sh Is Nothing Then Return
-            If TypeOf _grid.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn Then
-                e.Value = SheetView.IsTrue(sh.GetValue(e.RowIndex, e.ColumnIndex))
+            If _sheet Is Nothing Then Return
+            If IsCheckColumn(e.ColumnIndex) Then
+                e.Value = SheetView.IsTrue(_sheet.GetValue(e.RowIndex, e.ColumnIndex))
             Else
-                e.Value = sh.GetText(e.RowIndex, e.ColumnIndex)
+                e.Value = _sheet.GetText(e.RowIndex, e.ColumnIndex)
             End If
         End Sub
 
-        ''' <summary>ユーザーの入力をシートへ戻す（セル型に合わせて数値・真偽値・日付にする）。</summary>
+        ''' <summary>ユーザーの入力をシートへ戻す（セル型に合わせて数値・日付にする。読めない入力は捨てる）。</summary>
         Private Sub Grid_CellValuePushed(sender As Object, e As DataGridViewCellValueEventArgs) Handles _grid.CellValuePushed
             Dim sh As SheetView = _sheet
-            If sh Is Nothing OrElse e.RowIndex >= sh.RowCount OrElse sh.IsLocked(e.RowIndex, e.ColumnIndex) Then Return
+            If sh Is Nothing OrElse IsCheckColumn(e.ColumnIndex) OrElse e.RowIndex >= sh.RowCount OrElse sh.IsLocked(e.RowIndex, e.ColumnIndex) Then Return
             Dim ct As ICellType = sh.CellTypeOf(e.RowIndex, e.ColumnIndex)
             Dim v As Object = e.Value
-            If TypeOf _grid.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn Then
-                Return
-            ElseIf ct IsNot Nothing Then
-                If Not ct.ParseEdit(v, v) Then Return
-            ElseIf TypeOf v Is String AndAlso CStr(v).Length = 0 Then
+            If ct IsNot Nothing Then
+                If Not ct.ParseEdit(e.Value, v) Then Return
+            ElseIf SheetView.IsEmptyValue(v) Then
                 v = Nothing
             End If
             sh.SetValue(e.RowIndex, e.ColumnIndex, v)
@@ -316,26 +283,23 @@ Namespace FarPoint.Win.Spread
 
         Private Sub Grid_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles _grid.CellBeginEdit
             Dim sh As SheetView = _sheet
-            If sh Is Nothing OrElse e.RowIndex >= sh.RowCount OrElse sh.OperationMode = OperationMode.ReadOnly OrElse sh.IsLocked(e.RowIndex, e.ColumnIndex) Then e.Cancel = True
+            e.Cancel = sh Is Nothing OrElse e.RowIndex >= sh.RowCount OrElse sh.OperationMode = OperationMode.ReadOnly OrElse sh.IsLocked(e.RowIndex, e.ColumnIndex)
         End Sub
 
         ''' <summary>
-        ''' チェックボックスは DataGridView に任せず、押した時点でシートの値を反転する
-        ''' （Mono の DataGridView はセルを離れるまで値を戻さないため。列は読み取り専用にしてある）。
+        ''' チェックボックスは押した時点でシートの値を反転する（列は DataGridView 上は読み取り専用。
+        ''' Mono の DataGridView はセルを離れるまで値を戻さないため、自前で扱う）。
         ''' </summary>
         Private Sub ToggleCheck(row As Integer, column As Integer)
             Dim sh As SheetView = _sheet
-            If sh Is Nothing OrElse row < 0 OrElse row >= sh.RowCount OrElse column < 0 OrElse column >= _grid.Columns.Count Then Return
-            If Not TypeOf _grid.Columns(column) Is DataGridViewCheckBoxColumn Then Return
+            If sh Is Nothing OrElse row < 0 OrElse row >= sh.RowCount OrElse Not IsCheckColumn(column) Then Return
             If sh.OperationMode = OperationMode.ReadOnly OrElse sh.IsLocked(row, column) Then Return
             sh.SetValue(row, column, Not SheetView.IsTrue(sh.GetValue(row, column)))
             _grid.InvalidateCell(column, row)
         End Sub
 
         Private Sub Grid_KeyDown(sender As Object, e As KeyEventArgs) Handles _grid.KeyDown
-            If e.KeyCode = Keys.Space AndAlso _grid.CurrentCell IsNot Nothing Then
-                ToggleCheck(_grid.CurrentCell.RowIndex, _grid.CurrentCell.ColumnIndex)
-            End If
+            If e.KeyCode = Keys.Space AndAlso _grid.CurrentCell IsNot Nothing Then ToggleCheck(_grid.CurrentCell.RowIndex, _grid.CurrentCell.ColumnIndex)
         End Sub
 
         ''' <summary>入力中の Enter で確定する（Mono では Enter だけでは値が戻らないため）。</summary>
@@ -363,22 +327,21 @@ Namespace FarPoint.Win.Spread
             Dim row As Row = sh.RowList(e.RowIndex)
             Dim s As CellStyleData = row.Style(e.ColumnIndex, False)
             Dim col As Column = sh.Columns.Peek(e.ColumnIndex)
-            Dim skin As SheetSkin = TryCast(sh.ActiveSkin, SheetSkin)
-            Dim back As Color = If(s IsNot Nothing, s.BackColor, Color.Empty)
+            Dim alt As Color = If(TryCast(sh.ActiveSkin, SheetSkin)?.AlternatingRowColor, Color.Empty)
+            Dim back As Color = If(s?.BackColor, Color.Empty)
             If back.IsEmpty AndAlso col IsNot Nothing Then back = col.BackColor
-            If back.IsEmpty AndAlso skin IsNot Nothing AndAlso Not skin.AlternatingRowColor.IsEmpty AndAlso e.RowIndex Mod 2 = 1 Then back = skin.AlternatingRowColor
+            If back.IsEmpty AndAlso e.RowIndex Mod 2 = 1 Then back = alt
             If Not back.IsEmpty Then e.CellStyle.BackColor = back
             If s IsNot Nothing AndAlso Not s.ForeColor.IsEmpty Then e.CellStyle.ForeColor = s.ForeColor
-            Dim f As Font = If(s IsNot Nothing, s.Font, Nothing)
-            If f Is Nothing Then f = row.Font
-            If f Is Nothing AndAlso col IsNot Nothing Then f = col.Font
+            Dim f As Font = If(s?.Font, If(row.Font, col?.Font))
             If f IsNot Nothing Then e.CellStyle.Font = f
-            Dim h As CellHorizontalAlignment = If(s IsNot Nothing, s.HAlign, CellHorizontalAlignment.General)
+            Dim h As CellHorizontalAlignment = If(s?.HAlign, CellHorizontalAlignment.General)
             If h = CellHorizontalAlignment.General AndAlso col IsNot Nothing Then h = col.HorizontalAlignment
             If h = CellHorizontalAlignment.General Then
+                ' 既定: チェックボックスは中央、数値（と数値のセル型）は右、その他は左
                 Dim d As Double
                 Dim v As Object = sh.GetValue(e.RowIndex, e.ColumnIndex)
-                If TypeOf _grid.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn Then
+                If IsCheckColumn(e.ColumnIndex) Then
                     h = CellHorizontalAlignment.Center
                 ElseIf TypeOf v IsNot String AndAlso SheetView.TryNumber(v, d) OrElse TypeOf sh.CellTypeOf(e.RowIndex, e.ColumnIndex) Is NumericCellTypeBase Then
                     h = CellHorizontalAlignment.Right
@@ -386,7 +349,7 @@ Namespace FarPoint.Win.Spread
                     h = CellHorizontalAlignment.Left
                 End If
             End If
-            Dim va As CellVerticalAlignment = If(s IsNot Nothing, s.VAlign, CellVerticalAlignment.General)
+            Dim va As CellVerticalAlignment = If(s?.VAlign, CellVerticalAlignment.General)
             If va = CellVerticalAlignment.General AndAlso col IsNot Nothing Then va = col.VerticalAlignment
             e.CellStyle.Alignment = ToAlignment(h, va)
         End Sub
@@ -397,9 +360,8 @@ Namespace FarPoint.Win.Spread
         ''' </summary>
         Private Sub Grid_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs) Handles _grid.CellPainting
             Dim sh As SheetView = _sheet
-            If sh Is Nothing OrElse e.RowIndex < 0 OrElse e.ColumnIndex < -1 Then Return
+            If sh Is Nothing OrElse e.RowIndex < 0 OrElse e.ColumnIndex < -1 OrElse IsCheckColumn(e.ColumnIndex) Then Return
             If e.ColumnIndex >= 0 Then
-                If TypeOf _grid.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn Then Return
                 Dim selected As Boolean = (e.State And DataGridViewElementStates.Selected) <> 0
                 Using b As New SolidBrush(If(selected, e.CellStyle.SelectionBackColor, e.CellStyle.BackColor))
                     e.Graphics.FillRectangle(b, e.CellBounds)
@@ -407,17 +369,14 @@ Namespace FarPoint.Win.Spread
                 e.Paint(e.ClipBounds, DataGridViewPaintParts.Border Or DataGridViewPaintParts.Focus)
                 DrawCellText(e.Graphics, Convert.ToString(e.FormattedValue), If(e.CellStyle.Font, _grid.Font), e.CellBounds,
                              If(selected, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor), e.CellStyle.Alignment)
-                e.Handled = True
-                Return
+            Else
+                Dim st As DataGridViewCellStyle = _grid.RowHeadersDefaultCellStyle
+                Using b As New SolidBrush(st.BackColor), p As New Pen(_grid.GridColor)
+                    e.Graphics.FillRectangle(b, e.CellBounds)
+                    e.Graphics.DrawRectangle(p, e.CellBounds.X, e.CellBounds.Y, e.CellBounds.Width - 1, e.CellBounds.Height - 1)
+                End Using
+                DrawCellText(e.Graphics, sh.RowLabel(e.RowIndex), If(st.Font, _grid.Font), e.CellBounds, st.ForeColor, DataGridViewContentAlignment.MiddleCenter)
             End If
-            Dim st As DataGridViewCellStyle = _grid.RowHeadersDefaultCellStyle
-            Using b As New SolidBrush(st.BackColor)
-                e.Graphics.FillRectangle(b, e.CellBounds)
-            End Using
-            Using p As New Pen(_grid.GridColor)
-                e.Graphics.DrawRectangle(p, e.CellBounds.X, e.CellBounds.Y, e.CellBounds.Width - 1, e.CellBounds.Height - 1)
-            End Using
-            DrawCellText(e.Graphics, sh.RowLabel(e.RowIndex), If(st.Font, _grid.Font), e.CellBounds, st.ForeColor, DataGridViewContentAlignment.MiddleCenter)
             e.Handled = True
         End Sub
 
@@ -430,7 +389,6 @@ Namespace FarPoint.Win.Spread
                 g.SetClip(rect, Drawing2D.CombineMode.Intersect)
                 Using sf As New StringFormat(StringFormatFlags.NoWrap), b As New SolidBrush(color)
                     sf.Trimming = StringTrimming.None
-                    sf.HotkeyPrefix = Drawing.Text.HotkeyPrefix.None
                     sf.Alignment = If((bits And &H444) <> 0, StringAlignment.Far, If((bits And &H222) <> 0, StringAlignment.Center, StringAlignment.Near))
                     sf.LineAlignment = If((bits And &H700) <> 0, StringAlignment.Far, If((bits And &H70) <> 0, StringAlignment.Center, StringAlignment.Near))
                     g.DrawString(text, font, b, rect, sf)
@@ -441,9 +399,8 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Private Sub Grid_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles _grid.CellMouseClick
-            Dim sh As SheetView = _sheet
-            If sh Is Nothing Then Return
-            If e.RowIndex >= 0 AndAlso e.RowIndex < sh.RowCount Then sh.ActiveRowIndex = e.RowIndex
+            If _sheet Is Nothing Then Return
+            If e.RowIndex >= 0 AndAlso e.RowIndex < _sheet.RowCount Then _sheet.ActiveRowIndex = e.RowIndex
             If e.Button = MouseButtons.Left Then ToggleCheck(e.RowIndex, e.ColumnIndex)
             RaiseEvent CellClick(Me, New CellClickEventArgs(e.RowIndex, e.ColumnIndex, e.Button, e.RowIndex < 0, e.ColumnIndex < 0))
         End Sub
@@ -464,51 +421,43 @@ Namespace FarPoint.Win.Spread
         ''' アクティブシートを SpreadsheetML 2003（XML の Excel ブック）で書き出す。
         ''' ColumnHeaders で列見出しの行、RowHeaders で行見出しの列（独自のラベルがあるときだけ）を付ける。
         ''' 数値は数値、日付は日付、真偽値は真偽値、その他は文字列として書く。成功なら True。
+        ''' Windows の区切り "\" は、この OS の区切りに直す。
         ''' </summary>
         Public Function SaveExcel(fileName As String, saveFlags As FarPoint.Excel.ExcelSaveFlags) As Boolean
             Dim sh As SheetView = _sheet
             If sh Is Nothing OrElse String.IsNullOrEmpty(fileName) Then Return False
             If Path.DirectorySeparatorChar <> "\"c Then fileName = fileName.Replace("\"c, Path.DirectorySeparatorChar)
-            Dim withColHead As Boolean = (saveFlags And FarPoint.Excel.ExcelSaveFlags.ColumnHeaders) <> 0
-            Dim withRowHead As Boolean = False
-            If (saveFlags And FarPoint.Excel.ExcelSaveFlags.RowHeaders) <> 0 Then
-                For Each r As Row In sh.RowList
-                    If r.Label IsNot Nothing Then withRowHead = True : Exit For
-                Next
-            End If
+            Dim colHead As Boolean = (saveFlags And FarPoint.Excel.ExcelSaveFlags.ColumnHeaders) <> 0
+            Dim rowHead As Boolean = (saveFlags And FarPoint.Excel.ExcelSaveFlags.RowHeaders) <> 0 AndAlso sh.RowList.Any(Function(r) r.Label IsNot Nothing)
+            Const Head As String = "<Cell ss:StyleID=""h""><Data ss:Type=""String"">"
             Try
                 Dim sb As New StringBuilder()
                 sb.AppendLine("<?xml version=""1.0"" encoding=""utf-8""?>")
                 sb.AppendLine("<?mso-application progid=""Excel.Sheet""?>")
                 sb.AppendLine("<Workbook xmlns=""urn:schemas-microsoft-com:office:spreadsheet"" xmlns:ss=""urn:schemas-microsoft-com:office:spreadsheet"">")
                 sb.AppendLine(" <Styles><Style ss:ID=""h""><Font ss:Bold=""1""/></Style><Style ss:ID=""d""><NumberFormat ss:Format=""General Date""/></Style></Styles>")
-                sb.Append(" <Worksheet ss:Name=""").Append(Xml(SheetTitle(sh.SheetName))).AppendLine(""">")
+                sb.AppendLine(" <Worksheet ss:Name=""" & Xml(SheetTitle(sh.SheetName)) & """>")
                 sb.AppendLine("  <Table>")
-                If withRowHead Then sb.AppendLine("   <Column ss:Width=""" & Num(sh.RowHeader.Columns.Get(0).Width * 0.75) & """/>")
+                If rowHead Then sb.AppendLine("   <Column ss:Width=""" & Num(sh.RowHeader.Columns.Get(0).Width * 0.75) & """/>")
                 For c As Integer = 0 To sh.ColumnCount - 1
-                    Dim col As Column = sh.Columns.Peek(c)
-                    Dim w As Single = If(col IsNot Nothing, col.Width, sh.Columns.Default.Width)
-                    sb.AppendLine("   <Column ss:Width=""" & Num(w * 0.75) & """/>")
+                    sb.AppendLine("   <Column ss:Width=""" & Num(If(sh.Columns.Peek(c)?.Width, sh.Columns.Default.Width) * 0.75) & """/>")
                 Next
-                If withColHead Then
-                    sb.Append("   <Row>")
-                    If withRowHead Then sb.Append("<Cell/>")
+                If colHead Then
+                    sb.Append("   <Row>").Append(If(rowHead, "<Cell/>", ""))
                     For c As Integer = 0 To sh.ColumnCount - 1
-                        sb.Append("<Cell ss:StyleID=""h""><Data ss:Type=""String"">").Append(Xml(sh.ColumnLabel(c))).Append("</Data></Cell>")
+                        sb.Append(Head).Append(Xml(sh.ColumnLabel(c))).Append("</Data></Cell>")
                     Next
                     sb.AppendLine("</Row>")
                 End If
                 For r As Integer = 0 To sh.RowCount - 1
                     sb.Append("   <Row>")
-                    If withRowHead Then sb.Append("<Cell ss:StyleID=""h""><Data ss:Type=""String"">").Append(Xml(sh.RowLabel(r))).Append("</Data></Cell>")
+                    If rowHead Then sb.Append(Head).Append(Xml(sh.RowLabel(r))).Append("</Data></Cell>")
                     For c As Integer = 0 To sh.ColumnCount - 1
                         sb.Append(CellXml(sh.GetValue(r, c)))
                     Next
                     sb.AppendLine("</Row>")
                 Next
-                sb.AppendLine("  </Table>")
-                sb.AppendLine(" </Worksheet>")
-                sb.AppendLine("</Workbook>")
+                sb.AppendLine("  </Table>").AppendLine(" </Worksheet>").AppendLine("</Workbook>")
                 File.WriteAllText(fileName, sb.ToString(), New UTF8Encoding(False))
                 Return True
             Catch ex As Exception
@@ -518,8 +467,8 @@ Namespace FarPoint.Win.Spread
         End Function
 
         Private Shared Function CellXml(v As Object) As String
-            If SheetView.IsEmptyValue(v) Then Return "<Cell/>"
             Dim d As Double
+            If SheetView.IsEmptyValue(v) Then Return "<Cell/>"
             If TypeOf v Is Boolean Then Return "<Cell><Data ss:Type=""Boolean"">" & If(CBool(v), "1", "0") & "</Data></Cell>"
             If TypeOf v Is Date Then Return "<Cell ss:StyleID=""d""><Data ss:Type=""DateTime"">" & CDate(v).ToString("yyyy-MM-ddTHH:mm:ss.fff", CultureInfo.InvariantCulture) & "</Data></Cell>"
             If TypeOf v IsNot String AndAlso SheetView.TryNumber(v, d) AndAlso Not Double.IsNaN(d) AndAlso Not Double.IsInfinity(d) Then
@@ -534,11 +483,7 @@ Namespace FarPoint.Win.Spread
 
         ''' <summary>Excel のシート名に使えない文字を除き、31 文字までにする。</summary>
         Private Shared Function SheetTitle(name As String) As String
-            Dim s As New StringBuilder()
-            For Each ch As Char In If(name, "")
-                If "[]:*?/\".IndexOf(ch) < 0 Then s.Append(ch)
-            Next
-            Dim t As String = s.ToString().Trim("'"c)
+            Dim t As String = New String(If(name, "").Where(Function(ch) "[]:*?/\".IndexOf(ch) < 0).ToArray()).Trim("'"c)
             If t.Length = 0 Then t = "Sheet1"
             Return If(t.Length > 31, t.Substring(0, 31), t)
         End Function
@@ -554,10 +499,9 @@ Namespace FarPoint.Win.Spread
                     Case """"c : sb.Append("&quot;")
                     Case ControlChars.Cr : sb.Append("&#13;")
                     Case ControlChars.Lf : sb.Append("&#10;")
+                    Case ControlChars.Tab : sb.Append(ch)
                     Case Else
-                        If AscW(ch) >= &H20 OrElse ch = ControlChars.Tab Then
-                            If AscW(ch) <> &HFFFE AndAlso AscW(ch) <> &HFFFF Then sb.Append(ch)
-                        End If
+                        If AscW(ch) >= &H20 AndAlso AscW(ch) < &HFFFE Then sb.Append(ch)
                 End Select
             Next
             Return sb.ToString()
@@ -572,26 +516,24 @@ Namespace FarPoint.Win.Spread
         Inherits DataGridView
         Private Shared ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
 
-        Friend Sub ScrollToRow(row As Integer)
-            If Not OnMono Then Return
-            Dim offset As Integer = 0
-            For i As Integer = 0 To Math.Min(row, RowCount) - 1
-                If Rows.SharedRow(i).Visible Then offset += Rows.SharedRow(i).Height
+        Private Function RowsHeight(count As Integer) As Integer
+            Dim total As Integer = 0
+            For i As Integer = 0 To Math.Min(count, RowCount) - 1
+                If Rows.SharedRow(i).Visible Then total += Rows.SharedRow(i).Height
             Next
-            ScrollVertical(offset)
+            Return total
+        End Function
+
+        Friend Sub ScrollToRow(row As Integer)
+            If OnMono Then ScrollVertical(RowsHeight(row))
         End Sub
 
         ''' <summary>行が減って縦のずれが範囲を越えたら、範囲内へ戻す。</summary>
         Friend Sub ClampScroll()
-            If Not OnMono Then Return
-            Dim bar As ScrollBar = VerticalScrollBar
-            If bar Is Nothing Then Return
-            Dim total As Integer = 0
-            For i As Integer = 0 To RowCount - 1
-                If Rows.SharedRow(i).Visible Then total += Rows.SharedRow(i).Height
-            Next
+            If Not OnMono OrElse VerticalScrollBar Is Nothing Then Return
             Dim room As Integer = ClientSize.Height - If(ColumnHeadersVisible, ColumnHeadersHeight, 0)
-            If bar.Value > Math.Max(0, total - room) Then ScrollVertical(Math.Max(0, total - room))
+            Dim limit As Integer = Math.Max(0, RowsHeight(RowCount) - room)
+            If VerticalScrollBar.Value > limit Then ScrollVertical(limit)
         End Sub
 
         Private Sub ScrollVertical(offset As Integer)
@@ -601,7 +543,7 @@ Namespace FarPoint.Win.Spread
             Try
                 bar.Value = offset
                 Dim m As Reflection.MethodInfo = GetType(ScrollBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                If m IsNot Nothing Then m.Invoke(bar, New Object() {New ScrollEventArgs(ScrollEventType.ThumbPosition, offset)})
+                m?.Invoke(bar, New Object() {New ScrollEventArgs(ScrollEventType.ThumbPosition, offset)})
             Catch ex As Exception
                 Trace.WriteLine("FpSpread: " & ex.Message)
             End Try

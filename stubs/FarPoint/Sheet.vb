@@ -34,8 +34,8 @@ Namespace FarPoint.Win.Spread
         ''' <summary>高さ。設定が無ければ Rows.Default の高さ。</summary>
         Public Property Height As Single
             Get
-                If _height >= 0 OrElse _owner.DefaultRow Is Nothing Then Return Math.Max(_height, 0)
-                Return _owner.DefaultRow.Height
+                If _height >= 0 OrElse _owner.Default Is Nothing Then Return Math.Max(_height, 0)
+                Return _owner.Default.Height
             End Get
             Set(value As Single)
                 _height = value
@@ -75,8 +75,8 @@ Namespace FarPoint.Win.Spread
         ''' <summary>幅（ピクセル）。設定が無ければ Columns.Default の幅。0 なら表示しない。</summary>
         Public Property Width As Single
             Get
-                If _width >= 0 OrElse _owner.DefaultColumn Is Nothing Then Return Math.Max(_width, 0)
-                Return _owner.DefaultColumn.Width
+                If _width >= 0 OrElse _owner.Default Is Nothing Then Return Math.Max(_width, 0)
+                Return _owner.Default.Width
             End Get
             Set(value As Single)
                 _width = value
@@ -97,15 +97,11 @@ Namespace FarPoint.Win.Spread
     ''' <summary>列の集まり（シートと列見出しでは同じもの、行見出しでは見出し列 1 つ）。</summary>
     Public Class Columns
         Friend ReadOnly Items As New List(Of Column)
-        Friend ReadOnly DefaultColumn As Column
         Friend Sub New(defaultWidth As Single)
-            DefaultColumn = New Column(Me, defaultWidth)
+            [Default] = New Column(Me, defaultWidth)
         End Sub
+        ''' <summary>設定の無い列が使う既定値（幅）。</summary>
         Public ReadOnly Property [Default] As Column
-            Get
-                Return DefaultColumn
-            End Get
-        End Property
         Public Function [Get](column As Integer) As Column
             If column < 0 Then Throw New ArgumentOutOfRangeException(NameOf(column))
             While Items.Count <= column
@@ -121,15 +117,11 @@ Namespace FarPoint.Win.Spread
     ''' <summary>行の集まり（シートと行見出しでは同じもの、列見出しでは見出し行 1 つ）。</summary>
     Public Class Rows
         Friend ReadOnly Items As New List(Of Row)
-        Friend ReadOnly DefaultRow As Row
         Friend Sub New(defaultHeight As Single)
-            DefaultRow = New Row(Me, defaultHeight)
+            [Default] = New Row(Me, defaultHeight)
         End Sub
+        ''' <summary>設定の無い行が使う既定値（高さ）。</summary>
         Public ReadOnly Property [Default] As Row
-            Get
-                Return DefaultRow
-            End Get
-        End Property
         Public Function [Get](row As Integer) As Row
             If row < 0 OrElse row >= Items.Count Then Throw New ArgumentOutOfRangeException(NameOf(row))
             Return Items(row)

@@ -166,30 +166,14 @@ Namespace FarPoint.Win.Spread
     Public NotInheritable Class DefaultSkins
         Private Sub New()
         End Sub
-        Private Shared Function Make(name As String, cellBack As Color, cellFore As Color, grid As Color, headBack As Color, headFore As Color, selBack As Color, alt As Color) As SheetSkin
-            Return New SheetSkin(name, SystemColors.AppWorkspace, cellBack, cellFore, grid, GridLines.Both, headBack, headFore,
-                                 selBack, Color.White, headBack, alt, False, False, True, True, False)
+        Private Shared Function Make(name As String, cellFore As Color, grid As Color, headBack As Color, selBack As Color) As SheetSkin
+            Return New SheetSkin(name, SystemColors.AppWorkspace, Color.White, cellFore, grid, GridLines.Both, headBack, Color.White,
+                                 selBack, Color.White, headBack, Color.Empty, False, False, True, True, False)
         End Function
-        Public Shared ReadOnly Property Classic2 As SheetSkin
-            Get
-                Return Make("Classic2", Color.White, Color.Black, Color.Silver, Color.FromArgb(107, 105, 107), Color.White, Color.FromArgb(49, 106, 197), Color.Empty)
-            End Get
-        End Property
-        Public Shared ReadOnly Property Professional1 As SheetSkin
-            Get
-                Return Make("Professional1", Color.White, Color.Black, Color.FromArgb(208, 215, 229), Color.FromArgb(0, 0, 132), Color.White, Color.FromArgb(51, 102, 153), Color.Empty)
-            End Get
-        End Property
-        Public Shared ReadOnly Property Professional2 As SheetSkin
-            Get
-                Return Make("Professional2", Color.White, Color.FromArgb(0, 0, 102), Color.FromArgb(204, 204, 204), Color.FromArgb(0, 102, 153), Color.White, Color.FromArgb(102, 153, 153), Color.Empty)
-            End Get
-        End Property
-        Public Shared ReadOnly Property Simple3 As SheetSkin
-            Get
-                Return Make("Simple3", Color.White, Color.FromArgb(51, 51, 51), Color.FromArgb(153, 153, 153), Color.FromArgb(51, 102, 102), Color.White, Color.FromArgb(51, 153, 102), Color.Empty)
-            End Get
-        End Property
+        Public Shared ReadOnly Classic2 As SheetSkin = Make("Classic2", Color.Black, Color.Silver, Color.FromArgb(107, 105, 107), Color.FromArgb(49, 106, 197))
+        Public Shared ReadOnly Professional1 As SheetSkin = Make("Professional1", Color.Black, Color.FromArgb(208, 215, 229), Color.FromArgb(0, 0, 132), Color.FromArgb(51, 102, 153))
+        Public Shared ReadOnly Professional2 As SheetSkin = Make("Professional2", Color.FromArgb(0, 0, 102), Color.FromArgb(204, 204, 204), Color.FromArgb(0, 102, 153), Color.FromArgb(102, 153, 153))
+        Public Shared ReadOnly Simple3 As SheetSkin = Make("Simple3", Color.FromArgb(51, 51, 51), Color.FromArgb(153, 153, 153), Color.FromArgb(51, 102, 102), Color.FromArgb(51, 153, 102))
     End Class
 End Namespace
 
@@ -241,47 +225,33 @@ Namespace FarPoint.Win.Spread.CellType
         End Function
     End Class
 
-    ''' <summary>数値セル型の共通部分: 小数桁（未設定なら値のまま）、桁区切り、範囲。</summary>
+    ''' <summary>数値セル型の共通部分: 小数桁（未設定なら値のまま）、桁区切り（通貨だけ）、範囲。</summary>
     Public MustInherit Class NumericCellTypeBase
         Inherits BaseCellType
         Public Property DecimalPlaces As Integer = -1
         Public Property MaximumValue As Double = Double.MaxValue
         Public Property MinimumValue As Double = Double.MinValue
-        Friend Overridable ReadOnly Property Separator As Boolean
-            Get
-                Return False
-            End Get
-        End Property
-        Friend Overridable ReadOnly Property NoLeadingZero As Boolean
-            Get
-                Return False
-            End Get
-        End Property
         Public Overrides Function FormatValue(value As Object) As String
             Dim d As Double
             If Not SheetView.TryNumber(value, d) Then Return SheetView.ValueToText(value)
+            Dim separator As Boolean = TypeOf Me Is CurrencyCellType AndAlso DirectCast(Me, CurrencyCellType).ShowSeparator
             Dim s As String
             If DecimalPlaces >= 0 Then
-                s = d.ToString(If(Separator, "N", "F") & DecimalPlaces.ToString(), CultureInfo.CurrentCulture)
-            ElseIf Separator Then
-                s = d.ToString("#,##0.##########", CultureInfo.CurrentCulture)
+                s = d.ToString(If(separator, "N", "F") & DecimalPlaces.ToString(), CultureInfo.CurrentCulture)
             Else
-                s = d.ToString(CultureInfo.CurrentCulture)
+                s = d.ToString(If(separator, "#,##0.##########", "G"), CultureInfo.CurrentCulture)
             End If
-            If NoLeadingZero AndAlso Math.Abs(d) < 1 Then
-                Dim sep As String = CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
-                s = s.Replace("0" & sep, sep)
+            If TypeOf Me Is NumberCellType AndAlso DirectCast(Me, NumberCellType).LeadingZero = LeadingZero.No AndAlso Math.Abs(d) < 1 Then
+                Dim point As String = CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
+                s = s.Replace("0" & point, point)
             End If
             Return s
         End Function
         Public Overrides Function ParseEdit(text As Object, ByRef value As Object) As Boolean
             Dim d As Double
-            If SheetView.IsEmptyValue(text) Then
-                value = Nothing
-                Return True
-            End If
-            If Not SheetView.TryNumber(text, d) Then Return False
-            If d > MaximumValue OrElse d < MinimumValue Then Return False
+            value = Nothing
+            If SheetView.IsEmptyValue(text) Then Return True
+            If Not SheetView.TryNumber(text, d) OrElse d > MaximumValue OrElse d < MinimumValue Then Return False
             value = d
             Return True
         End Function
@@ -290,21 +260,11 @@ Namespace FarPoint.Win.Spread.CellType
     Public Class NumberCellType
         Inherits NumericCellTypeBase
         Public Property LeadingZero As LeadingZero = LeadingZero.UseRegional
-        Friend Overrides ReadOnly Property NoLeadingZero As Boolean
-            Get
-                Return LeadingZero = LeadingZero.No
-            End Get
-        End Property
     End Class
 
     Public Class CurrencyCellType
         Inherits NumericCellTypeBase
         Public Property ShowSeparator As Boolean
-        Friend Overrides ReadOnly Property Separator As Boolean
-            Get
-                Return ShowSeparator
-            End Get
-        End Property
     End Class
 
     Public Class DateTimeCellType
