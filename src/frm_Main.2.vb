@@ -94,6 +94,8 @@ Partial Public Class frm_Main
 
         frm_ini.ShowDialog()
         frm_ini.Dispose()
+        ' Mono leaves the owner disabled when a modal dialog ends by Hide, as frm_ini's 「設定」 does.
+        Me.Enabled = True
 
         Dim structLogin As IpatLogin
 

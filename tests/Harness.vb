@@ -107,14 +107,14 @@ Public Class AppEnv
 
     ' SQL を直接流す（テストの前提データ）
     Public Sub Sql(ByVal strSQL As String)
-        Dim p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & Db & """") With {.UseShellExecute = False, .RedirectStandardInput = True})
-        p.StandardInput.WriteLine(strSQL)
-        p.StandardInput.Close()
-        p.WaitForExit()
+        Query(strSQL)
     End Sub
 
     Public Function Query(ByVal strSQL As String) As String
-        Dim p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & Db & """ """ & strSQL & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim f As String = Path.Combine(Dir, "q.sql")
+        File.WriteAllText(f, strSQL & ";" & vbLf)
+        Dim p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & Db & """ "".read '" & f & "'""") With {
+                                         .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Encoding.UTF8})
         Dim s As String = p.StandardOutput.ReadToEnd
         p.WaitForExit()
         Return s.Trim
@@ -159,6 +159,34 @@ Public Class AppEnv
     Public Sub StartMain()
         Start()
         Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_Main.lbl_Link.Text = "接続 Event監視中"), String.Join(" / ", Ui.Messages))
+    End Sub
+
+    ' 投票条件（frm_condition.6.vb の INSERT と同じ形）。全レース・人気・初期金額 15・利益金額 20
+    Public Sub AddCondition(ByVal no As Integer, ByVal name As String, ByVal shiki As String, ByVal kijin As String, ByVal umaban As String)
+        Sql("INSERT INTO TT_Condition (条件NO,条件名,全レース,StartRace,EndRace,オッズ取得TIMENO,オッズ取得時間,馬法定式,投票式別,馬番人気,他式別,馬式1,馬番1,馬式2,馬番2,馬式3,馬番3,式別変更," &
+            "オッズ制限,OZLIMIT,初期金額,利益金額,累計損益金額,投票金額制限,投票金額制限1,投票金額制限2,利益終了,利益終了金額,損終了,損終了金額,的中後,継続そのまま,継続再設定,オッズ差,オッズ差値,登録日付) VALUES (" &
+            no & ",'" & name & "',1,'1R','12R',0,'0',1.3,'" & shiki & "','人気',0,'" & kijin & "','" & umaban & "','0','0','0','0',0,0,0,15,20,0,0,0,0,0,0,0,0,0,1,0,0,0,'2026/01/01')")
+    End Sub
+
+    ' 投票グループ（frm_Group.vb の INSERT と同じ形）と、その条件（条件NO で指定）
+    Public Sub AddGroup(ByVal groupNo As Integer, ByVal name As String, ByVal ParamArray condNos() As Integer)
+        Sql("INSERT INTO TM_Group (GroupNo,GroupName,条件数,利益終了,利益終了金額,損終了,損終了金額,累計賭金,的中終了,累計的中回数,登録日付) VALUES (" &
+            groupNo & ",'" & name & "'," & condNos.Length & ",0,0,0,0,0,0,0,'2026/01/01')")
+        For Each n As Integer In condNos
+            Sql("INSERT INTO TT_Group (GroupNo,GroupName,Condition_ID,条件NO,条件名,登録日付) SELECT " & groupNo & ",'" & name & "',Condition_ID,条件NO,条件名,'2026/01/01' FROM TT_Condition WHERE 条件NO = " & n)
+        Next
+    End Sub
+
+    ' 開催日にグループを置く（J10：グループを選び、開催場の「対象」に印を付けて「追加」）
+    Public Sub PlaceGroup(ByVal group As String, ByVal venueRow As Integer)
+        Ui.Run(Sub()
+                   With JRAKJGET.My.MyProject.Forms.frm_Main
+                       .cmb_Group.SelectedIndex = .cmb_Group.FindStringExact(group)
+                       .Spr_Kaisai.ActiveSheet.SetValue(venueRow, 0, True)
+                   End With
+               End Sub)
+        Ui.Post(Sub() JRAKJGET.My.MyProject.Forms.frm_Main.Button9.PerformClick())
+        Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet.RowCount > 0), String.Join(" / ", Ui.Messages))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -28,4 +28,30 @@ Public Class JobTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub J10_グループを開催日に置くと条件とジョブが並ぶ()
+        Using env As New AppEnv
+            Dim t As Date = Now.AddMinutes(30)
+            env.AddRaceFile(RA(Today, "05", 1, t.ToString("HHmm")), RA(Today, "05", 2, t.AddMinutes(30).ToString("HHmm")))
+            env.AddCondition(1, "単勝１番人気", "単勝", "T", "1")
+            env.AddGroup(2, "GR1", 1)
+            env.StartMain()
+            env.PlaceGroup("GR1", 0)
+            Ui.Run(Sub()
+                       With JRAKJGET.My.MyProject.Forms.frm_Main.FpSpread1.ActiveSheet
+                           Assert.Equal(1, .RowCount)
+                           Assert.Equal({"GR1", "東京", "単勝１番人気", "全", "投票前"}, {.GetValue(0, 0), .GetValue(0, 2), .GetValue(0, 3), .GetValue(0, 4), .GetValue(0, 6)})
+                       End With
+                       With JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet
+                           Assert.Equal(2, .RowCount)
+                           ' 締切は発走の 1 分 10 秒前（締切の指定なし）、時刻順
+                           Assert.Equal(t.AddSeconds(-t.Second - 70).ToString("HH:mm:ss"), .GetValue(0, 1))
+                           Assert.Equal({"1", "2"}, {.GetValue(0, 8), .GetValue(1, 8)})
+                           Assert.Equal("投票", .GetValue(0, 3))
+                           Assert.Equal("単勝", .GetValue(0, 11))
+                       End With
+                   End Sub)
+        End Using
+    End Sub
+
 End Class
