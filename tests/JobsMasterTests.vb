@@ -1,0 +1,110 @@
+Imports System.IO
+
+' J8 投票条件、J9 投票グループ、J19 累計損益金額設定：画面のボタンとグリッドを通して動かす
+<Collection("UI")>
+Public Class JobsMasterTests
+
+    Private Shared Function Main() As JRAKJGET.frm_Main
+        Return JRAKJGET.My.MyProject.Forms.frm_Main
+    End Function
+
+    Private Shared Function Cond() As JRAKJGET.frm_condition
+        Return JRAKJGET.My.MyProject.Forms.frm_condition
+    End Function
+
+    ' env.Sql / env.Query は既定の文字コードで sqlite3 とやり取りし、この環境では日本語が「?」になるので UTF-8 で渡す
+    Private Shared Function Db(ByVal env As AppEnv, ByVal strSQL As String) As String
+        Dim psi As New ProcessStartInfo("sqlite3", """" & env.Db & """") With {.UseShellExecute = False, .RedirectStandardInput = True,
+                                                                        .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
+        Dim p As Process = Process.Start(psi)
+        Using w As New StreamWriter(p.StandardInput.BaseStream, New Text.UTF8Encoding(False))
+            w.WriteLine(strSQL)
+        End Using
+        Dim s As String = p.StandardOutput.ReadToEnd
+        p.WaitForExit()
+        Return s.Trim.Replace(vbCr, "")
+    End Function
+
+    ' 今日の東京（05）に 2 レース、発走はこれから（23 時台の終わりは 23:59 に寄せる）
+    Private Shared Sub AddToday(ByVal env As AppEnv)
+        Dim t As Func(Of Integer, String) = Function(m) If(Now.AddMinutes(m).Date = Today, Now.AddMinutes(m).ToString("HHmm"), "2359")
+        env.AddRaceFile(RA(Today, "05", 1, t(20)), RA(Today, "05", 2, t(40)))
+    End Sub
+
+    ' 「投票条件作成」で frm_condition を開く。Load は行ごとに DoEvents するので、最後に書く lbl_MaxNo（設計時は "Label25"）まで待つ
+    Private Shared Sub OpenCondition()
+        Ui.Post(Sub() Main.Button10.PerformClick())
+        Assert.True(Ui.WaitFor(Function() Cond.Visible AndAlso Cond.lbl_MaxNo.Text <> "Label25"), "frm_condition")
+    End Sub
+
+    ' 「新規」で単勝・人気の条件を入れる（pick は cmb_Tan の位置、-1 は未選択）
+    Private Shared Sub NewTan(ByVal name As String, ByVal pick As Integer)
+        Ui.Run(Sub()
+                   With Cond()
+                       .Button4.PerformClick()
+                       .txt_Name.Text = name
+                       .cmb_Race1.Text = "1R"
+                       .cmb_Race2.Text = "3R"
+                       .RadioButton16.Checked = True
+                       .RadioButton1.Checked = True
+                       .cmb_Tan.SelectedIndex = pick
+                       .txt_IniMoney.Text = "1"
+                       .txt_Profits.Text = "2"
+                   End With
+               End Sub)
+    End Sub
+
+    ' 「登録」（確認には Yes）し、メッセージを待つ
+    Private Shared Sub Save(ByVal message As String)
+        Ui.ClearMessages()
+        Ui.Answer = DialogResult.Yes
+        Ui.Post(Sub() Cond.Button5.PerformClick())
+        Assert.True(Ui.WaitMessage(message), String.Join(" / ", Ui.Messages))
+    End Sub
+
+    Private Shared Function CondRows() As Integer
+        Return Ui.Run(Function() Cond.FpSpread1.ActiveSheet.RowCount)
+    End Function
+
+    <Fact>
+    Public Sub J8_投票条件を登録し開き直して追加し編集し削除する()
+        Using env As New AppEnv
+            AddToday(env)
+            env.StartMain()
+            OpenCondition()
+            NewTan("単勝3番人気", 2)
+            Save("単勝3番人気は正常に登録されました。")
+            Assert.Equal("1|単勝3番人気|0|1R|3R|単勝|人気|T|3|1.0|2.0", Db(env, "SELECT 条件NO,条件名,全レース,StartRace,EndRace,投票式別,馬番人気,馬式1,馬番1,初期金額,利益金額 FROM TT_Condition"))
+            Assert.Equal(1, CondRows)
+
+            ' 閉じて開き直すと一覧に出ており、次の条件は 条件NO 2
+            Ui.Post(Sub() Cond.Button6.PerformClick())
+            Assert.True(Ui.WaitFor(Function() Not Cond.Visible))
+            OpenCondition()
+            Assert.Equal("単勝3番人気", Ui.Run(Function() Cond.FpSpread1.ActiveSheet.GetValue(0, 1)))
+            NewTan("単勝5番人気", 4)
+            Save("単勝5番人気は正常に登録されました。")
+            Assert.Equal("1|単勝3番人気" & vbLf & "2|単勝5番人気", Db(env, "SELECT 条件NO,条件名 FROM TT_Condition ORDER BY 条件NO"))
+            Assert.Equal(2, CondRows)
+
+            ' 一行目を編集：利益金額を 4 に
+            Ui.Run(Sub()
+                       Cond.FpSpread1.ActiveSheet.ActiveRowIndex = 0
+                       Cond.Button2.PerformClick()
+                       Cond.txt_Profits.Text = "4"
+                   End Sub)
+            Save("更新しました。")
+            Assert.Equal("2|単勝5番人気|2.0" & vbLf & "3|単勝3番人気|4.0", Db(env, "SELECT 条件NO,条件名,利益金額 FROM TT_Condition ORDER BY 条件NO"))
+            Assert.Equal(2, CondRows)
+
+            ' 削除
+            Ui.ClearMessages()
+            Ui.Run(Sub() Cond.FpSpread1.ActiveSheet.ActiveRowIndex = 0)
+            Ui.Post(Sub() Cond.Button3.PerformClick())
+            Assert.True(Ui.WaitMessage("削除しました。"), String.Join(" / ", Ui.Messages))
+            Assert.Equal(1, CondRows)
+            Assert.Equal("1", Db(env, "SELECT COUNT(*) FROM TT_Condition"))
+        End Using
+    End Sub
+
+End Class
