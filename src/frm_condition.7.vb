@@ -402,18 +402,18 @@ Partial Public Class frm_condition
         End If
 
         If (sheet.GetValue(sheet.ActiveRowIndex, 23) = "有") Then
-            CheckBox12.Checked = True
+            CheckBox13.Checked = True
             txt_lmtSon.Text = String.Format("{0:###,##0}", Val(sheet.GetValue(sheet.ActiveRowIndex, 24)))
         Else
-            CheckBox12.Checked = False
+            CheckBox13.Checked = False
             txt_lmtSon.Text = ""
         End If
 
         If (sheet.GetValue(sheet.ActiveRowIndex, 21) = "有") Then
-            CheckBox13.Checked = True
+            CheckBox12.Checked = True
             txt_LmtMouke.Text = String.Format("{0:###,##0}", Val(sheet.GetValue(sheet.ActiveRowIndex, 22)))
         Else
-            CheckBox13.Checked = False
+            CheckBox12.Checked = False
             txt_LmtMouke.Text = ""
         End If
 
@@ -522,7 +522,7 @@ Partial Public Class frm_condition
                 End If
         End Select
 
-        If CheckBox13.Checked Then
+        If CheckBox12.Checked Then
             ' Val stops at the first comma, so the loaded text "12,000" reads as 12. Only this
             ' at-least-1 test depends on it; text that does not start with a digit reads as 0 and
             ' fails.
@@ -533,7 +533,7 @@ Partial Public Class frm_condition
             End If
         End If
 
-        If CheckBox12.Checked Then
+        If CheckBox13.Checked Then
             ' Same comma rule as the profit limit: the formatted text "1,500" reads as 1 and still
             ' passes.
             If Val(txt_lmtSon.Text) < 1 Then

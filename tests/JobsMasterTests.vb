@@ -107,4 +107,61 @@ Public Class JobsMasterTests
         End Using
     End Sub
 
+    ' 入力チェック：組番の未選択、利益終了・損終了の金額なしは断り、利益終了だけなら登録する（損終了の欄は見ない）
+    <Theory>
+    <InlineData("pick", "指定されていません。", "")>
+    <InlineData("profit", "利益金額が指定されていません。", "")>
+    <InlineData("loss", "損金額が指定されていません。", "")>
+    <InlineData("profitOnly", "正常に登録されました。", "1|5000.0|0|0.0")>
+    Public Sub J8_入力チェック(ByVal kind As String, ByVal message As String, ByVal saved As String)
+        Using env As New AppEnv
+            AddToday(env)
+            env.StartMain()
+            OpenCondition()
+            NewTan("単勝3番人気", If(kind = "pick", -1, 2))
+            Ui.Run(Sub()
+                       With Cond()
+                           Select Case kind
+                               Case "profit" : .CheckBox12.Checked = True
+                               Case "loss" : .CheckBox13.Checked = True
+                               Case "profitOnly" : .CheckBox12.Checked = True : .txt_LmtMouke.Text = "5000"
+                           End Select
+                       End With
+                   End Sub)
+            Save(message)
+            Assert.Equal(saved, Db(env, "SELECT 利益終了,利益終了金額,損終了,損終了金額 FROM TT_Condition"))
+        End Using
+    End Sub
+
+    ' 編集は条件を新しい 条件NO・Condition_ID で入れ直し、TT_Group の結び付きを付け替える（利益終了はそのまま）。
+    ' グループで使っている条件は削除できない
+    <Fact>
+    Public Sub J8_編集はグループとの結び付きを保ちグループで使う条件は消せない()
+        Using env As New AppEnv
+            AddToday(env)
+            ' frm_condition.6.vb の INSERT と frm_Group.vb の INSERT の形（Yes/No は 1/0）
+            Db(env, "INSERT INTO TT_Condition (条件NO,条件名,全レース,StartRace,EndRace,オッズ取得TIMENO,オッズ取得時間,馬法定式,投票式別,馬番人気,他式別,馬式1,馬番1,馬式2,馬番2,馬式3,馬番3,式別変更," &
+                    "オッズ制限,OZLIMIT,初期金額,利益金額,累計損益金額,投票金額制限,投票金額制限1,投票金額制限2,利益終了,利益終了金額,損終了,損終了金額,的中後,継続そのまま,継続再設定,オッズ差,オッズ差値,登録日付) " &
+                    "VALUES (1,'単勝3番人気',0,'1R','3R',0,'0',1.3,'単勝','人気',0,'T','3','0','0','0','0',0,0,0,1,2,0,0,0,0,1,5000,0,0,1,0,0,0,0,'2024/01/13');" &
+                    "INSERT INTO TT_Group (GroupNo,GroupName,Condition_ID,条件NO,条件名,登録日付) VALUES (1,'G1',1,1,'単勝3番人気','2024/01/13');" &
+                    "INSERT INTO TM_Group (GroupNo,GroupName,条件数,利益終了,利益終了金額,損終了,損終了金額,累計賭金,的中終了,累計的中回数,登録日付) VALUES (2,'G1',1,0,0,0,0,0,1,1,'2024/01/13');")
+            env.StartMain()
+            OpenCondition()
+            Ui.Run(Sub()
+                       Cond.FpSpread1.ActiveSheet.ActiveRowIndex = 0
+                       Cond.Button2.PerformClick()
+                       Cond.txt_Profits.Text = "3"
+                   End Sub)
+            Save("更新しました。")
+            Assert.Equal("2|2|単勝3番人気|3.0|1|5000.0|0", Db(env, "SELECT Condition_ID,条件NO,条件名,利益金額,利益終了,利益終了金額,損終了 FROM TT_Condition"))
+            Assert.Equal("2|2", Db(env, "SELECT Condition_ID,条件NO FROM TT_Group"))
+
+            Ui.ClearMessages()
+            Ui.Run(Sub() Cond.FpSpread1.ActiveSheet.ActiveRowIndex = 0)
+            Ui.Post(Sub() Cond.Button3.PerformClick())
+            Assert.True(Ui.WaitMessage("G1グループで指定されているので削除できません。"), String.Join(" / ", Ui.Messages))
+            Assert.Equal("1", Db(env, "SELECT COUNT(*) FROM TT_Condition"))
+        End Using
+    End Sub
+
 End Class
