@@ -25,6 +25,38 @@ Public Class JobsMasterTests
         Return s.Trim.Replace(vbCr, "")
     End Function
 
+    ' frm_condition.6.vb の INSERT（新規）の形の条件一件（Yes/No は 1/0）：単勝・人気 T3、初期 1・利益 2、利益終了 5000
+    Private Shared Function CondSql(ByVal no As Integer, ByVal name As String) As String
+        Return "INSERT INTO TT_Condition (条件NO,条件名,全レース,StartRace,EndRace,オッズ取得TIMENO,オッズ取得時間,馬法定式,投票式別,馬番人気,他式別,馬式1,馬番1,馬式2,馬番2,馬式3,馬番3,式別変更," &
+               "オッズ制限,OZLIMIT,初期金額,利益金額,累計損益金額,投票金額制限,投票金額制限1,投票金額制限2,利益終了,利益終了金額,損終了,損終了金額,的中後,継続そのまま,継続再設定,オッズ差,オッズ差値,登録日付) " &
+               "VALUES (" & no & ",'" & name & "',0,'1R','3R',0,'0',1.3,'単勝','人気',0,'T','3','0','0','0','0',0,0,0,1,2,0,0,0,0,1,5000,0,0,1,0,0,0,0,'2024/01/13');"
+    End Function
+
+    ' frm_Group.vb の INSERT（TT_Group 一件と TM_Group）の形のグループ：止めは的中終了 1 回だけ
+    Private Shared Function GroupSql(ByVal group As String, ByVal groupNo As Integer, ByVal conditionId As Integer, ByVal no As Integer, ByVal name As String) As String
+        Return "INSERT INTO TT_Group (GroupNo,GroupName,Condition_ID,条件NO,条件名,登録日付) VALUES (" & groupNo - 1 & ",'" & group & "'," & conditionId & "," & no & ",'" & name & "','2024/01/13');" &
+               "INSERT INTO TM_Group (GroupNo,GroupName,条件数,利益終了,利益終了金額,損終了,損終了金額,累計賭金,的中終了,累計的中回数,登録日付) VALUES (" & groupNo & ",'" & group & "',1,0,0,0,0,0,1,1,'2024/01/13');"
+    End Function
+
+    Private Shared Function Grp() As JRAKJGET.frm_Group
+        Return JRAKJGET.My.MyProject.Forms.frm_Group
+    End Function
+
+    ' 「投票グループ作成」で frm_Group を開き、Load の終わり（メインのタイマーを戻す）まで待つ
+    Private Shared Sub OpenGroup()
+        Ui.Post(Sub() Main.Button1.PerformClick())
+        Assert.True(Ui.WaitFor(Function() Grp.Visible AndAlso Grp.lbl_Mode.Text = "9" AndAlso Main.Timer1.Enabled), "frm_Group")
+    End Sub
+
+    ' 条件一覧（FpSpread3）の行を選んで「選択追加」
+    Private Shared Sub AddToGroup(ByVal row As Integer)
+        Ui.ClearMessages()
+        Assert.True(Ui.WaitFor(Function() Grp.Button1.Enabled))
+        Ui.Run(Sub() Grp.FpSpread3.ActiveSheet.ActiveRowIndex = row)
+        Ui.Post(Sub() Grp.Button1.PerformClick())
+        Assert.True(Ui.WaitMessage("投票条件はグループに追加されました。"), String.Join(" / ", Ui.Messages))
+    End Sub
+
     ' 今日の東京（05）に 2 レース、発走はこれから（23 時台の終わりは 23:59 に寄せる）
     Private Shared Sub AddToday(ByVal env As AppEnv)
         Dim t As Func(Of Integer, String) = Function(m) If(Now.AddMinutes(m).Date = Today, Now.AddMinutes(m).ToString("HHmm"), "2359")
@@ -139,12 +171,7 @@ Public Class JobsMasterTests
     Public Sub J8_編集はグループとの結び付きを保ちグループで使う条件は消せない()
         Using env As New AppEnv
             AddToday(env)
-            ' frm_condition.6.vb の INSERT と frm_Group.vb の INSERT の形（Yes/No は 1/0）
-            Db(env, "INSERT INTO TT_Condition (条件NO,条件名,全レース,StartRace,EndRace,オッズ取得TIMENO,オッズ取得時間,馬法定式,投票式別,馬番人気,他式別,馬式1,馬番1,馬式2,馬番2,馬式3,馬番3,式別変更," &
-                    "オッズ制限,OZLIMIT,初期金額,利益金額,累計損益金額,投票金額制限,投票金額制限1,投票金額制限2,利益終了,利益終了金額,損終了,損終了金額,的中後,継続そのまま,継続再設定,オッズ差,オッズ差値,登録日付) " &
-                    "VALUES (1,'単勝3番人気',0,'1R','3R',0,'0',1.3,'単勝','人気',0,'T','3','0','0','0','0',0,0,0,1,2,0,0,0,0,1,5000,0,0,1,0,0,0,0,'2024/01/13');" &
-                    "INSERT INTO TT_Group (GroupNo,GroupName,Condition_ID,条件NO,条件名,登録日付) VALUES (1,'G1',1,1,'単勝3番人気','2024/01/13');" &
-                    "INSERT INTO TM_Group (GroupNo,GroupName,条件数,利益終了,利益終了金額,損終了,損終了金額,累計賭金,的中終了,累計的中回数,登録日付) VALUES (2,'G1',1,0,0,0,0,0,1,1,'2024/01/13');")
+            Db(env, CondSql(1, "単勝3番人気") & GroupSql("G1", 2, 1, 1, "単勝3番人気"))
             env.StartMain()
             OpenCondition()
             Ui.Run(Sub()
@@ -161,6 +188,67 @@ Public Class JobsMasterTests
             Ui.Post(Sub() Cond.Button3.PerformClick())
             Assert.True(Ui.WaitMessage("G1グループで指定されているので削除できません。"), String.Join(" / ", Ui.Messages))
             Assert.Equal("1", Db(env, "SELECT COUNT(*) FROM TT_Condition"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J9_投票グループを登録しメインの一覧に出し削除する()
+        Using env As New AppEnv
+            AddToday(env)
+            Db(env, CondSql(1, "単勝3番人気") & CondSql(2, "単勝5番人気"))
+            env.StartMain()
+            OpenGroup()
+            Ui.Run(Sub()
+                       Grp.txt_GroupName.Text = "G1"
+                       Grp.Button4.PerformClick()
+                   End Sub)
+            AddToGroup(0)
+            AddToGroup(1)
+            ' 止め：利益終了 3000 円、損終了なし、的中 2 回で終了
+            Ui.Run(Sub()
+                       Grp.CheckBox12.Checked = True
+                       Grp.txt_lmtMouke.Text = "3000"
+                       Grp.CheckBox1.Checked = True
+                       Grp.txtimt_Kaisu.Text = "2"
+                   End Sub)
+            Ui.ClearMessages()
+            Ui.Post(Sub() Grp.Button7.PerformClick())
+            Assert.True(Ui.WaitMessage("G1は正常に登録されました。"), String.Join(" / ", Ui.Messages))
+            Assert.True(Ui.WaitFor(Function() Main.cmb_Group.Items.Count = 1 AndAlso Grp.Button6.Enabled))
+            Assert.Equal("G1", Ui.Run(Function() Main.cmb_Group.Items(0).ToString))
+            Assert.Equal("3|G1|2|1|3000.0|0|0.0|0.0|1|2", Db(env, "SELECT GroupNo,GroupName,条件数,利益終了,利益終了金額,損終了,損終了金額,累計賭金,的中終了,累計的中回数 FROM TM_Group"))
+            Assert.Equal("1|G1|1|1|単勝3番人気" & vbLf & "2|G1|2|2|単勝5番人気", Db(env, "SELECT GroupNo,GroupName,Condition_ID,条件NO,条件名 FROM TT_Group ORDER BY GroupNo"))
+            Assert.Equal("G1", Ui.Run(Function() Grp.FpSpread2.ActiveSheet.GetValue(0, 1)))
+
+            Ui.ClearMessages()
+            Ui.Answer = DialogResult.Yes
+            Ui.Run(Sub() Grp.FpSpread2.ActiveSheet.ActiveRowIndex = 0)
+            Ui.Post(Sub() Grp.Button3.PerformClick())
+            Assert.True(Ui.WaitMessage("投票条件はグループから削除されました。"), String.Join(" / ", Ui.Messages))
+            Assert.Equal(0, Ui.Run(Function() Grp.FpSpread2.ActiveSheet.RowCount))
+            Assert.Equal("0|0", Db(env, "SELECT (SELECT COUNT(*) FROM TM_Group),(SELECT COUNT(*) FROM TT_Group)"))
+        End Using
+    End Sub
+
+    ' グループ名は 6 文字まで（登録で断る）、登録済みの名前は「新規追加」で断る。どちらも何も書かない
+    <Theory>
+    <InlineData("ABCDEFG", "グループ名は６文字以内です。")>
+    <InlineData("G1", "既にこのグループは登録されています。")>
+    Public Sub J9_グループ名の長さと重複を断る(ByVal name As String, ByVal message As String)
+        Using env As New AppEnv
+            AddToday(env)
+            Db(env, CondSql(1, "単勝3番人気") & GroupSql("G1", 2, 1, 1, "単勝3番人気"))
+            env.StartMain()
+            OpenGroup()
+            Ui.ClearMessages()
+            Ui.Run(Sub() Grp.txt_GroupName.Text = name)
+            Ui.Post(Sub() Grp.Button4.PerformClick())
+            If name <> "G1" Then
+                AddToGroup(0)
+                Ui.Post(Sub() Grp.Button7.PerformClick())
+            End If
+            Assert.True(Ui.WaitMessage(message), String.Join(" / ", Ui.Messages))
+            Assert.Equal("2|G1" & vbLf & "1|G1", Db(env, "SELECT GroupNo,GroupName FROM TM_Group; SELECT GroupNo,GroupName FROM TT_Group"))
         End Using
     End Sub
 
