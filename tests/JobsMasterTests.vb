@@ -252,4 +252,43 @@ Public Class JobsMasterTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub J19_累計損益金額を変えると条件とジョブ行に入る()
+        Using env As New AppEnv
+            AddToday(env)
+            Db(env, CondSql(1, "単勝3番人気") & GroupSql("G1", 2, 1, 1, "単勝3番人気"))
+            env.StartMain()
+            ' J10：グループを選び、東京の「対象」に印を付けて「追加」
+            Ui.Run(Sub()
+                       Main.cmb_Group.SelectedIndex = 0
+                       Main.Spr_Kaisai.ActiveSheet.SetValue(0, 0, True)
+                   End Sub)
+            Ui.Post(Sub() Main.Button9.PerformClick())
+            Assert.True(Ui.WaitFor(Function() Main.Button6.Enabled AndAlso JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet.RowCount = 2), String.Join(" / ", Ui.Messages))
+
+            Ui.Post(Sub() Main.Button8.PerformClick())
+            Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_Ruikei.Visible))
+            Ui.Run(Sub()
+                       With JRAKJGET.My.MyProject.Forms.frm_Ruikei.spr_Ruikei.ActiveSheet
+                           Assert.Equal(1, .RowCount)
+                           Assert.Equal("G1", .GetValue(0, 0))
+                           Assert.Equal("単勝3番人気", .GetValue(0, 1))
+                           .SetValue(0, 3, 5000)
+                       End With
+                   End Sub)
+            Ui.ClearMessages()
+            Ui.Answer = DialogResult.Yes
+            Ui.Post(Sub() JRAKJGET.My.MyProject.Forms.frm_Ruikei.Button1.PerformClick())
+            Assert.True(Ui.WaitMessage("G1:単勝3番人気:5000に変更しました。"), String.Join(" / ", Ui.Messages))
+            Assert.True(Ui.WaitFor(Function() Not JRAKJGET.My.MyProject.Forms.frm_Ruikei.Visible))
+            Assert.Equal("5000.0|0.0", Db(env, "SELECT (SELECT 累計損益金額 FROM TT_Condition),(SELECT 累計賭金 FROM TM_Group)"))
+            Ui.Run(Sub()
+                       With JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet
+                           Assert.Equal(5000.0, CDbl(.GetValue(0, 27)))
+                           Assert.Equal(5000.0, CDbl(.GetValue(1, 27)))
+                       End With
+                   End Sub)
+        End Using
+    End Sub
+
 End Class
