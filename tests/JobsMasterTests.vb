@@ -86,12 +86,13 @@ Public Class JobsMasterTests
                End Sub)
     End Sub
 
-    ' 「登録」（確認には Yes）し、メッセージを待つ
-    Private Shared Sub Save(ByVal message As String)
+    ' 「登録」（確認には Yes）し、メッセージを待つ。登録できたときは一覧の読み直しの終わり（「登録」が押せなくなる）まで待つ
+    Private Shared Sub Save(ByVal message As String, Optional ByVal saved As Boolean = True)
         Ui.ClearMessages()
         Ui.Answer = DialogResult.Yes
         Ui.Post(Sub() Cond.Button5.PerformClick())
         Assert.True(Ui.WaitMessage(message), String.Join(" / ", Ui.Messages))
+        If saved Then Assert.True(Ui.WaitFor(Function() Not Cond.Button5.Enabled))
     End Sub
 
     Private Shared Function CondRows() As Integer
@@ -134,7 +135,7 @@ Public Class JobsMasterTests
             Ui.Run(Sub() Cond.FpSpread1.ActiveSheet.ActiveRowIndex = 0)
             Ui.Post(Sub() Cond.Button3.PerformClick())
             Assert.True(Ui.WaitMessage("削除しました。"), String.Join(" / ", Ui.Messages))
-            Assert.Equal(1, CondRows)
+            Assert.True(Ui.WaitFor(Function() Cond.FpSpread1.ActiveSheet.RowCount = 1))
             Assert.Equal("1", Db(env, "SELECT COUNT(*) FROM TT_Condition"))
         End Using
     End Sub
@@ -160,7 +161,7 @@ Public Class JobsMasterTests
                            End Select
                        End With
                    End Sub)
-            Save(message)
+            Save(message, kind = "profitOnly")
             Assert.Equal(saved, Db(env, "SELECT 利益終了,利益終了金額,損終了,損終了金額 FROM TT_Condition"))
         End Using
     End Sub
