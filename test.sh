@@ -8,6 +8,6 @@ export HOME="$(mktemp -d)" LANG=ja_JP.UTF-8 MONO_IOMAP=all
 Xvfb -displayfd 3 -screen 0 1280x1024x24 -nolisten tcp 3>"$HOME/display" 2>/dev/null &
 trap "kill $!" EXIT
 while [ ! -s "$HOME/display" ]; do sleep 0.1; done
-export DISPLAY=":$(cat "$HOME/display")"; echo "DISPLAY=$DISPLAY"
+export DISPLAY=":$(cat "$HOME/display")"
 mono "$runner" tests/bin/Debug/JRAKJGET.Tests.exe -parallel none -noshadow -xml "$HOME/result.xml" "$@"
 python3 -c "import sys,xml.etree.ElementTree as E;a=E.parse(sys.argv[1]).getroot().find('assembly');print(a.get('passed'),'passed,',a.get('failed'),'failed')" "$HOME/result.xml"

@@ -12,19 +12,6 @@ Public Class JobsMasterTests
         Return JRAKJGET.My.MyProject.Forms.frm_condition
     End Function
 
-    ' env.Sql / env.Query は既定の文字コードで sqlite3 とやり取りし、この環境では日本語が「?」になるので UTF-8 で渡す
-    Private Shared Function Db(ByVal env As AppEnv, ByVal strSQL As String) As String
-        Dim psi As New ProcessStartInfo("sqlite3", """" & env.Db & """") With {.UseShellExecute = False, .RedirectStandardInput = True,
-                                                                        .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
-        Dim p As Process = Process.Start(psi)
-        Using w As New StreamWriter(p.StandardInput.BaseStream, New Text.UTF8Encoding(False))
-            w.WriteLine(strSQL)
-        End Using
-        Dim s As String = p.StandardOutput.ReadToEnd
-        p.WaitForExit()
-        Return s.Trim.Replace(vbCr, "")
-    End Function
-
     ' frm_condition.6.vb の INSERT（新規）の形の条件一件（Yes/No は 1/0）：単勝・人気 T3、初期 1・利益 2、利益終了 5000
     Private Shared Function CondSql(ByVal no As Integer, ByVal name As String) As String
         Return "INSERT INTO TT_Condition (条件NO,条件名,全レース,StartRace,EndRace,オッズ取得TIMENO,オッズ取得時間,馬法定式,投票式別,馬番人気,他式別,馬式1,馬番1,馬式2,馬番2,馬式3,馬番3,式別変更," &
@@ -107,7 +94,7 @@ Public Class JobsMasterTests
             OpenCondition()
             NewTan("単勝3番人気", 2)
             Save("単勝3番人気は正常に登録されました。")
-            Assert.Equal("1|単勝3番人気|0|1R|3R|単勝|人気|T|3|1.0|2.0", Db(env, "SELECT 条件NO,条件名,全レース,StartRace,EndRace,投票式別,馬番人気,馬式1,馬番1,初期金額,利益金額 FROM TT_Condition"))
+            Assert.Equal("1|単勝3番人気|0|1R|3R|単勝|人気|T|3|1.0|2.0", env.Query("SELECT 条件NO,条件名,全レース,StartRace,EndRace,投票式別,馬番人気,馬式1,馬番1,初期金額,利益金額 FROM TT_Condition"))
             Assert.Equal(1, CondRows)
 
             ' 閉じて開き直すと一覧に出ており、次の条件は 条件NO 2
@@ -117,7 +104,7 @@ Public Class JobsMasterTests
             Assert.Equal("単勝3番人気", Ui.Run(Function() Cond.FpSpread1.ActiveSheet.GetValue(0, 1)))
             NewTan("単勝5番人気", 4)
             Save("単勝5番人気は正常に登録されました。")
-            Assert.Equal("1|単勝3番人気" & vbLf & "2|単勝5番人気", Db(env, "SELECT 条件NO,条件名 FROM TT_Condition ORDER BY 条件NO"))
+            Assert.Equal("1|単勝3番人気" & vbLf & "2|単勝5番人気", env.Query("SELECT 条件NO,条件名 FROM TT_Condition ORDER BY 条件NO"))
             Assert.Equal(2, CondRows)
 
             ' 一行目を編集：利益金額を 4 に
@@ -127,7 +114,7 @@ Public Class JobsMasterTests
                        Cond.txt_Profits.Text = "4"
                    End Sub)
             Save("更新しました。")
-            Assert.Equal("2|単勝5番人気|2.0" & vbLf & "3|単勝3番人気|4.0", Db(env, "SELECT 条件NO,条件名,利益金額 FROM TT_Condition ORDER BY 条件NO"))
+            Assert.Equal("2|単勝5番人気|2.0" & vbLf & "3|単勝3番人気|4.0", env.Query("SELECT 条件NO,条件名,利益金額 FROM TT_Condition ORDER BY 条件NO"))
             Assert.Equal(2, CondRows)
 
             ' 削除
@@ -136,7 +123,7 @@ Public Class JobsMasterTests
             Ui.Post(Sub() Cond.Button3.PerformClick())
             Assert.True(Ui.WaitMessage("削除しました。"), String.Join(" / ", Ui.Messages))
             Assert.True(Ui.WaitFor(Function() Cond.FpSpread1.ActiveSheet.RowCount = 1))
-            Assert.Equal("1", Db(env, "SELECT COUNT(*) FROM TT_Condition"))
+            Assert.Equal("1", env.Query("SELECT COUNT(*) FROM TT_Condition"))
         End Using
     End Sub
 
@@ -162,7 +149,7 @@ Public Class JobsMasterTests
                        End With
                    End Sub)
             Save(message, kind = "profitOnly")
-            Assert.Equal(saved, Db(env, "SELECT 利益終了,利益終了金額,損終了,損終了金額 FROM TT_Condition"))
+            Assert.Equal(saved, env.Query("SELECT 利益終了,利益終了金額,損終了,損終了金額 FROM TT_Condition"))
         End Using
     End Sub
 
@@ -172,7 +159,7 @@ Public Class JobsMasterTests
     Public Sub J8_編集はグループとの結び付きを保ちグループで使う条件は消せない()
         Using env As New AppEnv
             AddToday(env)
-            Db(env, CondSql(1, "単勝3番人気") & GroupSql("G1", 2, 1, 1, "単勝3番人気"))
+            env.Query(CondSql(1, "単勝3番人気") & GroupSql("G1", 2, 1, 1, "単勝3番人気"))
             env.StartMain()
             OpenCondition()
             Ui.Run(Sub()
@@ -181,14 +168,14 @@ Public Class JobsMasterTests
                        Cond.txt_Profits.Text = "3"
                    End Sub)
             Save("更新しました。")
-            Assert.Equal("2|2|単勝3番人気|3.0|1|5000.0|0", Db(env, "SELECT Condition_ID,条件NO,条件名,利益金額,利益終了,利益終了金額,損終了 FROM TT_Condition"))
-            Assert.Equal("2|2", Db(env, "SELECT Condition_ID,条件NO FROM TT_Group"))
+            Assert.Equal("2|2|単勝3番人気|3.0|1|5000.0|0", env.Query("SELECT Condition_ID,条件NO,条件名,利益金額,利益終了,利益終了金額,損終了 FROM TT_Condition"))
+            Assert.Equal("2|2", env.Query("SELECT Condition_ID,条件NO FROM TT_Group"))
 
             Ui.ClearMessages()
             Ui.Run(Sub() Cond.FpSpread1.ActiveSheet.ActiveRowIndex = 0)
             Ui.Post(Sub() Cond.Button3.PerformClick())
             Assert.True(Ui.WaitMessage("G1グループで指定されているので削除できません。"), String.Join(" / ", Ui.Messages))
-            Assert.Equal("1", Db(env, "SELECT COUNT(*) FROM TT_Condition"))
+            Assert.Equal("1", env.Query("SELECT COUNT(*) FROM TT_Condition"))
         End Using
     End Sub
 
@@ -196,7 +183,7 @@ Public Class JobsMasterTests
     Public Sub J9_投票グループを登録しメインの一覧に出し削除する()
         Using env As New AppEnv
             AddToday(env)
-            Db(env, CondSql(1, "単勝3番人気") & CondSql(2, "単勝5番人気"))
+            env.Query(CondSql(1, "単勝3番人気") & CondSql(2, "単勝5番人気"))
             env.StartMain()
             OpenGroup()
             Ui.Run(Sub()
@@ -217,8 +204,8 @@ Public Class JobsMasterTests
             Assert.True(Ui.WaitMessage("G1は正常に登録されました。"), String.Join(" / ", Ui.Messages))
             Assert.True(Ui.WaitFor(Function() Main.cmb_Group.Items.Count = 1 AndAlso Grp.Button6.Enabled))
             Assert.Equal("G1", Ui.Run(Function() Main.cmb_Group.Items(0).ToString))
-            Assert.Equal("3|G1|2|1|3000.0|0|0.0|0.0|1|2", Db(env, "SELECT GroupNo,GroupName,条件数,利益終了,利益終了金額,損終了,損終了金額,累計賭金,的中終了,累計的中回数 FROM TM_Group"))
-            Assert.Equal("1|G1|1|1|単勝3番人気" & vbLf & "2|G1|2|2|単勝5番人気", Db(env, "SELECT GroupNo,GroupName,Condition_ID,条件NO,条件名 FROM TT_Group ORDER BY GroupNo"))
+            Assert.Equal("3|G1|2|1|3000.0|0|0.0|0.0|1|2", env.Query("SELECT GroupNo,GroupName,条件数,利益終了,利益終了金額,損終了,損終了金額,累計賭金,的中終了,累計的中回数 FROM TM_Group"))
+            Assert.Equal("1|G1|1|1|単勝3番人気" & vbLf & "2|G1|2|2|単勝5番人気", env.Query("SELECT GroupNo,GroupName,Condition_ID,条件NO,条件名 FROM TT_Group ORDER BY GroupNo"))
             Assert.Equal("G1", Ui.Run(Function() Grp.FpSpread2.ActiveSheet.GetValue(0, 1)))
 
             Ui.ClearMessages()
@@ -227,7 +214,7 @@ Public Class JobsMasterTests
             Ui.Post(Sub() Grp.Button3.PerformClick())
             Assert.True(Ui.WaitMessage("投票条件はグループから削除されました。"), String.Join(" / ", Ui.Messages))
             Assert.Equal(0, Ui.Run(Function() Grp.FpSpread2.ActiveSheet.RowCount))
-            Assert.Equal("0|0", Db(env, "SELECT (SELECT COUNT(*) FROM TM_Group),(SELECT COUNT(*) FROM TT_Group)"))
+            Assert.Equal("0|0", env.Query("SELECT (SELECT COUNT(*) FROM TM_Group),(SELECT COUNT(*) FROM TT_Group)"))
         End Using
     End Sub
 
@@ -238,7 +225,7 @@ Public Class JobsMasterTests
     Public Sub J9_グループ名の長さと重複を断る(ByVal name As String, ByVal message As String)
         Using env As New AppEnv
             AddToday(env)
-            Db(env, CondSql(1, "単勝3番人気") & GroupSql("G1", 2, 1, 1, "単勝3番人気"))
+            env.Query(CondSql(1, "単勝3番人気") & GroupSql("G1", 2, 1, 1, "単勝3番人気"))
             env.StartMain()
             OpenGroup()
             Ui.ClearMessages()
@@ -249,7 +236,7 @@ Public Class JobsMasterTests
                 Ui.Post(Sub() Grp.Button7.PerformClick())
             End If
             Assert.True(Ui.WaitMessage(message), String.Join(" / ", Ui.Messages))
-            Assert.Equal("2|G1" & vbLf & "1|G1", Db(env, "SELECT GroupNo,GroupName FROM TM_Group; SELECT GroupNo,GroupName FROM TT_Group"))
+            Assert.Equal("2|G1" & vbLf & "1|G1", env.Query("SELECT GroupNo,GroupName FROM TM_Group; SELECT GroupNo,GroupName FROM TT_Group"))
         End Using
     End Sub
 
@@ -257,7 +244,7 @@ Public Class JobsMasterTests
     Public Sub J19_累計損益金額を変えると条件とジョブ行に入る()
         Using env As New AppEnv
             AddToday(env)
-            Db(env, CondSql(1, "単勝3番人気") & GroupSql("G1", 2, 1, 1, "単勝3番人気"))
+            env.Query(CondSql(1, "単勝3番人気") & GroupSql("G1", 2, 1, 1, "単勝3番人気"))
             env.StartMain()
             ' J10：グループを選び、東京の「対象」に印を付けて「追加」
             Ui.Run(Sub()
@@ -282,7 +269,7 @@ Public Class JobsMasterTests
             Ui.Post(Sub() JRAKJGET.My.MyProject.Forms.frm_Ruikei.Button1.PerformClick())
             Assert.True(Ui.WaitMessage("G1:単勝3番人気:5000に変更しました。"), String.Join(" / ", Ui.Messages))
             Assert.True(Ui.WaitFor(Function() Not JRAKJGET.My.MyProject.Forms.frm_Ruikei.Visible))
-            Assert.Equal("5000.0|0.0", Db(env, "SELECT (SELECT 累計損益金額 FROM TT_Condition),(SELECT 累計賭金 FROM TM_Group)"))
+            Assert.Equal("5000.0|0.0", env.Query("SELECT (SELECT 累計損益金額 FROM TT_Condition),(SELECT 累計賭金 FROM TM_Group)"))
             Ui.Run(Sub()
                        With JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet
                            Assert.Equal(5000.0, CDbl(.GetValue(0, 27)))
