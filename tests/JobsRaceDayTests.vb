@@ -75,4 +75,68 @@ Public Class JobsRaceDayTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub J11_投票開始で取得になり中止で中止になる()
+        Using env As New AppEnv
+            Dim t As Date = Now.AddMinutes(30)
+            env.AddRaceFile(RA(Today, "05", 1, Hhmm(t)), RA(Today, "05", 2, Hhmm(t.AddMinutes(30))))
+            env.AddCondition(1, "単勝１番人気", "単勝", "T", "1")
+            env.AddGroup(2, "GR1", 1)
+            env.StartMain()
+            ' 締切の選択はグループを置くまで選べない
+            Ui.Run(Sub() Assert.False(Main.cmb_CloseTime.Enabled))
+            env.PlaceGroup("GR1", 0)
+            Assert.True(Ui.WaitFor(Function() Main.cmb_CloseTime.Enabled))
+            Ui.Run(Sub()
+                       Assert.Equal({"投票待機", "投票待機"}, Column(Job, 2))
+                       Main.cmb_CloseTime.SelectedIndex = 4
+                   End Sub)
+            Ui.Post(Sub() Main.Button6.PerformClick())
+            Assert.True(Ui.WaitFor(Function() Main.Button6.Text = "投票中止"))
+            Ui.Run(Sub()
+                       Assert.Equal({"締切60秒前", "取得"}, {CStr(Main.FpSpread1.ActiveSheet.GetValue(0, 5)), CStr(Main.FpSpread1.ActiveSheet.GetValue(0, 6))})
+                       Assert.Equal({"取得", "取得"}, Column(Job, 2))
+                       ' 締切は発走の 60 秒＋選んだ 60 秒前
+                       Assert.Equal(t.AddSeconds(-t.Second - 120).ToString("HH:mm:ss"), Job.GetValue(0, 1))
+                   End Sub)
+            Ui.Post(Sub() Main.Button6.PerformClick())
+            Assert.True(Ui.WaitFor(Function() Main.Button6.Text = "投票開始"))
+            Ui.Run(Sub()
+                       Assert.Equal("中止", Main.FpSpread1.ActiveSheet.GetValue(0, 6))
+                       Assert.Equal({"中止", "中止"}, Column(Job, 2))
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J12_投票取消で選んだグループと場の取得中ジョブが取消になる()
+        Using env As New AppEnv
+            Dim t As Date = Now.AddMinutes(30)
+            env.AddRaceFile(RA(Today, "05", 1, Hhmm(t)), RA(Today, "06", 1, Hhmm(t)))
+            env.AddCondition(1, "単勝１番人気", "単勝", "T", "1")
+            env.AddGroup(2, "GR1", 1)
+            env.StartMain()
+            Ui.Run(Sub() Main.Spr_Kaisai.ActiveSheet.SetValue(1, 0, True))
+            env.PlaceGroup("GR1", 0)
+            Assert.True(Ui.WaitFor(Function() Main.cmb_CloseTime.Enabled))
+            Ui.Run(Sub() Main.cmb_CloseTime.SelectedIndex = 0)
+            Ui.Post(Sub() Main.Button6.PerformClick())
+            Assert.True(Ui.WaitFor(Function() Column(Job, 2).All(Function(v) v = "取得")))
+            Ui.Answer = DialogResult.Yes
+            Ui.Run(Sub()
+                       Assert.Equal({"東京", "中山"}, Column(Main.FpSpread1.ActiveSheet, 2))
+                       Main.FpSpread1.ActiveSheet.ActiveRowIndex = 0
+                   End Sub)
+            Ui.Post(Sub() Main.Button4.PerformClick())
+            Assert.True(Ui.WaitMessage("東京のGR1を取消しますか?"))
+            Assert.True(Ui.WaitFor(Function() Column(Job, 2).Contains("取消")))
+            Ui.Run(Sub()
+                       Assert.Equal({"中山", "東京"}, Column(Job, 5).OrderBy(Function(v) v).ToArray)
+                       For r As Integer = 0 To 1
+                           Assert.Equal(If(CStr(Job.GetValue(r, 5)) = "東京", "取消", "取得"), Job.GetValue(r, 2))
+                       Next
+                   End Sub)
+        End Using
+    End Sub
+
 End Class
