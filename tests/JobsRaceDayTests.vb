@@ -139,4 +139,27 @@ Public Class JobsRaceDayTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub J15_発走時刻変更で締切と時刻表が書き換わり並び直す()
+        Using env As New AppEnv
+            Dim t1 As Date = Now.AddMinutes(30), t2 As Date = Now.AddMinutes(60), t3 As Date = Now.AddMinutes(90)
+            env.AddRaceFile(RA(Today, "05", 1, Hhmm(t1)), RA(Today, "05", 2, Hhmm(t2)))
+            env.AddCondition(1, "単勝１番人気", "単勝", "T", "1")
+            env.AddGroup(2, "GR1", 1)
+            env.StartMain()
+            env.PlaceGroup("GR1", 0)
+            Ui.Run(Sub() Assert.Equal({"1", "2"}, Column(Job, 8)))
+            ' 1R の発走が 2R より後へ
+            TimeChange(env, "05", 1, Hhmm(t1), Hhmm(t3))
+            Assert.True(Ui.WaitFor(Function() CStr(Job.GetValue(0, 8)) = "2"))
+            Ui.Run(Sub()
+                       Assert.Equal({"2", "1"}, Column(Job, 8))
+                       Assert.Equal(t3.AddSeconds(-t3.Second - 70).ToString("HH:mm:ss"), Job.GetValue(1, 1))
+                       Assert.Equal(Color.Red, Job.Cells(1, 1).ForeColor)
+                       Assert.Equal(t3.ToString("HH:mm"), Main.FpSpread2.ActiveSheet.GetValue(0, 2))
+                       Assert.Equal(Color.Red, Main.FpSpread2.ActiveSheet.Cells(0, 2).ForeColor)
+                   End Sub)
+        End Using
+    End Sub
+
 End Class
