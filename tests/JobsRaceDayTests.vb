@@ -151,14 +151,49 @@ Public Class JobsRaceDayTests
             Ui.Run(Sub() Assert.Equal({"1", "2"}, Column(Job, 8)))
             ' 1R の発走が 2R より後へ
             TimeChange(env, "05", 1, Hhmm(t1), Hhmm(t3))
-            Assert.True(Ui.WaitFor(Function() CStr(Job.GetValue(0, 8)) = "2"))
+            Assert.True(Ui.WaitFor(Function() Main.FpSpread2.ActiveSheet.Cells(0, 2).ForeColor = Color.Red))
             Ui.Run(Sub()
                        Assert.Equal({"2", "1"}, Column(Job, 8))
                        Assert.Equal(t3.AddSeconds(-t3.Second - 70).ToString("HH:mm:ss"), Job.GetValue(1, 1))
                        Assert.Equal(Color.Red, Job.Cells(1, 1).ForeColor)
                        Assert.Equal(t3.ToString("HH:mm"), Main.FpSpread2.ActiveSheet.GetValue(0, 2))
-                       Assert.Equal(Color.Red, Main.FpSpread2.ActiveSheet.Cells(0, 2).ForeColor)
                    End Sub)
+        End Using
+    End Sub
+
+    ' 締切＝発走−60 秒−選んだ秒数（締切20秒前～120秒前、index 0～10）。三か所の同じ計算
+    ' （グループ追加・投票開始・発走時刻変更）を帯の境目と時の繰り下がり（hh:01、hh:00）で確かめる
+    <Theory>
+    <InlineData(0)>
+    <InlineData(4)>
+    <InlineData(5)>
+    <InlineData(10)>
+    Public Sub 締切は発走から60秒と選んだ秒数を引いた時刻(ByVal index As Integer)
+        Using env As New AppEnv
+            Dim hh As Date = Today.AddHours(Now.Hour + 2)
+            Dim p1 As Date = hh.AddMinutes(1), p2 As Date = hh.AddMinutes(31)
+            Dim dl As Func(Of Date, String) = Function(p) p.AddSeconds(-80 - 10 * index).ToString("HH:mm:ss")
+            env.AddRaceFile(RA(Today, "05", 1, Hhmm(p1)), RA(Today, "05", 2, Hhmm(p2)))
+            env.AddCondition(1, "単勝１番人気", "単勝", "T", "1")
+            env.AddCondition(2, "複勝１番人気", "複勝", "F", "1")
+            env.AddGroup(2, "GR1", 1)
+            env.AddGroup(3, "GR2", 2)
+            env.StartMain()
+            env.PlaceGroup("GR1", 0)
+            Assert.True(Ui.WaitFor(Function() Main.cmb_CloseTime.Enabled))
+            ' 締切を選んでから二つ目のグループを追加
+            Ui.Run(Sub() Main.cmb_CloseTime.SelectedIndex = index)
+            env.PlaceGroup("GR2", 0)
+            Assert.True(Ui.WaitFor(Function() Not Main.cmb_Group.Enabled AndAlso Main.cmb_CloseTime.Enabled))
+            Ui.Run(Sub() Assert.Equal({dl(p1), dl(p2)}, Enumerable.Range(0, Job.RowCount).Where(Function(r) CStr(Job.GetValue(r, 9)) = "GR2").Select(Function(r) CStr(Job.GetValue(r, 1))).ToArray))
+            ' 投票開始で全ジョブを計算し直す
+            Ui.Post(Sub() Main.Button6.PerformClick())
+            Assert.True(Ui.WaitFor(Function() Main.Button6.Text = "投票中止"))
+            Ui.Run(Sub() Assert.Equal({dl(p1), dl(p1), dl(p2), dl(p2)}, Column(Job, 1)))
+            ' 2R の発走が hh:00 に変わる
+            TimeChange(env, "05", 2, Hhmm(p2), Hhmm(hh))
+            Assert.True(Ui.WaitFor(Function() CStr(Main.FpSpread2.ActiveSheet.GetValue(1, 2)) = hh.ToString("HH:mm")))
+            Ui.Run(Sub() Assert.Equal({dl(hh), dl(hh), dl(p1), dl(p1)}, Column(Job, 1)))
         End Using
     End Sub
 
