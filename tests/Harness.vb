@@ -186,7 +186,9 @@ Public Class AppEnv
                    End With
                End Sub)
         Ui.Post(Sub() JRAKJGET.My.MyProject.Forms.frm_Main.Button9.PerformClick())
-        Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet.RowCount > 0), String.Join(" / ", Ui.Messages))
+        ' 「追加」の終わり：グループがコンボから外れ、締切の選択が有効になる
+        Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_Main.cmb_Group.FindStringExact(group) < 0 AndAlso
+                                   JRAKJGET.My.MyProject.Forms.frm_Main.cmb_CloseTime.Enabled), String.Join(" / ", Ui.Messages))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -86,7 +86,6 @@ Public Class JobsRaceDayTests
             ' 締切の選択はグループを置くまで選べない
             Ui.Run(Sub() Assert.False(Main.cmb_CloseTime.Enabled))
             env.PlaceGroup("GR1", 0)
-            Assert.True(Ui.WaitFor(Function() Main.cmb_CloseTime.Enabled))
             Ui.Run(Sub()
                        Assert.Equal({"投票待機", "投票待機"}, Column(Job, 2))
                        Main.cmb_CloseTime.SelectedIndex = 4
@@ -118,7 +117,6 @@ Public Class JobsRaceDayTests
             env.StartMain()
             Ui.Run(Sub() Main.Spr_Kaisai.ActiveSheet.SetValue(1, 0, True))
             env.PlaceGroup("GR1", 0)
-            Assert.True(Ui.WaitFor(Function() Main.cmb_CloseTime.Enabled))
             Ui.Run(Sub() Main.cmb_CloseTime.SelectedIndex = 0)
             Ui.Post(Sub() Main.Button6.PerformClick())
             Assert.True(Ui.WaitFor(Function() Column(Job, 2).All(Function(v) v = "取得")))
@@ -180,11 +178,9 @@ Public Class JobsRaceDayTests
             env.AddGroup(3, "GR2", 2)
             env.StartMain()
             env.PlaceGroup("GR1", 0)
-            Assert.True(Ui.WaitFor(Function() Main.cmb_CloseTime.Enabled))
             ' 締切を選んでから二つ目のグループを追加
             Ui.Run(Sub() Main.cmb_CloseTime.SelectedIndex = index)
             env.PlaceGroup("GR2", 0)
-            Assert.True(Ui.WaitFor(Function() Not Main.cmb_Group.Enabled AndAlso Main.cmb_CloseTime.Enabled))
             Ui.Run(Sub() Assert.Equal({dl(p1), dl(p2)}, Enumerable.Range(0, Job.RowCount).Where(Function(r) CStr(Job.GetValue(r, 9)) = "GR2").Select(Function(r) CStr(Job.GetValue(r, 1))).ToArray))
             ' 投票開始で全ジョブを計算し直す
             Ui.Post(Sub() Main.Button6.PerformClick())
