@@ -1,0 +1,131 @@
+Imports System.IO
+
+' J13（締切での自動投票）と J14（払戻と結果の追跡）、その土台の規則
+<Collection("UI")>
+Public Class JobsBetTests
+
+    ' 今日の東京（05）5 回 8 日 1R のキー（JVRTOpen の odds キー YYYYMMDDJJKKHHRR と払戻キー YYYYMMDDJJRR）
+    Private Shared ReadOnly OzKey As String = Today.ToString("yyyyMMdd") & "05" & "05" & "08" & "01"
+    Private Shared ReadOnly PayKey As String = Today.ToString("yyyyMMdd") & "05" & "01"
+
+    ' 単勝・複勝オッズ（O1）。馬は "馬番2 オッズ4 人気2"（例 "020035 01"ではなく "02003501"）
+    Private Shared Function O1(ByVal ParamArray horses() As String) As Byte()
+        Dim b() As Byte = NewRec("O1", 962, Today, "05", 1)
+        Put(b, 39, "7")
+        For i As Integer = 0 To horses.Length - 1
+            Put(b, 43 + 8 * i, horses(i))
+            ' 複勝は 馬番・下限・上限・人気
+            Put(b, 267 + 12 * i, horses(i).Substring(0, 6) & horses(i).Substring(2, 4) & horses(i).Substring(6, 2))
+        Next
+        Return b
+    End Function
+
+    ' 払戻（HR）：単勝 1 着の馬番・払戻・人気
+    Private Shared Function HR(ByVal umaban As String, ByVal pay As Integer, ByVal ninki As Integer) As Byte()
+        Dim b() As Byte = NewRec("HR", 719, Today, "05", 1)
+        Put(b, 102, umaban & pay.ToString("000000000") & ninki.ToString("00"))
+        Return b
+    End Function
+
+    Private Shared Sub AddFile(ByVal env As AppEnv, ByVal spec As String, ByVal key As String, ByVal rec As Byte())
+        Directory.CreateDirectory(Path.Combine(env.JvData, spec))
+        File.WriteAllBytes(Path.Combine(env.JvData, spec, key & ".txt"), rec)
+    End Sub
+
+    ' 1 番人気 02（3.5 倍）、2 番人気 03（5.0 倍）、3 番人気 01（8.0 倍）
+    Private Shared ReadOnly Odds3() As String = {"01008003", "02003501", "03005002"}
+
+    ' 今日の東京 1R（発走 post）、単勝 rank 番人気の条件 1 件のグループ GR1 を置く。odds が Nothing ならオッズのファイルは無い
+    Private Shared Sub Prepare(ByVal env As AppEnv, ByVal post As Date, ByVal rank As String, ByVal odds() As String,
+                               Optional ByVal setup As String = Nothing)
+        env.AddRaceFile(RA(Today, "05", 1, post.ToString("HHmm")))
+        env.AddCondition(1, "単勝人気", "単勝", "T", rank)
+        env.AddGroup(2, "GR1", 1)
+        If setup IsNot Nothing Then env.Sql(setup)
+        If odds IsNot Nothing Then AddFile(env, "0B31", OzKey, O1(odds))
+        env.StartMain()
+        env.PlaceGroup("GR1", 0)
+    End Sub
+
+    ' 締切の指定を選んで「投票開始」
+    Private Shared Sub StartBetting(ByVal closeIndex As Integer)
+        Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_Main.Button6.Enabled), String.Join(" / ", Ui.Messages))
+        Ui.Run(Sub() JRAKJGET.My.MyProject.Forms.frm_Main.cmb_CloseTime.SelectedIndex = closeIndex)
+        Ui.Post(Sub() JRAKJGET.My.MyProject.Forms.frm_Main.Button6.PerformClick())
+        Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_Main.Button6.Text = "投票中止"), String.Join(" / ", Ui.Messages))
+    End Sub
+
+    ' 締切を待たずに投票させる：締切が過ぎたジョブ行（プログラムが時刻で作る状態）にして Timer1 に任せる
+    Private Shared Sub BetNow(ByVal env As AppEnv, ByVal rank As String, ByVal odds() As String, Optional ByVal setup As String = Nothing)
+        Prepare(env, Now.AddMinutes(10), rank, odds, setup)
+        StartBetting(0)
+        Ui.Run(Sub() JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet.SetValue(0, 1, Now.AddSeconds(-2).ToString("HH:mm:ss")))
+        Assert.True(Ui.WaitFor(Function() JobState() <> "取得", 20), String.Join(" / ", Ui.Messages))
+    End Sub
+
+    Private Shared Function JobState() As String
+        Return CStr(JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet.GetValue(0, 2))
+    End Function
+
+    ' 払戻の通知：events に JVEvtPay の行、0B12 に HR
+    Private Shared Sub Pay(ByVal env As AppEnv, ByVal rec As Byte())
+        AddFile(env, "0B12", PayKey, rec)
+        Directory.CreateDirectory(Path.Combine(env.JvData, "events"))
+        File.WriteAllText(Path.Combine(env.JvData, "events", "pay.txt"), "JVEvtPay " & PayKey & vbCrLf)
+        Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_Log.spr_Log.ActiveSheet.RowCount > 0, 20), String.Join(" / ", Ui.Messages))
+    End Sub
+
+    ' 実時間で締切を迎えて単勝を買う（J13）。発走を 3 分後の分に置き、締切（発走の 80～180 秒前、10 秒刻み）が数秒後に来る指定を選ぶ
+    Private Shared Sub BetAtDeadline(ByVal env As AppEnv)
+        Dim post As Date = Now.AddSeconds(-Now.Second).AddMinutes(3)
+        Prepare(env, post, "1", Odds3)
+        Dim lead As Integer = CInt(Math.Floor((post - Now).TotalSeconds)) - 3
+        Dim k As Integer = Math.Min(10, (lead - 80) \ 10)
+        Assert.True(k >= 0, "起動が遅すぎる")
+        StartBetting(k)
+        Dim deadline As String = post.AddSeconds(-80 - 10 * k).ToString("HH:mm:ss")
+        Assert.Equal(deadline, Ui.Run(Function() JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet.GetValue(0, 1)))
+        Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_PAY.Visible, 40), String.Join(" / ", Ui.Messages))
+    End Sub
+
+    <Fact>
+    Public Sub J13_締切で単勝を投票しipatgoに渡す()
+        Using env As New AppEnv
+            BetAtDeadline(env)
+            Dim d As String = Today.ToString("yyyyMMdd")
+            Ui.Run(Sub()
+                       ' オッズは人気順
+                       With JRAKJGET.My.MyProject.Forms.frm_Oz.Spr_Tan.ActiveSheet
+                           Assert.Equal(3, .RowCount)
+                           Assert.Equal({"02", "03", "01"}, {.GetValue(0, 1), .GetValue(1, 1), .GetValue(2, 1)})
+                           Assert.Equal(3.5, .GetValue(0, 2))
+                       End With
+                       ' ジョブ行：投票、オッズと買い目
+                       With JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet
+                           Assert.Equal({"投票", "3.5", "02"}, {.GetValue(0, 2), CStr(.GetValue(0, 17)), .GetValue(0, 18)})
+                       End With
+                       ' 賭金 (累計0 + 利益2000 + 初期1500) × 1.3 ÷ (3.5 − 1) = 1820 → 1900
+                       With JRAKJGET.My.MyProject.Forms.frm_Race.FpSpread1.ActiveSheet
+                           Assert.Equal(1, .RowCount)
+                           Assert.Equal({"GR1", "単勝", "02", "1900"}, {.GetValue(0, 0), .GetValue(0, 2), .GetValue(0, 5), CStr(.GetValue(0, 11))})
+                       End With
+                       With JRAKJGET.My.MyProject.Forms.frm_Main.FpSpread1.ActiveSheet
+                           Assert.Equal({"投票", "-1900"}, {.GetValue(0, 6), CStr(.GetValue(0, 8))})
+                       End With
+                       ' 残高の数字は行の見出しの横
+                       With JRAKJGET.My.MyProject.Forms.frm_PAY.FpSpread1.ActiveSheet
+                           Assert.Equal({d, "1900", "0", "1900", "998100", "999"},
+                                        {.GetValue(0, 0), .GetValue(2, 0), .GetValue(3, 0), .GetValue(4, 0), .GetValue(6, 0), .GetValue(7, 0)})
+                       End With
+                   End Sub)
+            Dim line As String = d & ",TOKYO,1,TANSYO,NORMAL,,02,1900"
+            Assert.EndsWith("," & line, File.ReadAllText(env.IpatDir & "ledger.txt").Trim)
+            ' 投票ファイルは時分を付けた名前に移る
+            Dim files() As String = Directory.GetFiles(env.Dir, "*IPATGO*", SearchOption.AllDirectories)
+            Assert.Single(files)
+            Assert.Matches("IPATGO" & d & "1[0-9]{2,4}\.txt$", files(0))
+            Assert.Equal(line, File.ReadAllText(files(0)).Trim)
+        End Using
+    End Sub
+
+End Class
