@@ -141,7 +141,8 @@ Partial Public Class frm_Main
             Next
 
             For rowCount As Int16 = 0 To sSheet_Job.RowCount - 1
-                strC_Time_Spr = String.Format("{0, 2}", Now.Hour) & ":" & String.Format("{0, 2}", Now.Minute) & ":00"
+                ' Zero-padded like the deadlines in column 1, so the text comparison keeps time order.
+                strC_Time_Spr = String.Format("{0:00}", Now.Hour) & ":" & String.Format("{0:00}", Now.Minute) & ":00"
 
                 ' Only jobs not yet fetched, voted or ended are checked for closing.
                 If strC_Time_Spr < sSheet_Job.GetValue(rowCount, 1) AndAlso
@@ -693,12 +694,13 @@ Partial Public Class frm_Main
                             ' by either check below still shows 投票.
                             sSheet_sekori.SetValue(intRow, 2, "投票")
 
-                            ' A result of zero or less (odds at or below 1.0 make the divisor zero
-                            ' or negative) falls back to the base stake in column 21. That value
-                            ' is ceiled and multiplied by 100, so 1.2 gives 200.
-                            If dblRiekin <= 0 Then
+                            ' A result of zero or less, or odds at or below 1.0 (the divisor is then
+                            ' zero or negative; zero gives an infinite result), falls back to the
+                            ' base stake in column 21. That column already holds yen (初期金額 ×
+                            ' 100), so it is taken in hundreds before the ceiling: 1500 stays 1500.
+                            If dblRiekin <= 0 Or dblOz <= 1 Then
                                 ML.pfnc_MsgLog(ML.enmMsgLogKbn.EvtOnly, Nothing, "投資金額　100> " & dblRiekin, Nothing)
-                                dblRiekin = CType(sSheet_sekori.GetValue(intRow, 21), Double)
+                                dblRiekin = CType(sSheet_sekori.GetValue(intRow, 21), Double) / 100
                                 dblRiekin = Math.Ceiling(dblRiekin)
                                 dblRiekin = dblRiekin * 100
                             Else

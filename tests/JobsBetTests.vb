@@ -55,12 +55,17 @@ Public Class JobsBetTests
         Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_Main.Button6.Text = "投票中止"), String.Join(" / ", Ui.Messages))
     End Sub
 
-    ' 締切を待たずに投票させる：締切が過ぎたジョブ行（プログラムが時刻で作る状態）にして Timer1 に任せる
+    ' 締切を待たずに投票させる：J13 と同じ準備のあと、締切が前の分に過ぎたジョブ行（プログラムが時刻で作る状態）にして Timer1 に任せる
     Private Shared Sub BetNow(ByVal env As AppEnv, ByVal rank As String, ByVal odds() As String, Optional ByVal setup As String = Nothing)
         Prepare(env, Now.AddMinutes(10), rank, odds, setup)
         StartBetting(0)
-        Ui.Run(Sub() JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet.SetValue(0, 1, Now.AddSeconds(-2).ToString("HH:mm:ss")))
-        Assert.True(Ui.WaitFor(Function() JobState() <> "取得", 20), String.Join(" / ", Ui.Messages))
+        Ui.Run(Sub() JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet.SetValue(0, 1, Now.AddMinutes(-1).ToString("HH:mm:ss")))
+        WaitTick(Function() JobState() <> "取得", 20)
+    End Sub
+
+    ' 投票の Tick は途中で DoEvents を挟み、その間 Timer1 は止まっている：Tick が終わるまで待つ
+    Private Shared Sub WaitTick(ByVal cond As Func(Of Boolean), ByVal seconds As Integer)
+        Assert.True(Ui.WaitFor(Function() cond() AndAlso JRAKJGET.My.MyProject.Forms.frm_Main.Timer1.Enabled, seconds), String.Join(" / ", Ui.Messages))
     End Sub
 
     Private Shared Function JobState() As String
@@ -72,7 +77,9 @@ Public Class JobsBetTests
         AddFile(env, "0B12", PayKey, rec)
         Directory.CreateDirectory(Path.Combine(env.JvData, "events"))
         File.WriteAllText(Path.Combine(env.JvData, "events", "pay.txt"), "JVEvtPay " & PayKey & vbCrLf)
-        Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_Log.spr_Log.ActiveSheet.RowCount > 0, 20), String.Join(" / ", Ui.Messages))
+        ' 投票行のログへの写しは DoEvents を挟むので、元の表が空になるまで待つ
+        Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_Log.spr_Log.ActiveSheet.RowCount > 0 AndAlso
+                                   JRAKJGET.My.MyProject.Forms.frm_Race.FpSpread1.ActiveSheet.RowCount = 0, 20), String.Join(" / ", Ui.Messages))
     End Sub
 
     ' 実時間で締切を迎えて単勝を買う（J13）。発走を 3 分後の分に置き、締切（発走の 80～180 秒前、10 秒刻み）が数秒後に来る指定を選ぶ
@@ -85,7 +92,7 @@ Public Class JobsBetTests
         StartBetting(k)
         Dim deadline As String = post.AddSeconds(-80 - 10 * k).ToString("HH:mm:ss")
         Assert.Equal(deadline, Ui.Run(Function() JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet.GetValue(0, 1)))
-        Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_PAY.Visible, 40), String.Join(" / ", Ui.Messages))
+        WaitTick(Function() JRAKJGET.My.MyProject.Forms.frm_PAY.Visible, 40)
     End Sub
 
     <Fact>
@@ -125,6 +132,116 @@ Public Class JobsBetTests
             Assert.Single(files)
             Assert.Matches("IPATGO" & d & "1[0-9]{2,4}\.txt$", files(0))
             Assert.Equal(line, File.ReadAllText(files(0)).Trim)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J14_払戻速報で的中を判定し投票行をログへ移す()
+        Using env As New AppEnv
+            BetNow(env, "1", Odds3)
+            Pay(env, HR("02", 350, 1))
+            Ui.Run(Sub()
+                       With JRAKJGET.My.MyProject.Forms
+                           Assert.StartsWith("東京 01 単勝　馬番(02)人気(1) 払戻350", .frm_Main.txt_RealMsg.Text)
+                           Assert.Equal({"的中", "完全的中"}, {.frm_Race.spr_job.ActiveSheet.GetValue(0, 2), .frm_Race.spr_job.ActiveSheet.GetValue(0, 3)})
+                           ' 払戻 350 円 × 1900 円 / 100
+                           Assert.Equal({"的中", "6650"}, {.frm_Main.FpSpread1.ActiveSheet.GetValue(0, 7), CStr(.frm_Main.FpSpread1.ActiveSheet.GetValue(0, 8))})
+                           Assert.Equal(0, .frm_Race.FpSpread1.ActiveSheet.RowCount)
+                           With .frm_Log.spr_Log.ActiveSheet
+                               Assert.Equal(1, .RowCount)
+                               Assert.Equal({"GR1", "02", "1900", "的中", "6650"}, {.GetValue(0, 0), .GetValue(0, 5), CStr(.GetValue(0, 11)), .GetValue(0, 18), CStr(.GetValue(0, 21))})
+                           End With
+                       End With
+                   End Sub)
+        End Using
+    End Sub
+
+    ' 賭金 = (累計賭金（負は 0）+ 利益金額 + 初期金額) × 1.3 ÷ (オッズ − 1) を 100 円単位に切り上げ、最低 100 円。
+    ' オッズ 1.0（元返し）は初期金額で買う
+    <Theory>
+    <InlineData("0030", "500", 2, 1, "600")>
+    <InlineData("0030", "-300", 2, 1, "200")>
+    <InlineData("0999", "0", 20, 15, "100")>
+    <InlineData("0010", "0", 20, 15, "1500")>
+    Public Sub 賭金の式(ByVal odds As String, ByVal ruikei As String, ByVal rieki As Integer, ByVal shoki As Integer, ByVal stake As String)
+        Using env As New AppEnv
+            BetNow(env, "1", {"01" & odds & "01", "02005002"},
+                   "UPDATE TT_Condition SET 利益金額 = " & rieki & ", 初期金額 = " & shoki & "; UPDATE TM_Group SET 累計賭金 = " & ruikei)
+            Assert.Equal("投票", Ui.Run(Function() JobState()))
+            Assert.Equal(stake, Ui.Run(Function() CStr(JRAKJGET.My.MyProject.Forms.frm_Race.FpSpread1.ActiveSheet.GetValue(0, 11))))
+            Assert.Contains(",TANSYO,NORMAL,,01," & stake, File.ReadAllText(env.IpatDir & "ledger.txt"))
+        End Using
+    End Sub
+
+    ' 損切り：グループ（新しい賭金 + 累計 + G 累計 > 損終了金額）は 損G、条件（賭金 + 累計 > 損終了金額）は 損J。ちょうどなら買う
+    <Theory>
+    <InlineData("UPDATE TM_Group SET 損終了 = 1, 損終了金額 = 1800", "損G")>
+    <InlineData("UPDATE TT_Condition SET 損終了 = 1, 損終了金額 = 1800", "損J")>
+    <InlineData("UPDATE TM_Group SET 損終了 = 1, 損終了金額 = 1900", "投票")>
+    Public Sub 損切りで投票せずに終える(ByVal setup As String, ByVal result As String)
+        Using env As New AppEnv
+            BetNow(env, "1", Odds3, setup)
+            Ui.Run(Sub()
+                       With JRAKJGET.My.MyProject.Forms
+                           If result = "投票" Then
+                               Assert.Equal("投票", JobState())
+                               Assert.Equal(1, .frm_Race.FpSpread1.ActiveSheet.RowCount)
+                           Else
+                               Assert.Equal({"終了", result}, {JobState(), .frm_Race.spr_job.ActiveSheet.GetValue(0, 3)})
+                               Assert.Equal(0, .frm_Race.FpSpread1.ActiveSheet.RowCount)
+                           End If
+                       End With
+                   End Sub)
+            If result = "損G" Then Assert.Equal({"終了", "損G"}, Ui.Run(Function() {CStr(JRAKJGET.My.MyProject.Forms.frm_Main.FpSpread1.ActiveSheet.GetValue(0, 6)), CStr(JRAKJGET.My.MyProject.Forms.frm_Main.FpSpread1.ActiveSheet.GetValue(0, 7))}))
+            Assert.Equal(result = "投票", File.Exists(env.IpatDir & "ledger.txt"))
+        End Using
+    End Sub
+
+    ' オッズ 0（「----」）、頭数を超える人気、オッズのファイルが無い：ERROZ で買わない
+    <Theory>
+    <InlineData("1", True, "01----01")>
+    <InlineData("15", True, "01003501")>
+    <InlineData("1", False, "01003501")>
+    Public Sub オッズが取れなければERROZ(ByVal rank As String, ByVal withOdds As Boolean, ByVal horse As String)
+        Using env As New AppEnv
+            BetNow(env, rank, If(withOdds, {horse, "02005002"}, Nothing))
+            Assert.Equal("ERROZ", Ui.Run(Function() JobState()))
+            Assert.Equal(0, Ui.Run(Function() JRAKJGET.My.MyProject.Forms.frm_Race.FpSpread1.ActiveSheet.RowCount))
+            Assert.False(File.Exists(env.IpatDir & "ledger.txt"))
+        End Using
+    End Sub
+
+    ' 取得したオッズは人気順（人気なし「--」は最後）に並び、その順で N 番人気を選ぶ
+    <Fact>
+    Public Sub オッズは人気順に並び人気で買い目を選ぶ()
+        Using env As New AppEnv
+            BetNow(env, "2", {"01------", "02002501", "03008002", "04****--"})
+            Ui.Run(Sub()
+                       With JRAKJGET.My.MyProject.Forms.frm_Oz.Spr_Tan.ActiveSheet
+                           Assert.Equal({"02", "03", "01", "04"}, {.GetValue(0, 1), .GetValue(1, 1), .GetValue(2, 1), .GetValue(3, 1)})
+                           Assert.Equal({"2.5", "8", "0", "0"}, {CStr(.GetValue(0, 2)), CStr(.GetValue(1, 2)), CStr(.GetValue(2, 2)), CStr(.GetValue(3, 2))})
+                       End With
+                       Assert.Equal({"投票", "03"}, {JobState(), JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet.GetValue(0, 18)})
+                   End Sub)
+        End Using
+    End Sub
+
+    ' 外れ（1 着が別の馬）は 結果・残念、当たりでも人気が違えば 人気不的中
+    <Theory>
+    <InlineData("03", 2, "結果", "残念", "残念")>
+    <InlineData("02", 2, "的中", "人気不的中", "的中")>
+    <InlineData("02", 0, "的中", "人気不明的中", "的中")>
+    Public Sub 払戻で的中と外れを分ける(ByVal winner As String, ByVal ninki As Integer, ByVal state As String, ByVal result As String, ByVal mark As String)
+        Using env As New AppEnv
+            BetNow(env, "1", Odds3)
+            Pay(env, HR(winner, 350, ninki))
+            Ui.Run(Sub()
+                       With JRAKJGET.My.MyProject.Forms
+                           Assert.Equal({state, result}, {JobState(), .frm_Race.spr_job.ActiveSheet.GetValue(0, 3)})
+                           Assert.Equal(mark, .frm_Main.FpSpread1.ActiveSheet.GetValue(0, 7))
+                           Assert.Equal(mark, .frm_Log.spr_Log.ActiveSheet.GetValue(0, 18))
+                       End With
+                   End Sub)
         End Using
     End Sub
 
