@@ -72,7 +72,7 @@ Partial Public Class frm_Main
         End With
     End Sub
     ''' <summary>
-    ''' Like sub_Group_END, but a row must also match pstrJoken in column 10, and it is tagged "損J".
+    ''' Like sub_Group_END, but a row must also match pstrJoken in column 10 (column 3 of the main grid), and it is tagged "損J".
     ''' </summary>
     Private Sub sub_Joken_END(ByVal pstrGROUP As String, ByVal pintLoopRow As Short, ByVal pstrJoken As String)
         Dim intROW As Short
@@ -92,7 +92,8 @@ Partial Public Class frm_Main
         FpRead = Nothing
         With Me.FpSpread1.ActiveSheet
             For intROW = 0 To .RowCount - 1
-                If .GetValue(intROW, 0) = pstrGROUP AndAlso .GetValue(intROW, 10) = pstrJoken Then
+                ' The main grid holds the condition name in column 3 (column 10 there is 取得時間).
+                If .GetValue(intROW, 0) = pstrGROUP AndAlso .GetValue(intROW, 3) = pstrJoken Then
                     .SetValue(intROW, 6, "終了")
                     .Cells(intROW, 6).BackColor = Color.Red
                     .SetValue(intROW, 7, "損J")

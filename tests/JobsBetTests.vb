@@ -8,7 +8,7 @@ Public Class JobsBetTests
     Private Shared ReadOnly OzKey As String = Today.ToString("yyyyMMdd") & "05" & "05" & "08" & "01"
     Private Shared ReadOnly PayKey As String = Today.ToString("yyyyMMdd") & "05" & "01"
 
-    ' 単勝・複勝オッズ（O1）。馬は "馬番2 オッズ4 人気2"（例 "020035 01"ではなく "02003501"）
+    ' 単勝・複勝オッズ（O1）。馬は 馬番 2 桁・オッズ 4 桁（10 分の 1 倍）・人気 2 桁の 8 文字（例 "02003501"）
     Private Shared Function O1(ByVal ParamArray horses() As String) As Byte()
         Dim b() As Byte = NewRec("O1", 962, Today, "05", 1)
         Put(b, 39, "7")
@@ -87,7 +87,7 @@ Public Class JobsBetTests
         Dim post As Date = Now.AddSeconds(-Now.Second).AddMinutes(3)
         Prepare(env, post, "1", Odds3)
         Dim lead As Integer = CInt(Math.Floor((post - Now).TotalSeconds)) - 3
-        Dim k As Integer = Math.Min(10, (lead - 80) \ 10)
+        Dim k As Integer = CInt(Math.Min(10, Math.Floor((lead - 80) / 10)))
         Assert.True(k >= 0, "起動が遅すぎる")
         StartBetting(k)
         Dim deadline As String = post.AddSeconds(-80 - 10 * k).ToString("HH:mm:ss")
@@ -192,7 +192,7 @@ Public Class JobsBetTests
                            End If
                        End With
                    End Sub)
-            If result = "損G" Then Assert.Equal({"終了", "損G"}, Ui.Run(Function() {CStr(JRAKJGET.My.MyProject.Forms.frm_Main.FpSpread1.ActiveSheet.GetValue(0, 6)), CStr(JRAKJGET.My.MyProject.Forms.frm_Main.FpSpread1.ActiveSheet.GetValue(0, 7))}))
+            If result <> "投票" Then Assert.Equal({"終了", result}, Ui.Run(Function() {CStr(JRAKJGET.My.MyProject.Forms.frm_Main.FpSpread1.ActiveSheet.GetValue(0, 6)), CStr(JRAKJGET.My.MyProject.Forms.frm_Main.FpSpread1.ActiveSheet.GetValue(0, 7))}))
             Assert.Equal(result = "投票", File.Exists(env.IpatDir & "ledger.txt"))
         End Using
     End Sub
