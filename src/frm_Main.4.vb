@@ -124,7 +124,7 @@ Partial Public Class frm_Main
         FpRead = Nothing
         With Me.FpSpread1.ActiveSheet
             For intROW = 0 To .RowCount - 1
-                If .GetValue(intROW, 0) = pstrGROUP AndAlso .GetValue(intROW, 10) = pstrJoken Then
+                If .GetValue(intROW, 0) = pstrGROUP AndAlso .GetValue(intROW, 3) = pstrJoken Then
                     .SetValue(intROW, 6, "終了")
                     .Cells(intROW, 6).BackColor = Color.Red
                     .SetValue(intROW, 7, "得J")
