@@ -94,6 +94,9 @@ Partial Public Class frm_Main
 
         frm_ini.ShowDialog()
         frm_ini.Dispose()
+        ' frm_ini ends by hiding itself (its FormClosing refuses a close); Mono gives back the windows
+        ' a dialog disabled only when it closes, so the main window is enabled again here.
+        Me.Enabled = True
 
         Dim structLogin As IpatLogin
 
