@@ -108,9 +108,9 @@ Partial Public Class frm_Main
         ImportRA = New clsImportRA
         ImportSE = New clsImportSE
         ImportUM = New clsImportUM
-        ' The stored from-time is reset along with the tables. JVOpen below receives the field
-        ' strFromTime, not this setting, and after the loop the setting is overwritten with that
-        ' field's final value.
+        ' The from-time is reset along with the tables, so JVOpen below reads this week's data
+        ' again from the start; after the loop the setting is overwritten with the final value.
+        strFromTime = "00000000000000"
         My.Settings.FormTime_JVlink = "00000000000000"
         My.Settings.Save()
 
