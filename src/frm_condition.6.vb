@@ -770,9 +770,12 @@ Partial Public Class frm_condition
                 Else
                     .SetValue(.RowCount - 1, 9, "無")
                 End If
-                .SetValue(.RowCount - 1, 10, tajireco.Fields("馬番1").Value)
-                .SetValue(.RowCount - 1, 11, tajireco.Fields("馬番2").Value)
-                .SetValue(.RowCount - 1, 12, tajireco.Fields("馬番3").Value)
+                ' Type and number joined, and 利益金額 in column 14, as frm_condition_Load fills them
+                ' for the edit branch.
+                .SetValue(.RowCount - 1, 10, tajireco.Fields("馬式1").Value & tajireco.Fields("馬番1").Value)
+                .SetValue(.RowCount - 1, 11, tajireco.Fields("馬式2").Value & tajireco.Fields("馬番2").Value)
+                .SetValue(.RowCount - 1, 12, tajireco.Fields("馬式3").Value & tajireco.Fields("馬番3").Value)
+                .SetValue(.RowCount - 1, 14, tajireco.Fields("利益金額").Value * 100)
 
                 If tajireco.Fields("オッズ制限").Value = True Then
                     .SetValue(.RowCount - 1, 16, "有")

@@ -127,6 +127,23 @@ Public Class JobsMasterTests
         End Using
     End Sub
 
+    ' 登録直後の一覧から編集しても、組番と金額は登録した値のまま読み込まれる（一覧の読み直しが Load と同じ形）
+    <Fact>
+    Public Sub J8_登録直後の編集は組番と金額を読み込む()
+        Using env As New AppEnv
+            AddToday(env)
+            env.StartMain()
+            OpenCondition()
+            NewTan("単勝3番人気", 2)
+            Save("正常に登録されました。")
+            Ui.Run(Sub()
+                       Cond.FpSpread1.ActiveSheet.ActiveRowIndex = 0
+                       Cond.Button2.PerformClick()
+                       Assert.Equal({"T3", "1", "2"}, {Cond.cmb_Tan.Text, Cond.txt_IniMoney.Text, Cond.txt_Profits.Text})
+                   End Sub)
+        End Using
+    End Sub
+
     ' 入力チェック：組番の未選択、利益終了・損終了の金額なしは断り、利益終了だけなら登録する（損終了の欄は見ない）
     <Theory>
     <InlineData("pick", "指定されていません。", "")>
