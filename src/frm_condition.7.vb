@@ -454,15 +454,14 @@ Partial Public Class frm_condition
         ' checked, no pick is checked here.
         Select Case True
             Case RadioButton16.Checked
-                ' Index 0 fails this test as well as -1, so the first list entry counts as no
-                ' pick.
-                If Val(cmb_Tan.SelectedIndex) < 1 Then
+                ' Only -1 (nothing chosen) fails; index 0 is the first pick (T1).
+                If Val(cmb_Tan.SelectedIndex) < 0 Then
                     MessageBox.Show("指定されていません。")
                     cmb_Tan.Focus()
                     Exit Function
                 End If
             Case RadioButton15.Checked
-                If Val(cmb_Fuku.SelectedIndex) < 1 Then
+                If Val(cmb_Fuku.SelectedIndex) < 0 Then
                     MessageBox.Show("指定されていません。")
                     cmb_Fuku.Focus()
                     Exit Function

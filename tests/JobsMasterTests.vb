@@ -144,9 +144,10 @@ Public Class JobsMasterTests
         End Using
     End Sub
 
-    ' 入力チェック：組番の未選択、利益終了・損終了の金額なしは断り、利益終了だけなら登録する（損終了の欄は見ない）
+    ' 入力チェック：組番の未選択（一番目の組番 T1 は選択）、利益終了・損終了の金額なしは断り、利益終了だけなら登録する（損終了の欄は見ない）
     <Theory>
     <InlineData("pick", "指定されていません。", "")>
+    <InlineData("first", "正常に登録されました。", "0|0.0|0|0.0")>
     <InlineData("profit", "利益金額が指定されていません。", "")>
     <InlineData("loss", "損金額が指定されていません。", "")>
     <InlineData("profitOnly", "正常に登録されました。", "1|5000.0|0|0.0")>
@@ -155,7 +156,7 @@ Public Class JobsMasterTests
             AddToday(env)
             env.StartMain()
             OpenCondition()
-            NewTan("単勝3番人気", If(kind = "pick", -1, 2))
+            NewTan("単勝3番人気", If(kind = "pick", -1, If(kind = "first", 0, 2)))
             Ui.Run(Sub()
                        With Cond()
                            Select Case kind
@@ -165,7 +166,7 @@ Public Class JobsMasterTests
                            End Select
                        End With
                    End Sub)
-            Save(message, kind = "profitOnly")
+            Save(message, kind = "profitOnly" OrElse kind = "first")
             Assert.Equal(saved, env.Query("SELECT 利益終了,利益終了金額,損終了,損終了金額 FROM TT_Condition"))
         End Using
     End Sub
