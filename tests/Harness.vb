@@ -122,9 +122,14 @@ Public Class AppEnv
 
     ' JV-Link の蓄積データ（RACERCOV）を一ファイル置く
     Public Sub AddRaceFile(ByVal ParamArray records As Byte()())
+        AddRaceFileAt(Now.ToString("yyyyMMddHHmmss"), records)
+    End Sub
+
+    ' 名前の時刻（yyyyMMddHHmmss）を指定して置く
+    Public Sub AddRaceFileAt(ByVal stamp As String, ByVal ParamArray records As Byte()())
         Dim d As String = Path.Combine(JvData, "RACERCOV")
         Directory.CreateDirectory(d)
-        File.WriteAllBytes(Path.Combine(d, "RA" & Now.ToString("yyyyMMddHHmmss") & ".txt"), records.SelectMany(Function(r) r).ToArray)
+        File.WriteAllBytes(Path.Combine(d, "RA" & stamp & ".txt"), records.SelectMany(Function(r) r).ToArray)
     End Sub
 
     ' 起動：frm_Main の Load が frm_ini を出し、「設定」でメイン画面へ
@@ -191,7 +196,8 @@ Public Class AppEnv
                                    JRAKJGET.My.MyProject.Forms.frm_Main.cmb_CloseTime.Enabled), String.Join(" / ", Ui.Messages))
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    ' 画面をすべて閉じ、既定インスタンスを捨てる（次の起動は新しい画面で）
+    Public Shared Sub CloseForms()
         Ui.Run(Sub()
                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
                        f.Dispose()
@@ -201,6 +207,10 @@ Public Class AppEnv
                        .frm_ini = Nothing : .frm_condition = Nothing : .frm_Group = Nothing : .frm_Ipat = Nothing : .frm_Ruikei = Nothing
                    End With
                End Sub)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseForms()
         Try
             Directory.Delete(Dir, True)
         Catch

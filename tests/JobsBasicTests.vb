@@ -10,22 +10,9 @@ Public Class JobsBasicTests
         End Get
     End Property
 
-    ' 名前の時刻（yyyyMMddHHmmss）を指定して RACERCOV のファイルを一つ置く
-    Private Shared Sub AddFile(ByVal env As AppEnv, ByVal stamp As String, ByVal ParamArray records As Byte()())
-        Directory.CreateDirectory(Path.Combine(env.JvData, "RACERCOV"))
-        File.WriteAllBytes(Path.Combine(env.JvData, "RACERCOV", "RA" & stamp & ".txt"), records.SelectMany(Function(r) r).ToArray)
-    End Sub
-
     ' 同じ日の二度目の起動：画面を閉じ、設定（Now_Date など）を残したまま frm_Main を開き直して「設定」を通す
     Private Shared Sub Restart(ByVal env As AppEnv)
-        Ui.Run(Sub()
-                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                       f.Dispose()
-                   Next
-                   With JRAKJGET.My.MyProject.Forms
-                       .frm_Main = Nothing : .frm_Race = Nothing : .frm_Log = Nothing : .frm_ini = Nothing
-                   End With
-               End Sub)
+        AppEnv.CloseForms()
         Ui.Post(Sub() Main.Show())
         Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_ini.Visible), "frm_ini")
         Ui.Run(Sub() JRAKJGET.My.MySettings.Default.JraGetLog_Path = env.LogDir)
@@ -114,8 +101,8 @@ Public Class JobsBasicTests
     <Fact>
     Public Sub RA以外のレコードのファイルは読み飛ばす()
         Using env As New AppEnv
-            AddFile(env, "20200101000001", NewRec("SE", 555, Today, "05", 1), RA(Today, "05", 2, "1000"))
-            AddFile(env, "20200101000002", RA(Today, "06", 1, "1000"))
+            env.AddRaceFileAt("20200101000001", NewRec("SE", 555, Today, "05", 1), RA(Today, "05", 2, "1000"))
+            env.AddRaceFileAt("20200101000002", RA(Today, "06", 1, "1000"))
             env.StartMain()
             Assert.Equal("0601", env.Query("SELECT group_concat(JyoCD || RaceNum) FROM RACE"))
         End Using
@@ -125,9 +112,9 @@ Public Class JobsBasicTests
     <Fact>
     Public Sub 同じ日の二度目の起動では読み込まない()
         Using env As New AppEnv
-            AddFile(env, "20200101000001", RA(Today, "05", 1, "1000"))
+            env.AddRaceFileAt("20200101000001", RA(Today, "05", 1, "1000"))
             env.StartMain()
-            AddFile(env, "20200101000002", RA(Today, "06", 1, "1000"))
+            env.AddRaceFileAt("20200101000002", RA(Today, "06", 1, "1000"))
             Restart(env)
             Assert.Equal("0501", env.Query("SELECT group_concat(JyoCD || RaceNum) FROM RACE"))
         End Using
