@@ -16,7 +16,6 @@ Public Module JVLink_Stluct
 #Region "共通部品"
     '<レコードヘッダ>
     Public Structure RECORD_ID
-        Public RecordSpec As String     'レコード種別ID
         Public DataKubun As String      'データ区分
         Public MakeDate As String       'データ作成年月日 yyyymmdd
     End Structure
@@ -73,7 +72,6 @@ Public Module JVLink_Stluct
     Public Structure ODDS_FUKUSYO_INFO
         Public Umaban As String
         Public OddsLow As String
-        Public OddsHigh As String
         Public Ninki As String
     End Structure
 
@@ -88,7 +86,6 @@ Public Module JVLink_Stluct
     Public Structure ODDS_WIDE_INFO
         Public Kumi As String
         Public OddsLow As String
-        Public OddsHigh As String
         Public Ninki As String
     End Structure
 #End Region
@@ -159,19 +156,14 @@ Public Module JVLink_Stluct
     Public Structure JV_TC_INFO
         Public head As RECORD_ID
         Public id As RACE_ID
-        Public HappyoTime As String         '発表月日時分 MMDDhhmm
         Public TCInfoAfter As TIME_INFO     '変更後 発走時刻
-        Public TCInfoBefore As TIME_INFO    '変更前 発走時刻
 
         Public Sub SetData(ByRef strBuff As String)
             Dim b() As Byte = SJIS.GetBytes(If(strBuff, ""))
             head = ReadHead(b)
             id = ReadId(b)
-            HappyoTime = MidB(b, 27, 8)
             TCInfoAfter.Ji = MidB(b, 35, 2)
             TCInfoAfter.Fun = MidB(b, 37, 2)
-            TCInfoBefore.Ji = MidB(b, 39, 2)
-            TCInfoBefore.Fun = MidB(b, 41, 2)
         End Sub
     End Structure
 #End Region
@@ -203,7 +195,6 @@ Public Module JVLink_Stluct
                 Dim p As Integer = 267 + 12 * i
                 OddsFukusyoInfo(i).Umaban = MidB(b, p, 2)
                 OddsFukusyoInfo(i).OddsLow = MidB(b, p + 2, 4)
-                OddsFukusyoInfo(i).OddsHigh = MidB(b, p + 6, 4)
                 OddsFukusyoInfo(i).Ninki = MidB(b, p + 10, 2)
             Next
             OddsWakurenInfo = ReadOddsKumi(b, 603, 36, 2, 5, 2)
@@ -243,7 +234,6 @@ Public Module JVLink_Stluct
                 Dim p As Integer = 40 + 17 * i
                 OddsWideInfo(i).Kumi = MidB(b, p, 4)
                 OddsWideInfo(i).OddsLow = MidB(b, p + 4, 5)
-                OddsWideInfo(i).OddsHigh = MidB(b, p + 9, 5)
                 OddsWideInfo(i).Ninki = MidB(b, p + 14, 3)
             Next
         End Sub
@@ -310,7 +300,6 @@ Public Module JVLink_Stluct
     End Function
 
     Private Function ReadHead(ByVal b() As Byte) As RECORD_ID
-        ReadHead.RecordSpec = MidB(b, 0, 2)
         ReadHead.DataKubun = MidB(b, 2, 1)
         ReadHead.MakeDate = MidB(b, 3, 8)
     End Function

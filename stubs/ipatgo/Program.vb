@@ -21,9 +21,6 @@
 ' stat.ini (beside the exe, ASCII, CRLF) section [stat]: date=yyyyMMdd, time=HHmmss, and the
 ' amounts in yen as plain digits.
 
-Option Strict On
-Option Explicit On
-
 Imports System.Collections.Generic
 Imports System.Globalization
 Imports System.IO

@@ -9,13 +9,10 @@
  * int GetPrivateProfileStringA(app, key, def, ret, size, file)
  *   Reads the INI file (a backslash in the path is taken as a separator '/'), finds the first
  *   [app] section and in it the first key=value line, section and key matched case-insensitively
- *   with surrounding blanks trimmed; lines starting with ';' or '#' are comments. The value has
- *   surrounding blanks trimmed and, as on Windows, one pair of matching quotes around it removed.
- *   It is copied into ret with its terminating NUL, cut to size-1 characters; the return value is
- *   the number of characters copied without the NUL. When the file, section or key is missing,
- *   def is copied the same way (a NULL def counts as ""). Bytes are copied as they are (ANSI /
- *   Shift_JIS). The enumerations of Windows (app or key NULL) are not used by the program: they
- *   give an empty result and return 0.
+ *   with surrounding blanks trimmed. The value has surrounding blanks trimmed. It is copied into
+ *   ret with its terminating NUL, cut to size-1 characters; the return value is the number of
+ *   characters copied without the NUL. When the file, section or key is missing, def is copied
+ *   the same way (a NULL def counts as ""). Bytes are copied as they are (ANSI / Shift_JIS).
  */
 #include <ctype.h>
 #include <stdio.h>
@@ -64,15 +61,7 @@ static int lookup(const char *app, const char *key, char *ret, int size, const c
     char *path, *p, *line = NULL, *s, *eq, *value;
     size_t cap = 0;
     FILE *f;
-    int in_section = 0, found = 0, first = 1;
-    char want_app[1024], want_key[1024];
-
-    snprintf(want_app, sizeof want_app, "%s", app);
-    snprintf(want_key, sizeof want_key, "%s", key);
-    s = trim(want_app);
-    memmove(want_app, s, strlen(s) + 1);
-    s = trim(want_key);
-    memmove(want_key, s, strlen(s) + 1);
+    int in_section = 0, found = 0;
 
     path = strdup(file);
     if (path == NULL)
@@ -86,21 +75,13 @@ static int lookup(const char *app, const char *key, char *ret, int size, const c
         return 0;
 
     while (!found && getline(&line, &cap, f) != -1) {
-        s = line;
-        if (first) {
-            first = 0;
-            if ((unsigned char)s[0] == 0xEF && (unsigned char)s[1] == 0xBB && (unsigned char)s[2] == 0xBF)
-                s += 3;
-        }
-        s = trim(s);
-        if (*s == '\0' || *s == ';' || *s == '#')
-            continue;
+        s = trim(line);
         if (*s == '[') {
             char *close = strchr(s, ']');
             if (close == NULL)
                 continue;
             *close = '\0';
-            in_section = same(trim(s + 1), want_app);
+            in_section = same(trim(s + 1), app);
             continue;
         }
         if (!in_section)
@@ -109,16 +90,9 @@ static int lookup(const char *app, const char *key, char *ret, int size, const c
         if (eq == NULL)
             continue;
         *eq = '\0';
-        if (!same(trim(s), want_key))
+        if (!same(trim(s), key))
             continue;
         value = trim(eq + 1);
-        {
-            size_t n = strlen(value);
-            if (n >= 2 && (value[0] == '"' || value[0] == '\'') && value[n - 1] == value[0]) {
-                value[n - 1] = '\0';
-                value++;
-            }
-        }
         *copied = put(ret, size, value);
         found = 1;
     }
@@ -132,14 +106,6 @@ int GetPrivateProfileStringA(const char *app, const char *key, const char *def, 
 {
     int copied = 0;
 
-    if (app == NULL || key == NULL) {
-        if (ret != NULL && size > 0) {
-            ret[0] = '\0';
-            if (size > 1)
-                ret[1] = '\0';
-        }
-        return 0;
-    }
     if (file != NULL && lookup(app, key, ret, size, file, &copied))
         return copied;
     return put(ret, size, def != NULL ? def : "");
