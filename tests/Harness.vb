@@ -105,9 +105,18 @@ Public Class AppEnv
         Ui.ClearMessages()
     End Sub
 
-    ' SQL を直接流す（テストの前提データ）
-    Public Sub Sql(ByVal strSQL As String)
-        Query(strSQL)
+    ' SQL を直接流す（テストの前提データ）。値は ? のパラメータで渡す（src/JRA.vb の Execute と同じ形）
+    Public Sub Sql(ByVal strSQL As String, ByVal ParamArray vValue() As Object)
+        Dim con As New ADODB.Connection
+        con.Open("Data Source=" & Db)
+        Dim cmd As New ADODB.Command
+        cmd.ActiveConnection = con
+        cmd.CommandText = strSQL
+        For i As Integer = 0 To vValue.Length - 1
+            cmd.Parameters.Append(cmd.CreateParameter("p" & i, ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, vValue(i)))
+        Next
+        cmd.Execute()
+        con.Close()
     End Sub
 
     Public Function Query(ByVal strSQL As String) As String
@@ -170,15 +179,15 @@ Public Class AppEnv
     Public Sub AddCondition(ByVal no As Integer, ByVal name As String, ByVal shiki As String, ByVal kijin As String, ByVal umaban As String)
         Sql("INSERT INTO TT_Condition (条件NO,条件名,全レース,StartRace,EndRace,オッズ取得TIMENO,オッズ取得時間,馬法定式,投票式別,馬番人気,他式別,馬式1,馬番1,馬式2,馬番2,馬式3,馬番3,式別変更," &
             "オッズ制限,OZLIMIT,初期金額,利益金額,累計損益金額,投票金額制限,投票金額制限1,投票金額制限2,利益終了,利益終了金額,損終了,損終了金額,的中後,継続そのまま,継続再設定,オッズ差,オッズ差値,登録日付) VALUES (" &
-            no & ",'" & name & "',1,'1R','12R',0,'0',1.3,'" & shiki & "','人気',0,'" & kijin & "','" & umaban & "','0','0','0','0',0,0,0,15,20,0,0,0,0,0,0,0,0,0,1,0,0,0,'2026/01/01')")
+            "?,?,1,'1R','12R',0,'0',1.3,?,'人気',0,?,?,'0','0','0','0',0,0,0,15,20,0,0,0,0,0,0,0,0,0,1,0,0,0,'2026/01/01')", no, name, shiki, kijin, umaban)
     End Sub
 
     ' 投票グループ（frm_Group.vb の INSERT と同じ形）と、その条件（条件NO で指定）
     Public Sub AddGroup(ByVal groupNo As Integer, ByVal name As String, ByVal ParamArray condNos() As Integer)
         Sql("INSERT INTO TM_Group (GroupNo,GroupName,条件数,利益終了,利益終了金額,損終了,損終了金額,累計賭金,的中終了,累計的中回数,登録日付) VALUES (" &
-            groupNo & ",'" & name & "'," & condNos.Length & ",0,0,0,0,0,0,0,'2026/01/01')")
+            "?,?,?,0,0,0,0,0,0,0,'2026/01/01')", groupNo, name, condNos.Length)
         For Each n As Integer In condNos
-            Sql("INSERT INTO TT_Group (GroupNo,GroupName,Condition_ID,条件NO,条件名,登録日付) SELECT " & groupNo & ",'" & name & "',Condition_ID,条件NO,条件名,'2026/01/01' FROM TT_Condition WHERE 条件NO = " & n)
+            Sql("INSERT INTO TT_Group (GroupNo,GroupName,Condition_ID,条件NO,条件名,登録日付) SELECT ?,?,Condition_ID,条件NO,条件名,'2026/01/01' FROM TT_Condition WHERE 条件NO = ?", groupNo, name, n)
         Next
     End Sub
 

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' jobs.md の J1～J19：一件の仕事に一つのテスト。画面のボタン・グリッド・タイマーを通して動かす
+' 仕事 J1～J19：一件の仕事に一つのテスト。画面のボタン・グリッド・タイマーを通して動かす
 <Collection("UI")>
 Public Class JobTests
 

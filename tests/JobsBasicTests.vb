@@ -1,6 +1,6 @@
 Imports System.IO
 
-' jobs.md の J2・J3・J4・J6・J7・J16・J17・J18 と、それらが拠る規則
+' 仕事 J2・J3・J4・J6・J7・J16・J17・J18 と、それらが拠る規則
 <Collection("UI")>
 Public Class JobsBasicTests
 
@@ -39,22 +39,20 @@ Public Class JobsBasicTests
         End Using
     End Sub
 
-    ' 認証の有無で frm_ini の開き方が分かれる：未認証は設定欄と「設定」を止め、認証済はログの場所を exe の横に決める
-    <Theory>
-    <InlineData(True)>
-    <InlineData(False)>
-    Public Sub 認証の有無で設定画面の開き方が分かれる(ByVal locked As Boolean)
+    ' 認証済の frm_ini は設定欄と「設定」を開き、ログの場所を exe の横に決める（未認証は J2）
+    <Fact>
+    Public Sub 認証済なら設定画面の設定欄が開く()
         Using env As New AppEnv
             Ui.Run(Sub()
-                       JRAKJGET.My.MySettings.Default.JraGet_activationlock = locked
+                       JRAKJGET.My.MySettings.Default.JraGet_activationlock = False
                        JRAKJGET.My.MySettings.Default.JraGetLog_Path = ""
                        JRAKJGET.My.MyProject.Forms.frm_ini.Show()
                        With JRAKJGET.My.MyProject.Forms.frm_ini
-                           Assert.Equal(Not locked, .GroupBox2.Enabled)
-                           Assert.Equal(Not locked, .Button6.Enabled)
-                           Assert.Equal(locked, .Button4.Enabled)
-                           Assert.Equal(If(locked, "認証", "認証済"), .Button4.Text)
-                           Assert.Equal(If(locked, "", Application.StartupPath & "\LOG"), JRAKJGET.My.MySettings.Default.JraGetLog_Path)
+                           Assert.True(.GroupBox2.Enabled)
+                           Assert.True(.Button6.Enabled)
+                           Assert.False(.Button4.Enabled)
+                           Assert.Equal("認証済", .Button4.Text)
+                           Assert.Equal(Application.StartupPath & "\LOG", JRAKJGET.My.MySettings.Default.JraGetLog_Path)
                        End With
                    End Sub)
         End Using
@@ -72,13 +70,13 @@ Public Class JobsBasicTests
                    End Sub)
 
             ' 「出走情報初期」：確認に「はい」、RACE を空にして読み直す
-            env.Sql("INSERT INTO RACE (DataKubun, Year, MonthDay, JyoCD, Kaiji, Nichiji, RaceNum, HassoTime) VALUES ('7', '2000', '0101', '05', '01', '01', '01', '1000');")
+            env.Sql("INSERT INTO RACE (DataKubun, Year, MonthDay, JyoCD, Kaiji, Nichiji, RaceNum, HassoTime) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", "7", "2000", "0101", "05", "01", "01", "01", "1000")
             Ui.Answer = DialogResult.Yes
             Ui.Post(Sub() Main.Button5.PerformClick())
             Assert.True(Ui.WaitMessage("ＤＢの初期化が終了しました。"), String.Join(" / ", Ui.Messages))
             Assert.Contains("ＤＢを初期化しますか？", Ui.Messages)
             Assert.Equal("4", env.Query("SELECT COUNT(*) FROM RACE"))
-            Assert.Equal("0", env.Query("SELECT COUNT(*) FROM RACE WHERE Year = '2000'"))
+            Assert.DoesNotContain("2000", env.Query("SELECT group_concat(Year) FROM RACE"))
         End Using
     End Sub
 

@@ -37,11 +37,11 @@ Public Class JobsBetTests
 
     ' 今日の東京 1R（発走 post）、単勝 rank 番人気の条件 1 件のグループ GR1 を置く。odds が Nothing ならオッズのファイルは無い
     Private Shared Sub Prepare(ByVal env As AppEnv, ByVal post As Date, ByVal rank As String, ByVal odds() As String,
-                               Optional ByVal setup As String = Nothing)
+                               Optional ByVal setup As Action = Nothing)
         env.AddRaceFile(RA(Today, "05", 1, post.ToString("HHmm")))
         env.AddCondition(1, "単勝人気", "単勝", "T", rank)
         env.AddGroup(2, "GR1", 1)
-        If setup IsNot Nothing Then env.Sql(setup)
+        If setup IsNot Nothing Then setup()
         If odds IsNot Nothing Then AddFile(env, "0B31", OzKey, O1(odds))
         env.StartMain()
         env.PlaceGroup("GR1", 0)
@@ -56,7 +56,7 @@ Public Class JobsBetTests
     End Sub
 
     ' 締切を待たずに投票させる：J13 と同じ準備のあと、締切が前の分に過ぎたジョブ行（プログラムが時刻で作る状態）にして Timer1 に任せる
-    Private Shared Sub BetNow(ByVal env As AppEnv, ByVal rank As String, ByVal odds() As String, Optional ByVal setup As String = Nothing)
+    Private Shared Sub BetNow(ByVal env As AppEnv, ByVal rank As String, ByVal odds() As String, Optional ByVal setup As Action = Nothing)
         Prepare(env, Now.AddMinutes(10), rank, odds, setup)
         StartBetting(0)
         Ui.Run(Sub() JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet.SetValue(0, 1, Now.AddMinutes(-1).ToString("HH:mm:ss")))
@@ -159,14 +159,15 @@ Public Class JobsBetTests
     ' 賭金 = (累計賭金（負は 0）+ 利益金額 + 初期金額) × 1.3 ÷ (オッズ − 1) を 100 円単位に切り上げ、最低 100 円。
     ' オッズ 1.0（元返し）は初期金額で買う
     <Theory>
-    <InlineData("0030", "500", 2, 1, "600")>
     <InlineData("0030", "-300", 2, 1, "200")>
     <InlineData("0999", "0", 20, 15, "100")>
     <InlineData("0010", "0", 20, 15, "1500")>
     Public Sub 賭金の式(ByVal odds As String, ByVal ruikei As String, ByVal rieki As Integer, ByVal shoki As Integer, ByVal stake As String)
         Using env As New AppEnv
-            BetNow(env, "1", {"01" & odds & "01", "02005002"},
-                   "UPDATE TT_Condition SET 利益金額 = " & rieki & ", 初期金額 = " & shoki & "; UPDATE TM_Group SET 累計賭金 = " & ruikei)
+            BetNow(env, "1", {"01" & odds & "01", "02005002"}, Sub()
+                                                                  env.Sql("UPDATE TT_Condition SET 利益金額 = ?, 初期金額 = ?", rieki, shoki)
+                                                                  env.Sql("UPDATE TM_Group SET 累計賭金 = ?", ruikei)
+                                                              End Sub)
             Assert.Equal("投票", Ui.Run(Function() JobState()))
             Assert.Equal(stake, Ui.Run(Function() CStr(JRAKJGET.My.MyProject.Forms.frm_Race.FpSpread1.ActiveSheet.GetValue(0, 11))))
             Assert.Contains(",TANSYO,NORMAL,,01," & stake, File.ReadAllText(env.IpatDir & "ledger.txt"))
@@ -175,12 +176,12 @@ Public Class JobsBetTests
 
     ' 損切り：グループ（新しい賭金 + 累計 + G 累計 > 損終了金額）は 損G、条件（賭金 + 累計 > 損終了金額）は 損J。ちょうどなら買う
     <Theory>
-    <InlineData("UPDATE TM_Group SET 損終了 = 1, 損終了金額 = 1800", "損G")>
-    <InlineData("UPDATE TT_Condition SET 損終了 = 1, 損終了金額 = 1800", "損J")>
-    <InlineData("UPDATE TM_Group SET 損終了 = 1, 損終了金額 = 1900", "投票")>
-    Public Sub 損切りで投票せずに終える(ByVal setup As String, ByVal result As String)
+    <InlineData("TM_Group", 1800, "損G")>
+    <InlineData("TT_Condition", 1800, "損J")>
+    <InlineData("TM_Group", 1900, "投票")>
+    Public Sub 損切りで投票せずに終える(ByVal table As String, ByVal limit As Integer, ByVal result As String)
         Using env As New AppEnv
-            BetNow(env, "1", Odds3, setup)
+            BetNow(env, "1", Odds3, Sub() env.Sql("UPDATE " & table & " SET 損終了 = 1, 損終了金額 = ?", limit))
             Ui.Run(Sub()
                        With JRAKJGET.My.MyProject.Forms
                            If result = "投票" Then

@@ -13,17 +13,18 @@ Public Class JobsMasterTests
     End Function
 
     ' frm_condition.6.vb の INSERT（新規）の形の条件一件（Yes/No は 1/0）：単勝・人気 T3、初期 1・利益 2、利益終了 5000
-    Private Shared Function CondSql(ByVal no As Integer, ByVal name As String) As String
-        Return "INSERT INTO TT_Condition (条件NO,条件名,全レース,StartRace,EndRace,オッズ取得TIMENO,オッズ取得時間,馬法定式,投票式別,馬番人気,他式別,馬式1,馬番1,馬式2,馬番2,馬式3,馬番3,式別変更," &
-               "オッズ制限,OZLIMIT,初期金額,利益金額,累計損益金額,投票金額制限,投票金額制限1,投票金額制限2,利益終了,利益終了金額,損終了,損終了金額,的中後,継続そのまま,継続再設定,オッズ差,オッズ差値,登録日付) " &
-               "VALUES (" & no & ",'" & name & "',0,'1R','3R',0,'0',1.3,'単勝','人気',0,'T','3','0','0','0','0',0,0,0,1,2,0,0,0,0,1,5000,0,0,1,0,0,0,0,'2024/01/13');"
-    End Function
+    Private Shared Sub AddCond(ByVal env As AppEnv, ByVal no As Integer, ByVal name As String)
+        env.Sql("INSERT INTO TT_Condition (条件NO,条件名,全レース,StartRace,EndRace,オッズ取得TIMENO,オッズ取得時間,馬法定式,投票式別,馬番人気,他式別,馬式1,馬番1,馬式2,馬番2,馬式3,馬番3,式別変更," &
+                "オッズ制限,OZLIMIT,初期金額,利益金額,累計損益金額,投票金額制限,投票金額制限1,投票金額制限2,利益終了,利益終了金額,損終了,損終了金額,的中後,継続そのまま,継続再設定,オッズ差,オッズ差値,登録日付) " &
+                "VALUES (?,?,0,'1R','3R',0,'0',1.3,'単勝','人気',0,'T','3','0','0','0','0',0,0,0,1,2,0,0,0,0,1,5000,0,0,1,0,0,0,0,'2024/01/13')", no, name)
+    End Sub
 
-    ' frm_Group.vb の INSERT（TT_Group 一件と TM_Group）の形のグループ：止めは的中終了 1 回だけ
-    Private Shared Function GroupSql(ByVal group As String, ByVal groupNo As Integer, ByVal conditionId As Integer, ByVal no As Integer, ByVal name As String) As String
-        Return "INSERT INTO TT_Group (GroupNo,GroupName,Condition_ID,条件NO,条件名,登録日付) VALUES (" & groupNo - 1 & ",'" & group & "'," & conditionId & "," & no & ",'" & name & "','2024/01/13');" &
-               "INSERT INTO TM_Group (GroupNo,GroupName,条件数,利益終了,利益終了金額,損終了,損終了金額,累計賭金,的中終了,累計的中回数,登録日付) VALUES (" & groupNo & ",'" & group & "',1,0,0,0,0,0,1,1,'2024/01/13');"
-    End Function
+    ' その条件一件（条件NO 1）と、frm_Group.vb の INSERT（TT_Group 一件と TM_Group）の形のグループ G1（GroupNo 2）：止めは的中終了 1 回だけ
+    Private Shared Sub AddCondAndGroup(ByVal env As AppEnv)
+        AddCond(env, 1, "単勝3番人気")
+        env.Sql("INSERT INTO TT_Group (GroupNo,GroupName,Condition_ID,条件NO,条件名,登録日付) VALUES (?,?,?,?,?,'2024/01/13')", 1, "G1", 1, 1, "単勝3番人気")
+        env.Sql("INSERT INTO TM_Group (GroupNo,GroupName,条件数,利益終了,利益終了金額,損終了,損終了金額,累計賭金,的中終了,累計的中回数,登録日付) VALUES (?,?,1,0,0,0,0,0,1,1,'2024/01/13')", 2, "G1")
+    End Sub
 
     Private Shared Function Grp() As JRAKJGET.frm_Group
         Return JRAKJGET.My.MyProject.Forms.frm_Group
@@ -177,7 +178,7 @@ Public Class JobsMasterTests
     Public Sub J8_編集はグループとの結び付きを保ちグループで使う条件は消せない()
         Using env As New AppEnv
             AddToday(env)
-            env.Query(CondSql(1, "単勝3番人気") & GroupSql("G1", 2, 1, 1, "単勝3番人気"))
+            AddCondAndGroup(env)
             env.StartMain()
             OpenCondition()
             Ui.Run(Sub()
@@ -201,7 +202,8 @@ Public Class JobsMasterTests
     Public Sub J9_投票グループを登録しメインの一覧に出し削除する()
         Using env As New AppEnv
             AddToday(env)
-            env.Query(CondSql(1, "単勝3番人気") & CondSql(2, "単勝5番人気"))
+            AddCond(env, 1, "単勝3番人気")
+            AddCond(env, 2, "単勝5番人気")
             env.StartMain()
             OpenGroup()
             Ui.Run(Sub()
@@ -243,7 +245,7 @@ Public Class JobsMasterTests
     Public Sub J9_グループ名の長さと重複を断る(ByVal name As String, ByVal message As String)
         Using env As New AppEnv
             AddToday(env)
-            env.Query(CondSql(1, "単勝3番人気") & GroupSql("G1", 2, 1, 1, "単勝3番人気"))
+            AddCondAndGroup(env)
             env.StartMain()
             OpenGroup()
             Ui.ClearMessages()
@@ -262,7 +264,7 @@ Public Class JobsMasterTests
     Public Sub J19_累計損益金額を変えると条件とジョブ行に入る()
         Using env As New AppEnv
             AddToday(env)
-            env.Query(CondSql(1, "単勝3番人気") & GroupSql("G1", 2, 1, 1, "単勝3番人気"))
+            AddCondAndGroup(env)
             env.StartMain()
             ' J10：グループを選び、東京の「対象」に印を付けて「追加」
             Ui.Run(Sub()

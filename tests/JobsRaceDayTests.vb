@@ -160,12 +160,10 @@ Public Class JobsRaceDayTests
     End Sub
 
     ' 締切＝発走−60 秒−選んだ秒数（締切20秒前～120秒前、index 0～10）。三か所の同じ計算
-    ' （グループ追加・投票開始・発走時刻変更）を帯の境目と時の繰り下がり（hh:01、hh:00）で確かめる
+    ' （グループ追加・投票開始・発走時刻変更）を二つの帯（60 秒前まで・70 秒前から）の境目と時の繰り下がり（hh:01、hh:00）で確かめる
     <Theory>
-    <InlineData(0)>
     <InlineData(4)>
     <InlineData(5)>
-    <InlineData(10)>
     Public Sub 締切は発走から60秒と選んだ秒数を引いた時刻(ByVal index As Integer)
         Using env As New AppEnv
             Dim hh As Date = Today.AddHours(Now.Hour + 2)

@@ -1,6 +1,6 @@
 Imports System.Text
 
-' テストデータ：jvdata.md の桁位置で組み立てた JV-Data レコード（Shift_JIS、CRLF 付き）
+' テストデータ：JV-Data の固定長の桁位置（0 起点のバイト位置）で組み立てたレコード（Shift_JIS、CRLF 付き）
 Public Module JvRecords
     Public ReadOnly SJIS As Encoding = Encoding.GetEncoding(932)
 
