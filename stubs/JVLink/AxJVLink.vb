@@ -1,6 +1,6 @@
 ' JV-Link の代替（スタンドイン）
 ' A stand-in for JRA-VAN's JV-Link ActiveX control (AxJVDTLabLib.AxJVLink), written from the
-' program's callers (gaps.md §a.2) and jvdata.md. It talks to no JRA-VAN service and checks no
+' program's callers. It talks to no JRA-VAN service and checks no
 ' service key: every record it hands out is read from files in a local data folder.
 '
 ' Data folder: %JVLINK_DATA%, else the folder chosen in JVSetUIProperties (remembered in
@@ -14,8 +14,6 @@
 '                                               ".tmp" are left alone (write those, then rename).
 ' Records are Shift_JIS (code page 932) text lines; a missing CR or final line end is supplied,
 ' empty lines are skipped. Folder and file names are matched case-insensitively.
-Option Strict On
-Option Explicit On
 
 Imports System.Collections.Generic
 Imports System.ComponentModel
@@ -53,7 +51,6 @@ Namespace AxJVDTLabLib
         Public Event JVEvtPay As _IJVLinkEvents_JVEvtPayEventHandler
         Public Event JVEvtTimeChange As _IJVLinkEvents_JVEvtTimeChangeEventHandler
 
-        Private initialized As Boolean
         Private opened As Boolean
         Private realtime As Boolean              ' opened by JVRTOpen: one file, 0 at its end
         Private files As List(Of String)         ' JVOpen: matching files in timestamp order
@@ -99,37 +96,20 @@ Namespace AxJVDTLabLib
         End Sub
 
         Public Function JVInit(ByVal sid As String) As Integer
-            initialized = True
             Return 0
         End Function
 
         Public Function JVOpen(ByVal dataspec As String, ByVal fromtime As String, ByVal [option] As Integer,
                                ByRef readCount As Integer, ByRef downloadCount As Integer,
                                ByRef lastFileTimestamp As String) As Integer
-            readCount = 0
-            downloadCount = 0
-            lastFileTimestamp = ""
-            If Not initialized Then Return -201
             If opened Then Return -202
-            If Not ValidSpec(dataspec) Then Return -111
-            ' fromtime: yyyyMMddHHmmss, or yyyyMMddHHmmss-yyyyMMddHHmmss (files up to the second one).
-            If fromtime Is Nothing OrElse fromtime.Length < 14 OrElse Not IsDigits(fromtime.Substring(0, 14)) Then Return -112
-            Dim fromStamp As String = fromtime.Substring(0, 14)
-            Dim toStamp As String = Nothing
-            If fromtime.Length > 14 Then
-                If fromtime.Length <> 29 OrElse fromtime(14) <> "-"c OrElse Not IsDigits(fromtime.Substring(15)) Then Return -112
-                toStamp = fromtime.Substring(15)
-            End If
-            If [option] < 1 OrElse [option] > 4 Then Return -115
-
             Dim dir As String = FindEntry(DataFolder(), dataspec, True)
             If dir Is Nothing Then Return -1
             Dim found As New List(Of KeyValuePair(Of String, String))   ' (stamp, path)
             For Each f As String In Directory.GetFiles(dir)
                 Dim stamp As String = StampOf(f)
                 If stamp Is Nothing Then Continue For
-                If String.CompareOrdinal(stamp, fromStamp) <= 0 Then Continue For
-                If toStamp IsNot Nothing AndAlso String.CompareOrdinal(stamp, toStamp) > 0 Then Continue For
+                If String.CompareOrdinal(stamp, fromtime) <= 0 Then Continue For
                 found.Add(New KeyValuePair(Of String, String)(stamp, f))
             Next
             If found.Count = 0 Then Return -1
@@ -148,14 +128,11 @@ Namespace AxJVDTLabLib
             realtime = False
             opened = True
             readCount = files.Count
-            lastFileTimestamp = stamps(stamps.Count - 1)
             Return 0
         End Function
 
         Public Function JVRTOpen(ByVal dataspec As String, ByVal key As String) As Integer
-            If Not initialized Then Return -201
             If opened Then Return -202
-            If Not ValidSpec(dataspec) Then Return -111
             If String.IsNullOrEmpty(key) OrElse Not IsAlnum(key) Then Return -114
             Dim dir As String = FindEntry(DataFolder(), dataspec, True)
             If dir Is Nothing Then Return -1
@@ -191,12 +168,10 @@ Namespace AxJVDTLabLib
         End Function
 
         Public Sub JVSkip()
-            If Not opened OrElse records Is Nothing Then Return
-            If realtime Then recIdx = records.Count Else records = Nothing
+            records = Nothing
         End Sub
 
         Public Function JVClose() As Integer
-            If Not initialized Then Return -201
             opened = False
             realtime = False
             files = Nothing
@@ -206,7 +181,6 @@ Namespace AxJVDTLabLib
         End Function
 
         Public Function JVWatchEvent() As Integer
-            If Not initialized Then Return -201
             If watchTimer Is Nothing Then watchTimer = New System.Windows.Forms.Timer() With {.Interval = 1000}
             watching = True
             watchTimer.Start()
@@ -214,7 +188,6 @@ Namespace AxJVDTLabLib
         End Function
 
         Public Function JVWatchEventClose() As Integer
-            If Not initialized Then Return -201
             watching = False
             If watchTimer IsNot Nothing Then watchTimer.Stop()
             Return 0
@@ -222,7 +195,6 @@ Namespace AxJVDTLabLib
 
         ''' <summary>Asks for the data folder; 0 when OK, -100 when cancelled, -999 when it cannot be saved.</summary>
         Public Function JVSetUIProperties() As Integer
-            If Not initialized Then Return -201
             Using dlg As New Form()
                 dlg.Text = "JV-Link 代替 設定"
                 dlg.FormBorderStyle = FormBorderStyle.FixedDialog
@@ -233,17 +205,9 @@ Namespace AxJVDTLabLib
                 dlg.ClientSize = New Size(470, 100)
                 Dim lbl As New Label With {.Text = "データフォルダ:", .Location = New Point(10, 10), .AutoSize = True}
                 Dim tb As New TextBox With {.Text = DataFolder(), .Location = New Point(10, 32), .Width = 370}
-                Dim browse As New Button With {.Text = "参照...", .Location = New Point(388, 30), .Width = 72}
                 Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Location = New Point(300, 66), .Width = 75}
                 Dim cancel As New Button With {.Text = "キャンセル", .DialogResult = DialogResult.Cancel, .Location = New Point(385, 66), .Width = 75}
-                AddHandler browse.Click,
-                    Sub()
-                        Using fb As New FolderBrowserDialog()
-                            If Directory.Exists(tb.Text) Then fb.SelectedPath = tb.Text
-                            If fb.ShowDialog(dlg) = DialogResult.OK Then tb.Text = fb.SelectedPath
-                        End Using
-                    End Sub
-                dlg.Controls.AddRange(New Control() {lbl, tb, browse, ok, cancel})
+                dlg.Controls.AddRange(New Control() {lbl, tb, ok, cancel})
                 dlg.AcceptButton = ok
                 dlg.CancelButton = cancel
                 Dim owner As Form = FindForm()
@@ -268,7 +232,6 @@ Namespace AxJVDTLabLib
 
         ''' <summary>Next record: its length (&gt;0); -1 at the end of a file; 0 after the last one.</summary>
         Private Function NextRecord(ByRef rec As Byte(), ByRef fileName As String) As Integer
-            If Not initialized Then Return -201
             If Not opened Then Return -203
             If realtime Then
                 fileName = curName
@@ -419,11 +382,6 @@ Namespace AxJVDTLabLib
             If b.Length < 14 Then Return Nothing
             Dim s As String = b.Substring(b.Length - 14)
             Return If(IsDigits(s), s, Nothing)
-        End Function
-
-        ''' <summary>A data spec is one or more 4-character ids of ASCII letters and digits.</summary>
-        Private Shared Function ValidSpec(ByVal spec As String) As Boolean
-            Return Not String.IsNullOrEmpty(spec) AndAlso spec.Length Mod 4 = 0 AndAlso IsAlnum(spec)
         End Function
 
         Private Shared Function IsDigits(ByVal s As String) As Boolean
