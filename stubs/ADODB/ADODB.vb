@@ -2,16 +2,13 @@
 ' Stands in for ADO (the ADODB COM library) over an Access database (Data.accdb), handing every
 ' statement on to SQLite through Mono.Data.Sqlite. Only the members the program uses are here,
 ' plus Command/Parameter for statements that take their values as parameters.
-' Behaviour kept from ADO over Access (see database.md §4.3):
+' Behaviour kept from ADO over Access:
 ' * Yes/No outside quotes becomes 1/0; SELECT [DISTINCT] TOP n ... becomes ... LIMIT n.
 ' * A Recordset reads all its rows at Open (the table may change while it is read); Requery reads again.
-' * Yes/No columns (declared BOOLEAN/YESNO/BIT) come back as Boolean, text as String, whole numbers
+' * Yes/No columns (declared BOOLEAN) come back as Boolean, text as String, whole numbers
 '   as Integer when they fit, NULL as DBNull.Value. Field names are matched case-insensitively.
 ' * BeginTrans/CommitTrans nest by counting; only the outermost pair begins and commits in SQLite.
 ' * Errors are COMExceptions carrying ADO's numbers and messages (3021, 3265, 3704, 3705, 3709).
-Option Strict On
-Option Explicit On
-
 Imports System.Collections.Generic
 Imports System.Globalization
 Imports System.IO
@@ -23,25 +20,16 @@ Imports Mono.Data.Sqlite
 Namespace ADODB
 
     Public Enum CursorTypeEnum
-        adOpenUnspecified = -1
         adOpenForwardOnly = 0
     End Enum
 
     Public Enum LockTypeEnum
-        adLockUnspecified = -1
         adLockReadOnly = 1
         adLockPessimistic = 2
     End Enum
 
     Public Enum DataTypeEnum
-        adEmpty = 0
-        adSmallInt = 2
-        adInteger = 3
-        adDouble = 5
-        adDate = 7
-        adBoolean = 11
         adVarWChar = 202
-        adLongVarWChar = 203
     End Enum
 
     Public Enum ParameterDirectionEnum
@@ -89,18 +77,15 @@ Namespace ADODB
             _db = Nothing
         End Sub
 
-        Public Function Execute(CommandText As String, Optional ByRef RecordsAffected As Object = Nothing, Optional Options As Integer = -1) As Recordset
-            Dim rs As New Recordset()
-            RecordsAffected = rs.Load(Me, CommandText, Nothing)
-            Return rs
-        End Function
+        Public Sub Execute(CommandText As String)
+            Call New Recordset().Load(Me, CommandText, Nothing)
+        End Sub
 
-        Public Function BeginTrans() As Integer
+        Public Sub BeginTrans()
             If _db Is Nothing Then Throw Closed()
             If _level = 0 Then _tx = _db.BeginTransaction()
             _level += 1
-            Return _level
-        End Function
+        End Sub
 
         Public Sub CommitTrans()
             If _db Is Nothing Then Throw Closed()
@@ -112,9 +97,9 @@ Namespace ADODB
             End If
         End Sub
 
-        ' Runs one statement. For a row-returning statement fills names and rows and returns -1;
-        ' otherwise leaves names Nothing and returns the number of rows changed.
-        Friend Function Run(sql As String, params As Parameters, ByRef names As String(), rows As List(Of Object())) As Integer
+        ' Runs one statement. For a row-returning statement fills names and rows;
+        ' otherwise leaves names Nothing.
+        Friend Sub Run(sql As String, params As Parameters, ByRef names As String(), rows As List(Of Object()))
             If _db Is Nothing Then Throw Closed()
             Dim placeholders As Integer
             Using cmd As SqliteCommand = _db.CreateCommand()
@@ -126,7 +111,7 @@ Namespace ADODB
                     cmd.Parameters.Add(New SqliteParameter("@p" & (i + 1).ToString(CultureInfo.InvariantCulture), params(i).SqlValue()))
                 Next
                 Using r As SqliteDataReader = cmd.ExecuteReader()
-                    If r.FieldCount = 0 Then Return r.RecordsAffected
+                    If r.FieldCount = 0 Then Return
                     names = New String(r.FieldCount - 1) {}
                     For i As Integer = 0 To r.FieldCount - 1
                         names(i) = r.GetName(i)
@@ -138,30 +123,29 @@ Namespace ADODB
                         Next
                         rows.Add(row)
                     End While
-                    Return -1
                 End Using
             End Using
-        End Function
+        End Sub
 
         ' The value as ADO over Access would give it, chosen by the column's declared type.
         Private Shared Function ReadValue(r As SqliteDataReader, i As Integer) As Object
             If r.IsDBNull(i) Then Return DBNull.Value
             Dim decl As String = If(r.GetDataTypeName(i), "").ToUpperInvariant()
             Dim v As Object = r.GetValue(i)
-            If decl.Contains("BOOL") OrElse decl = "YESNO" OrElse decl = "BIT" OrElse decl = "LOGICAL" Then
+            If decl.Contains("BOOL") Then
                 If TypeOf v Is Boolean Then Return v
                 Dim s As String = Convert.ToString(v, CultureInfo.InvariantCulture).Trim()
                 Dim d As Double
                 If Double.TryParse(s, NumberStyles.Float, CultureInfo.InvariantCulture, d) Then Return d <> 0
                 Return s.Equals("true", StringComparison.OrdinalIgnoreCase) OrElse s.Equals("yes", StringComparison.OrdinalIgnoreCase)
             End If
-            If decl.Contains("CHAR") OrElse decl.Contains("TEXT") OrElse decl.Contains("CLOB") Then
+            If decl.Contains("TEXT") Then
                 Return If(TypeOf v Is String, v, Convert.ToString(v, CultureInfo.InvariantCulture))
             End If
             If TypeOf v Is Long Then
                 Dim n As Long = CLng(v)
                 If n >= Integer.MinValue AndAlso n <= Integer.MaxValue Then Return CInt(n)
-            ElseIf TypeOf v Is Single OrElse TypeOf v Is Decimal Then
+            ElseIf TypeOf v Is Single Then
                 Return Convert.ToDouble(v, CultureInfo.InvariantCulture)
             End If
             Return v
@@ -175,7 +159,7 @@ Namespace ADODB
             Dim i As Integer = 0
             While i < sql.Length
                 Dim c As Char = sql(i)
-                If c = "'"c OrElse c = """"c OrElse c = "["c Then
+                If c = "'"c OrElse c = "["c Then
                     ' A doubled '' simply closes one quoted run and opens the next.
                     Dim j As Integer = sql.IndexOf(If(c = "["c, "]"c, c), i + 1)
                     If j < 0 Then j = sql.Length - 1
@@ -206,8 +190,7 @@ Namespace ADODB
             Dim s As String = sb.ToString()
             Dim m As Match = Regex.Match(s, "^(\s*SELECT\s+(?:DISTINCT\s+)?)TOP\s+(\d+)\s+", RegexOptions.IgnoreCase)
             If m.Success Then
-                s = m.Groups(1).Value & s.Substring(m.Length).TrimEnd(" "c, ";"c, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf) &
-                    " LIMIT " & m.Groups(2).Value
+                s = m.Groups(1).Value & s.Substring(m.Length) & " LIMIT " & m.Groups(2).Value
             End If
             Return s
         End Function
@@ -217,7 +200,6 @@ Namespace ADODB
         Private ReadOnly _fields As Fields
         Private _conn As Connection
         Private _sql As String
-        Private _params As Parameters
         Private _names As Dictionary(Of String, Integer)
         Private _rows As List(Of Object())
         Private _pos As Integer
@@ -226,31 +208,20 @@ Namespace ADODB
             _fields = New Fields(Me)
         End Sub
 
-        ' Source is a SQL string or a Command (whose connection is used when none is given).
-        Public Sub Open(Optional Source As Object = Nothing, Optional ActiveConnection As Object = Nothing,
-                        Optional CursorType As CursorTypeEnum = CursorTypeEnum.adOpenUnspecified,
-                        Optional LockType As LockTypeEnum = LockTypeEnum.adLockUnspecified,
-                        Optional Options As Integer = -1)
+        Public Sub Open(Source As String, ActiveConnection As Connection,
+                        Optional CursorType As CursorTypeEnum = CursorTypeEnum.adOpenForwardOnly,
+                        Optional LockType As LockTypeEnum = LockTypeEnum.adLockReadOnly)
             If _rows IsNot Nothing Then Throw Raise(3705, "Operation is not allowed when the object is open.")
-            Dim conn As Connection = TryCast(ActiveConnection, Connection)
-            Dim cmd As Command = TryCast(Source, Command)
-            If cmd IsNot Nothing Then
-                Load(If(conn, cmd.ActiveConnection), cmd.CommandText, cmd.Parameters)
-            ElseIf TypeOf Source Is String Then
-                Load(conn, CStr(Source), Nothing)
-            Else
-                Throw New ArgumentException("Source must be a SQL string or a Command.")
-            End If
+            Load(ActiveConnection, Source, Nothing)
         End Sub
 
-        Friend Function Load(conn As Connection, sql As String, params As Parameters) As Integer
+        Friend Sub Load(conn As Connection, sql As String, params As Parameters)
             If conn Is Nothing Then Throw Raise(3709, "The connection cannot be used to perform this operation. It is either closed or invalid in this context.")
             Dim names As String() = Nothing
             Dim rows As New List(Of Object())
-            Dim affected As Integer = conn.Run(sql, params, names, rows)
+            conn.Run(sql, params, names, rows)
             _conn = conn
             _sql = sql
-            _params = params
             If names IsNot Nothing Then
                 _names = New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
                 For i As Integer = 0 To names.Length - 1
@@ -259,8 +230,7 @@ Namespace ADODB
                 _rows = rows
                 _pos = 0
             End If
-            Return affected
-        End Function
+        End Sub
 
         Public Sub Close()
             If _rows Is Nothing Then Throw Closed()
@@ -268,10 +238,10 @@ Namespace ADODB
             _names = Nothing
         End Sub
 
-        Public Sub Requery(Optional Options As Integer = -1)
+        Public Sub Requery()
             If _rows Is Nothing Then Throw Closed()
             _rows = Nothing
-            Load(_conn, _sql, _params)
+            Load(_conn, _sql, Nothing)
         End Sub
 
         Public ReadOnly Property EOF As Boolean
@@ -303,7 +273,7 @@ Namespace ADODB
             Dim n As Integer = -1
             If TypeOf Index Is String Then
                 If Not _names.TryGetValue(CStr(Index), n) Then n = -1
-            ElseIf Index IsNot Nothing Then
+            Else
                 n = Convert.ToInt32(Index, CultureInfo.InvariantCulture)
             End If
             If n < 0 OrElse n >= _names.Count Then
@@ -367,18 +337,14 @@ Namespace ADODB
             End Get
         End Property
 
-        Public Function CreateParameter(Optional Name As String = "", Optional Type As DataTypeEnum = DataTypeEnum.adEmpty,
-                                        Optional Direction As ParameterDirectionEnum = ParameterDirectionEnum.adParamInput,
-                                        Optional Size As Integer = 0, Optional Value As Object = Nothing) As Parameter
-            Return New Parameter With {.Name = Name, .Type = Type, .Direction = Direction, .Size = Size, .Value = Value}
+        Public Function CreateParameter(Name As String, Type As DataTypeEnum, Direction As ParameterDirectionEnum,
+                                        Size As Integer, Value As Object) As Parameter
+            Return New Parameter With {.Value = Value}
         End Function
 
-        ' Runs CommandText; a SELECT gives an open Recordset, anything else a closed one.
-        Public Function Execute(Optional ByRef RecordsAffected As Object = Nothing) As Recordset
-            Dim rs As New Recordset()
-            RecordsAffected = rs.Load(ActiveConnection, CommandText, _parameters)
-            Return rs
-        End Function
+        Public Sub Execute()
+            Call New Recordset().Load(ActiveConnection, CommandText, _parameters)
+        End Sub
     End Class
 
     Public Class Parameters
@@ -402,36 +368,12 @@ Namespace ADODB
     End Class
 
     Public Class Parameter
-        Public Property Name As String
-        Public Property Type As DataTypeEnum
-        Public Property Direction As ParameterDirectionEnum = ParameterDirectionEnum.adParamInput
-        Public Property Size As Integer
         Public Property Value As Object
 
-        ' The value as SQLite should store it: Booleans as 1/0, dates as yyyy/MM/dd text.
+        ' The value as SQLite should store it: text (adVarWChar); Nothing as NULL.
         Friend Function SqlValue() As Object
-            If Value Is Nothing OrElse TypeOf Value Is DBNull Then Return DBNull.Value
-            Dim c As CultureInfo = CultureInfo.CurrentCulture
-            Select Case Type
-                Case DataTypeEnum.adVarWChar, DataTypeEnum.adLongVarWChar
-                    If TypeOf Value Is Date Then Return DateText(CDate(Value))
-                    Return Convert.ToString(Value, c)
-                Case DataTypeEnum.adInteger, DataTypeEnum.adSmallInt
-                    Return Convert.ToInt32(Value, c)
-                Case DataTypeEnum.adDouble
-                    Return Convert.ToDouble(Value, c)
-                Case DataTypeEnum.adBoolean
-                    Return If(Convert.ToBoolean(Value, c), 1, 0)
-                Case DataTypeEnum.adDate
-                    Return DateText(Convert.ToDateTime(Value, c))
-            End Select
-            If TypeOf Value Is Boolean Then Return If(CBool(Value), 1, 0)
-            If TypeOf Value Is Date Then Return DateText(CDate(Value))
-            Return Value
-        End Function
-
-        Private Shared Function DateText(d As Date) As String
-            Return d.ToString(If(d.TimeOfDay = TimeSpan.Zero, "yyyy/MM/dd", "yyyy/MM/dd HH:mm:ss"), CultureInfo.InvariantCulture)
+            If Value Is Nothing Then Return DBNull.Value
+            Return Convert.ToString(Value, CultureInfo.CurrentCulture)
         End Function
     End Class
 
