@@ -25,7 +25,7 @@ Namespace FarPoint.Win.Spread
         Private _syncing As Boolean
         Private _topRow As Integer = -1
 
-        Public Event CellClick As CellClickEventHandler
+        Public Event CellClick(sender As Object, e As CellClickEventArgs)
 
         Public Sub New()
             With _grid
@@ -60,16 +60,11 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
-        ''' <summary>表示中のシート（既定は最初に加えたシート）。</summary>
-        Public Property ActiveSheet As SheetView
+        ''' <summary>表示中のシート（最初に加えたシート）。</summary>
+        Public ReadOnly Property ActiveSheet As SheetView
             Get
                 Return _sheet
             End Get
-            Set(value As SheetView)
-                If value IsNot Nothing AndAlso Not _sheets.Contains(value) Then _sheets.Add(value)
-                _sheet = value
-                MarkDirty(True)
-            End Set
         End Property
 
         ''' <summary>スクロールバーの出し方（Never で出さない。次の反映で効く）。</summary>
@@ -95,26 +90,18 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Private Sub Sheets_ListChanged() Handles _sheets.ListChanged
-            If _sheet Is Nothing OrElse Not _sheets.Contains(_sheet) Then ActiveSheet = If(_sheets.Count > 0, _sheets(0), Nothing)
+            If _sheet Is Nothing Then _sheet = _sheets(0)
         End Sub
 
         Private Sub Sheet_Changed(rows As Boolean) Handles _sheet.Changed
             MarkDirty(rows)
         End Sub
 
-        ''' <summary>印を付け、50 ミリ秒後に UI スレッドでまとめて反映する（どのスレッドから呼ばれてもよい）。</summary>
+        ''' <summary>印を付け、50 ミリ秒後にまとめて反映する（プログラムはシートを UI スレッドからだけ変える）。</summary>
         Private Sub MarkDirty(rows As Boolean)
             If rows Then _rowsDirty = True
             If _initDepth > 0 OrElse Not IsHandleCreated OrElse IsDisposed Then Return
-            If Not InvokeRequired Then
-                _timer.Start()
-            Else
-                Try
-                    BeginInvoke(New MethodInvoker(Sub() _timer.Start()))
-                Catch ex As Exception
-                    ' 閉じかけのときは反映しない
-                End Try
-            End If
+            _timer.Start()
         End Sub
 
         Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
@@ -176,7 +163,6 @@ Namespace FarPoint.Win.Spread
                     Dim w As Single = If(col Is Nothing, sh.Columns.Default.Width, col.Width)
                     g.Visible = w > 0
                     If w > 0 Then g.Width = Math.Max(2, CInt(w))
-                    g.Resizable = If(col Is Nothing OrElse col.Resizable, DataGridViewTriState.True, DataGridViewTriState.False)
                     Dim hs As CellStyleData = sh.ColumnHeader.Cells.HeaderStyle(0, c, False)
                     Dim ha As CellHorizontalAlignment = If(hs Is Nothing OrElse hs.HAlign = CellHorizontalAlignment.General, CellHorizontalAlignment.Center, hs.HAlign)
                     g.HeaderCell.Style.Alignment = ToAlignment(ha, If(hs?.VAlign, CellVerticalAlignment.General))
@@ -184,7 +170,7 @@ Namespace FarPoint.Win.Spread
                 Next
 
                 ' 見出し・既定の色（スキンの色は ActiveSkin を入れたときに既定スタイルへ写してある）
-                Dim skin As SheetSkin = TryCast(sh.ActiveSkin, SheetSkin)
+                Dim skin As SheetSkin = sh.ActiveSkin
                 If _grid.ColumnHeadersVisible <> sh.ColumnHeader.Visible Then _grid.ColumnHeadersVisible = sh.ColumnHeader.Visible
                 Dim hh As Integer = Math.Max(4, CInt(sh.ColumnHeader.Rows.Items(0).Height))
                 If _grid.ColumnHeadersHeight <> hh Then _grid.ColumnHeadersHeight = hh
@@ -196,12 +182,7 @@ Namespace FarPoint.Win.Spread
                 CopyStyle(_grid.RowHeadersDefaultCellStyle, sh.RowHeader.DefaultStyle, SystemColors.Control, SystemColors.ControlText)
                 _grid.TopLeftHeaderCell.Style.BackColor = OrDefault(sh.SheetCornerStyle.BackColor, _grid.RowHeadersDefaultCellStyle.BackColor)
                 CopyStyle(_grid.DefaultCellStyle, sh.DefaultStyle, SystemColors.Window, SystemColors.WindowText)
-                _grid.BackgroundColor = OrDefault(skin?.BackColor, SystemColors.AppWorkspace)
                 _grid.GridColor = OrDefault(skin?.GridLineColor, SystemColors.ControlDark)
-                Dim borders() As DataGridViewCellBorderStyle = {DataGridViewCellBorderStyle.None, DataGridViewCellBorderStyle.SingleHorizontal,
-                                                                DataGridViewCellBorderStyle.SingleVertical, DataGridViewCellBorderStyle.Single}
-                Dim border As DataGridViewCellBorderStyle = borders(If(skin Is Nothing, GridLines.Both, skin.GridLines))
-                If _grid.CellBorderStyle <> border Then _grid.CellBorderStyle = border
                 _grid.DefaultCellStyle.SelectionBackColor = OrDefault(skin?.SelectionBackColor, SystemColors.Highlight)
                 _grid.DefaultCellStyle.SelectionForeColor = OrDefault(skin?.SelectionForeColor, SystemColors.HighlightText)
                 Dim mode As DataGridViewSelectionMode = If(sh.OperationMode = OperationMode.Normal, DataGridViewSelectionMode.CellSelect, DataGridViewSelectionMode.FullRowSelect)
@@ -248,7 +229,7 @@ Namespace FarPoint.Win.Spread
 
         Private Shared Function ToAlignment(h As CellHorizontalAlignment, v As CellVerticalAlignment) As DataGridViewContentAlignment
             Dim col As Integer = If(h = CellHorizontalAlignment.Right, 2, If(h = CellHorizontalAlignment.Center, 1, 0))
-            Dim row As Integer = If(v = CellVerticalAlignment.Top, 0, If(v = CellVerticalAlignment.Bottom, 2, 1))
+            Dim row As Integer = If(v = CellVerticalAlignment.Top, 0, 1)
             Return CType(1 << (row * 4 + col), DataGridViewContentAlignment)
         End Function
 
@@ -271,7 +252,7 @@ Namespace FarPoint.Win.Spread
         Private Sub Grid_CellValuePushed(sender As Object, e As DataGridViewCellValueEventArgs) Handles _grid.CellValuePushed
             Dim sh As SheetView = _sheet
             If sh Is Nothing OrElse IsCheckColumn(e.ColumnIndex) OrElse e.RowIndex >= sh.RowCount OrElse sh.IsLocked(e.RowIndex, e.ColumnIndex) Then Return
-            Dim ct As ICellType = sh.CellTypeOf(e.RowIndex, e.ColumnIndex)
+            Dim ct As BaseCellType = sh.CellTypeOf(e.RowIndex, e.ColumnIndex)
             Dim v As Object = e.Value
             If ct IsNot Nothing Then
                 If Not ct.ParseEdit(e.Value, v) Then Return
@@ -327,7 +308,7 @@ Namespace FarPoint.Win.Spread
             Dim row As Row = sh.RowList(e.RowIndex)
             Dim s As CellStyleData = row.Style(e.ColumnIndex, False)
             Dim col As Column = sh.Columns.Peek(e.ColumnIndex)
-            Dim alt As Color = If(TryCast(sh.ActiveSkin, SheetSkin)?.AlternatingRowColor, Color.Empty)
+            Dim alt As Color = If(sh.ActiveSkin?.AlternatingRowColor, Color.Empty)
             Dim back As Color = If(s?.BackColor, Color.Empty)
             If back.IsEmpty AndAlso col IsNot Nothing Then back = col.BackColor
             If back.IsEmpty AndAlso e.RowIndex Mod 2 = 1 Then back = alt
@@ -402,7 +383,7 @@ Namespace FarPoint.Win.Spread
             If _sheet Is Nothing Then Return
             If e.RowIndex >= 0 AndAlso e.RowIndex < _sheet.RowCount Then _sheet.ActiveRowIndex = e.RowIndex
             If e.Button = MouseButtons.Left Then ToggleCheck(e.RowIndex, e.ColumnIndex)
-            RaiseEvent CellClick(Me, New CellClickEventArgs(e.RowIndex, e.ColumnIndex, e.Button, e.RowIndex < 0, e.ColumnIndex < 0))
+            RaiseEvent CellClick(Me, New CellClickEventArgs())
         End Sub
 
         ''' <summary>キーボードで動かしたときも選択行を追う。</summary>
@@ -418,17 +399,14 @@ Namespace FarPoint.Win.Spread
         ' ---- Excel 書き出し ----
 
         ''' <summary>
-        ''' アクティブシートを SpreadsheetML 2003（XML の Excel ブック）で書き出す。
-        ''' ColumnHeaders で列見出しの行、RowHeaders で行見出しの列（独自のラベルがあるときだけ）を付ける。
+        ''' アクティブシートを SpreadsheetML 2003（XML の Excel ブック）で書き出す。先頭に列見出しの行を付ける
+        ''' （書き出すログのシートには行ラベルが無いので、行見出しの列は付けない）。
         ''' 数値は数値、日付は日付、真偽値は真偽値、その他は文字列として書く。成功なら True。
         ''' Windows の区切り "\" は、この OS の区切りに直す。
         ''' </summary>
         Public Function SaveExcel(fileName As String, saveFlags As FarPoint.Excel.ExcelSaveFlags) As Boolean
             Dim sh As SheetView = _sheet
-            If sh Is Nothing OrElse String.IsNullOrEmpty(fileName) Then Return False
             If Path.DirectorySeparatorChar <> "\"c Then fileName = fileName.Replace("\"c, Path.DirectorySeparatorChar)
-            Dim colHead As Boolean = (saveFlags And FarPoint.Excel.ExcelSaveFlags.ColumnHeaders) <> 0
-            Dim rowHead As Boolean = (saveFlags And FarPoint.Excel.ExcelSaveFlags.RowHeaders) <> 0 AndAlso sh.RowList.Any(Function(r) r.Label IsNot Nothing)
             Const Head As String = "<Cell ss:StyleID=""h""><Data ss:Type=""String"">"
             Try
                 Dim sb As New StringBuilder()
@@ -436,22 +414,18 @@ Namespace FarPoint.Win.Spread
                 sb.AppendLine("<?mso-application progid=""Excel.Sheet""?>")
                 sb.AppendLine("<Workbook xmlns=""urn:schemas-microsoft-com:office:spreadsheet"" xmlns:ss=""urn:schemas-microsoft-com:office:spreadsheet"">")
                 sb.AppendLine(" <Styles><Style ss:ID=""h""><Font ss:Bold=""1""/></Style><Style ss:ID=""d""><NumberFormat ss:Format=""General Date""/></Style></Styles>")
-                sb.AppendLine(" <Worksheet ss:Name=""" & Xml(SheetTitle(sh.SheetName)) & """>")
+                sb.AppendLine(" <Worksheet ss:Name=""" & Xml(sh.SheetName) & """>")
                 sb.AppendLine("  <Table>")
-                If rowHead Then sb.AppendLine("   <Column ss:Width=""" & Num(sh.RowHeader.Columns.Get(0).Width * 0.75) & """/>")
                 For c As Integer = 0 To sh.ColumnCount - 1
                     sb.AppendLine("   <Column ss:Width=""" & Num(If(sh.Columns.Peek(c)?.Width, sh.Columns.Default.Width) * 0.75) & """/>")
                 Next
-                If colHead Then
-                    sb.Append("   <Row>").Append(If(rowHead, "<Cell/>", ""))
-                    For c As Integer = 0 To sh.ColumnCount - 1
-                        sb.Append(Head).Append(Xml(sh.ColumnLabel(c))).Append("</Data></Cell>")
-                    Next
-                    sb.AppendLine("</Row>")
-                End If
+                sb.Append("   <Row>")
+                For c As Integer = 0 To sh.ColumnCount - 1
+                    sb.Append(Head).Append(Xml(sh.ColumnLabel(c))).Append("</Data></Cell>")
+                Next
+                sb.AppendLine("</Row>")
                 For r As Integer = 0 To sh.RowCount - 1
                     sb.Append("   <Row>")
-                    If rowHead Then sb.Append(Head).Append(Xml(sh.RowLabel(r))).Append("</Data></Cell>")
                     For c As Integer = 0 To sh.ColumnCount - 1
                         sb.Append(CellXml(sh.GetValue(r, c)))
                     Next
@@ -479,13 +453,6 @@ Namespace FarPoint.Win.Spread
 
         Private Shared Function Num(d As Double) As String
             Return d.ToString("0.##", CultureInfo.InvariantCulture)
-        End Function
-
-        ''' <summary>Excel のシート名に使えない文字を除き、31 文字までにする。</summary>
-        Private Shared Function SheetTitle(name As String) As String
-            Dim t As String = New String(If(name, "").Where(Function(ch) "[]:*?/\".IndexOf(ch) < 0).ToArray()).Trim("'"c)
-            If t.Length = 0 Then t = "Sheet1"
-            Return If(t.Length > 31, t.Substring(0, 31), t)
         End Function
 
         ''' <summary>XML の特殊文字を逃がし、XML に置けない制御文字は捨てる。</summary>

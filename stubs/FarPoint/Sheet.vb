@@ -15,10 +15,9 @@ Namespace FarPoint.Win.Spread
         Public ForeColor As Color = Color.Empty
         Public Font As Font
         Public Locked As Boolean?
-        Public CellType As ICellType
+        Public CellType As BaseCellType
         Public HAlign As CellHorizontalAlignment = CellHorizontalAlignment.General
         Public VAlign As CellVerticalAlignment = CellVerticalAlignment.General
-        Public Value As Object      ' 見出しセルでラベル以外の位置に入れた値
     End Class
 
     ''' <summary>行: 高さ・ラベル・フォントと、その行のセルの値とスタイル。</summary>
@@ -34,7 +33,7 @@ Namespace FarPoint.Win.Spread
         ''' <summary>高さ。設定が無ければ Rows.Default の高さ。</summary>
         Public Property Height As Single
             Get
-                If _height >= 0 OrElse _owner.Default Is Nothing Then Return Math.Max(_height, 0)
+                If _height >= 0 Then Return _height
                 Return _owner.Default.Height
             End Get
             Set(value As Single)
@@ -58,10 +57,6 @@ Namespace FarPoint.Win.Spread
             If Styles(col) Is Nothing AndAlso create Then Styles(col) = New CellStyleData()
             Return Styles(col)
         End Function
-        Friend Sub Truncate(columns As Integer)
-            If Values IsNot Nothing AndAlso Values.Length > columns Then ReDim Preserve Values(columns - 1)
-            If Styles IsNot Nothing AndAlso Styles.Length > columns Then ReDim Preserve Styles(columns - 1)
-        End Sub
     End Class
 
     ''' <summary>列: 幅・ラベル・セル型・ロックなど、列の全セルに効く設定。</summary>
@@ -75,7 +70,7 @@ Namespace FarPoint.Win.Spread
         ''' <summary>幅（ピクセル）。設定が無ければ Columns.Default の幅。0 なら表示しない。</summary>
         Public Property Width As Single
             Get
-                If _width >= 0 OrElse _owner.Default Is Nothing Then Return Math.Max(_width, 0)
+                If _width >= 0 Then Return _width
                 Return _owner.Default.Width
             End Get
             Set(value As Single)
@@ -83,13 +78,13 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
         Public Property Label As String
-        Public Property CellType As ICellType
+        Public Property CellType As BaseCellType
         Public Property Locked As Boolean
         Public Property Font As Font
         Public Property BackColor As Color = Color.Empty
         Public Property HorizontalAlignment As CellHorizontalAlignment
         Public Property VerticalAlignment As CellVerticalAlignment
-        Public Property Resizable As Boolean = True
+        Public Property Resizable As Boolean
         Public Property DataField As String
         Public Property VisualStyles As FarPoint.Win.VisualStyles
     End Class
@@ -103,7 +98,6 @@ Namespace FarPoint.Win.Spread
         ''' <summary>設定の無い列が使う既定値（幅）。</summary>
         Public ReadOnly Property [Default] As Column
         Public Function [Get](column As Integer) As Column
-            If column < 0 Then Throw New ArgumentOutOfRangeException(NameOf(column))
             While Items.Count <= column
                 Items.Add(New Column(Me))
             End While
@@ -123,7 +117,6 @@ Namespace FarPoint.Win.Spread
         ''' <summary>設定の無い行が使う既定値（高さ）。</summary>
         Public ReadOnly Property [Default] As Row
         Public Function [Get](row As Integer) As Row
-            If row < 0 OrElse row >= Items.Count Then Throw New ArgumentOutOfRangeException(NameOf(row))
             Return Items(row)
         End Function
     End Class
@@ -205,7 +198,7 @@ Namespace FarPoint.Win.Spread
             Get
                 If IsData Then Return Sheet.GetValue(_row, _col)
                 If IsLabel Then Return If(_cells.Area = CellArea.ColumnHeader, Sheet.Columns.Get(_col).Label, Sheet.RowList(_row).Label)
-                Return Style(False)?.Value
+                Return Nothing
             End Get
             Set(value As Object)
                 If IsData Then
@@ -214,26 +207,22 @@ Namespace FarPoint.Win.Spread
                     Dim text As String = If(value Is Nothing, Nothing, SheetView.ValueToText(value))
                     If _cells.Area = CellArea.ColumnHeader Then Sheet.Columns.Get(_col).Label = text Else Sheet.RowList(_row).Label = text
                     Sheet.NotifyChanged(False)
-                Else
-                    Edit(Sub(s) s.Value = value)
                 End If
             End Set
         End Property
-        ''' <summary>表示される文字列（セル型の書式つき）。代入すると文字列が値になる。</summary>
+        ''' <summary>値の文字列。代入すると文字列が値になる。</summary>
         Public Property Text As String
             Get
-                Return If(IsData, Sheet.GetText(_row, _col), SheetView.ValueToText(Value))
+                Return SheetView.ValueToText(Value)
             End Get
             Set(value As String)
                 Me.Value = value
             End Set
         End Property
-        ''' <summary>セル自身の背景色、無ければ列の背景色（どちらも無ければ Color.Empty）。</summary>
+        ''' <summary>セル自身の背景色（無ければ Color.Empty）。</summary>
         Public Property BackColor As Color
             Get
-                Dim c As Color = If(Style(False)?.BackColor, Color.Empty)
-                If c.IsEmpty AndAlso IsData AndAlso Sheet.Columns.Peek(_col) IsNot Nothing Then c = Sheet.Columns.Peek(_col).BackColor
-                Return c
+                Return If(Style(False)?.BackColor, Color.Empty)
             End Get
             Set(value As Color)
                 Edit(Sub(s) s.BackColor = value)
@@ -247,44 +236,27 @@ Namespace FarPoint.Win.Spread
                 Edit(Sub(s) s.ForeColor = value)
             End Set
         End Property
-        Public Property Font As Font
-            Get
-                Return Style(False)?.Font
-            End Get
+        Public WriteOnly Property Font As Font
             Set(value As Font)
                 Edit(Sub(s) s.Font = value)
             End Set
         End Property
-        ''' <summary>セル自身に設定があればそれ、無ければ列の Locked。</summary>
-        Public Property Locked As Boolean
-            Get
-                Return Not IsData OrElse Sheet.IsLocked(_row, _col)
-            End Get
+        Public WriteOnly Property Locked As Boolean
             Set(value As Boolean)
                 Edit(Sub(s) s.Locked = value)
             End Set
         End Property
-        ''' <summary>セル自身のセル型、無ければ列のセル型。</summary>
-        Public Property CellType As ICellType
-            Get
-                Return If(IsData, Sheet.CellTypeOf(_row, _col), Style(False)?.CellType)
-            End Get
-            Set(value As ICellType)
+        Public WriteOnly Property CellType As BaseCellType
+            Set(value As BaseCellType)
                 Edit(Sub(s) s.CellType = value)
             End Set
         End Property
-        Public Property HorizontalAlignment As CellHorizontalAlignment
-            Get
-                Return If(Style(False)?.HAlign, CellHorizontalAlignment.General)
-            End Get
+        Public WriteOnly Property HorizontalAlignment As CellHorizontalAlignment
             Set(value As CellHorizontalAlignment)
                 Edit(Sub(s) s.HAlign = value)
             End Set
         End Property
-        Public Property VerticalAlignment As CellVerticalAlignment
-            Get
-                Return If(Style(False)?.VAlign, CellVerticalAlignment.General)
-            End Get
+        Public WriteOnly Property VerticalAlignment As CellVerticalAlignment
             Set(value As CellVerticalAlignment)
                 Edit(Sub(s) s.VAlign = value)
             End Set
@@ -326,20 +298,12 @@ Namespace FarPoint.Win.Spread
         Inherits System.Collections.ObjectModel.Collection(Of SheetView)
         Friend Event ListChanged()
         Public Sub AddRange(sheets As SheetView())
-            For Each s As SheetView In If(sheets, New SheetView() {})
-                If s IsNot Nothing Then Add(s)
+            For Each s As SheetView In sheets
+                Add(s)
             Next
         End Sub
         Protected Overrides Sub InsertItem(index As Integer, item As SheetView)
             MyBase.InsertItem(index, item)
-            RaiseEvent ListChanged()
-        End Sub
-        Protected Overrides Sub RemoveItem(index As Integer)
-            MyBase.RemoveItem(index)
-            RaiseEvent ListChanged()
-        End Sub
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
             RaiseEvent ListChanged()
         End Sub
     End Class
@@ -351,7 +315,7 @@ Namespace FarPoint.Win.Spread
         Friend RowList As List(Of Row)
         Private _columnCount As Integer
         Private _activeRow As Integer = -1
-        Private _skin As ISheetSkin
+        Private _skin As SheetSkin
         Private _initDepth As Integer
 
         ''' <summary>表示側への知らせ。rows = 行の並び・数や列数が変わった（False なら値や書式だけ）。</summary>
@@ -376,10 +340,6 @@ Namespace FarPoint.Win.Spread
             _skin = Nothing
             OperationMode = OperationMode.Normal
             SheetName = Nothing
-            ReferenceStyle = Model.ReferenceStyle.A1
-            AutoCalculation = True
-            RestrictRows = False
-            RestrictColumns = False
             NotifyChanged(True)
         End Sub
 
@@ -411,11 +371,11 @@ Namespace FarPoint.Win.Spread
         Public ReadOnly Property RowHeader As RowHeader
 
         ''' <summary>スキン。代入するとその配色を既定スタイルへ写す（後から個別に上書きできる）。</summary>
-        Public Property ActiveSkin As ISheetSkin
+        Public Property ActiveSkin As SheetSkin
             Get
                 Return _skin
             End Get
-            Set(value As ISheetSkin)
+            Set(value As SheetSkin)
                 _skin = value
                 If value IsNot Nothing Then value.Apply(Me)
                 NotifyChanged(False)
@@ -443,7 +403,7 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        ''' <summary>列数。減らすと右端の列の値・スタイル・列設定を捨てる。</summary>
+        ''' <summary>列数（プログラムは新しいシートに一度だけ入れる）。</summary>
         Public Property ColumnCount As Integer
             Get
                 Return _columnCount
@@ -451,12 +411,6 @@ Namespace FarPoint.Win.Spread
             Set(value As Integer)
                 value = Math.Max(0, value)
                 If value = _columnCount Then Return
-                If value < _columnCount Then
-                    For Each r As Row In RowList
-                        r.Truncate(value)
-                    Next
-                    If Columns.Items.Count > value Then Columns.Items.RemoveRange(value, Columns.Items.Count - value)
-                End If
                 _columnCount = value
                 NotifyChanged(True)
             End Set
@@ -507,7 +461,7 @@ Namespace FarPoint.Win.Spread
         ''' <summary>
         ''' 行 row から count 行を、キーの順に並べ替える（安定）。行全体（値とセルのスタイル、ラベル）が動く。
         ''' 両方が数値（数値の文字列を含む）なら数値として、日付同士は日付として、それ以外は文字列（序数比較）として比べる。
-        ''' 数値は文字列より前。空（Nothing、DBNull、空白だけの文字列）は昇順・降順とも最後。
+        ''' 数値は文字列より前。空（Nothing、DBNull、空白だけの文字列）は最後。昇順だけ（プログラムは降順を使わない）。
         ''' </summary>
         Public Sub SortRows(row As Integer, count As Integer, sortInfo As SortInfo())
             If sortInfo Is Nothing OrElse row < 0 OrElse row >= RowList.Count Then Return
@@ -518,7 +472,7 @@ Namespace FarPoint.Win.Spread
             Dim idx() As Integer = Enumerable.Range(0, count).ToArray()
             Array.Sort(idx, Function(a As Integer, b As Integer) As Integer
                                 For Each k As SortInfo In keys
-                                    Dim c As Integer = CompareValues(CellOf(part(a), k.Index), CellOf(part(b), k.Index), k.Ascending)
+                                    Dim c As Integer = CompareValues(CellOf(part(a), k.Index), CellOf(part(b), k.Index))
                                     If c <> 0 Then Return c
                                 Next
                                 Return a.CompareTo(b)
@@ -534,7 +488,7 @@ Namespace FarPoint.Win.Spread
             Return r.Values(col)
         End Function
 
-        Private Shared Function CompareValues(a As Object, b As Object, ascending As Boolean) As Integer
+        Private Shared Function CompareValues(a As Object, b As Object) As Integer
             Dim ea As Boolean = IsEmptyValue(a), eb As Boolean = IsEmptyValue(b)
             If ea OrElse eb Then Return If(ea = eb, 0, If(ea, 1, -1))
             Dim da, db As Double
@@ -549,7 +503,7 @@ Namespace FarPoint.Win.Spread
             Else
                 r = String.CompareOrdinal(ValueToText(a), ValueToText(b))
             End If
-            Return If(ascending, r, -r)
+            Return r
         End Function
 
         ' ---- 表示・書き出しのための解決（Friend） ----
@@ -561,7 +515,7 @@ Namespace FarPoint.Win.Spread
             Return c IsNot Nothing AndAlso c.Locked
         End Function
 
-        Friend Function CellTypeOf(row As Integer, column As Integer) As ICellType
+        Friend Function CellTypeOf(row As Integer, column As Integer) As BaseCellType
             Dim s As CellStyleData = If(row >= 0 AndAlso row < RowList.Count, RowList(row).Style(column, False), Nothing)
             If s IsNot Nothing AndAlso s.CellType IsNot Nothing Then Return s.CellType
             Return Columns.Peek(column)?.CellType
@@ -569,16 +523,15 @@ Namespace FarPoint.Win.Spread
 
         ''' <summary>セルの表示文字列（セル型の書式つき）。</summary>
         Friend Function GetText(row As Integer, column As Integer) As String
-            Dim ct As ICellType = CellTypeOf(row, column)
+            Dim ct As BaseCellType = CellTypeOf(row, column)
             Dim v As Object = GetValue(row, column)
             Return If(ct Is Nothing, ValueToText(v), ct.FormatValue(v))
         End Function
 
-        ''' <summary>列見出しの表示文字列。ラベルが無ければ A, B, ...（R1C1 なら 1, 2, ...）。</summary>
+        ''' <summary>列見出しの表示文字列。ラベルが無ければ A, B, ...（プログラムのシートは最後に A1 にする）。</summary>
         Friend Function ColumnLabel(column As Integer) As String
             Dim label As String = Columns.Peek(column)?.Label
             If label IsNot Nothing Then Return label
-            If ReferenceStyle = Model.ReferenceStyle.R1C1 Then Return (column + 1).ToString()
             Dim s As String = ""
             Dim n As Integer = column + 1
             While n > 0
