@@ -47,8 +47,7 @@ Public Class JobsMasterTests
 
     ' 今日の東京（05）に 2 レース、発走はこれから（23 時台の終わりは 23:59 に寄せる）
     Private Shared Sub AddToday(ByVal env As AppEnv)
-        Dim t As Func(Of Integer, String) = Function(m) If(Now.AddMinutes(m).Date = Today, Now.AddMinutes(m).ToString("HHmm"), "2359")
-        env.AddRaceFile(RA(Today, "05", 1, t(20)), RA(Today, "05", 2, t(40)))
+        env.AddRaceFile(RA(Today, "05", 1, Hhmm(Now.AddMinutes(20))), RA(Today, "05", 2, Hhmm(Now.AddMinutes(40))))
     End Sub
 
     ' 「投票条件作成」で frm_condition を開く。Load は行ごとに DoEvents するので、最後に書く lbl_MaxNo（設計時は "Label25"）まで待つ
@@ -83,6 +82,14 @@ Public Class JobsMasterTests
         If saved Then Assert.True(Ui.WaitFor(Function() Not Cond.Button5.Enabled))
     End Sub
 
+    ' 一覧の一行目を選んで「編集」
+    Private Shared Sub EditFirst()
+        Ui.Run(Sub()
+                   Cond.FpSpread1.ActiveSheet.ActiveRowIndex = 0
+                   Cond.Button2.PerformClick()
+               End Sub)
+    End Sub
+
     Private Shared Function CondRows() As Integer
         Return Ui.Run(Function() Cond.FpSpread1.ActiveSheet.RowCount)
     End Function
@@ -109,11 +116,8 @@ Public Class JobsMasterTests
             Assert.Equal(2, CondRows)
 
             ' 一行目を編集：利益金額を 4 に
-            Ui.Run(Sub()
-                       Cond.FpSpread1.ActiveSheet.ActiveRowIndex = 0
-                       Cond.Button2.PerformClick()
-                       Cond.txt_Profits.Text = "4"
-                   End Sub)
+            EditFirst()
+            Ui.Run(Sub() Cond.txt_Profits.Text = "4")
             Save("更新しました。")
             Assert.Equal("2|単勝5番人気|2.0" & vbLf & "3|単勝3番人気|4.0", env.Query("SELECT 条件NO,条件名,利益金額 FROM TT_Condition ORDER BY 条件NO"))
             Assert.Equal(2, CondRows)
@@ -137,11 +141,8 @@ Public Class JobsMasterTests
             OpenCondition()
             NewTan("単勝3番人気", 2)
             Save("正常に登録されました。")
-            Ui.Run(Sub()
-                       Cond.FpSpread1.ActiveSheet.ActiveRowIndex = 0
-                       Cond.Button2.PerformClick()
-                       Assert.Equal({"T3", "1", "2"}, {Cond.cmb_Tan.Text, Cond.txt_IniMoney.Text, Cond.txt_Profits.Text})
-                   End Sub)
+            EditFirst()
+            Ui.Run(Sub() Assert.Equal({"T3", "1", "2"}, {Cond.cmb_Tan.Text, Cond.txt_IniMoney.Text, Cond.txt_Profits.Text}))
         End Using
     End Sub
 
@@ -181,11 +182,8 @@ Public Class JobsMasterTests
             AddCondAndGroup(env)
             env.StartMain()
             OpenCondition()
-            Ui.Run(Sub()
-                       Cond.FpSpread1.ActiveSheet.ActiveRowIndex = 0
-                       Cond.Button2.PerformClick()
-                       Cond.txt_Profits.Text = "3"
-                   End Sub)
+            EditFirst()
+            Ui.Run(Sub() Cond.txt_Profits.Text = "3")
             Save("更新しました。")
             Assert.Equal("2|2|単勝3番人気|3.0|1|5000.0|0", env.Query("SELECT Condition_ID,条件NO,条件名,利益金額,利益終了,利益終了金額,損終了 FROM TT_Condition"))
             Assert.Equal("2|2", env.Query("SELECT Condition_ID,条件NO FROM TT_Group"))

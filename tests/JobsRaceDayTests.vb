@@ -4,13 +4,6 @@ Imports System.IO
 <Collection("UI")>
 Public Class JobsRaceDayTests
 
-    ' 今日のうちに収まる発走時刻 hhmm（分単位）
-    Private Shared Function Hhmm(ByVal t As Date) As String
-        If t < Today Then t = Today
-        If t >= Today.AddDays(1) Then t = Today.AddMinutes(24 * 60 - 1)
-        Return t.ToString("HHmm")
-    End Function
-
     ' 時刻変更（TC、45 バイト）を JVRTOpen("0B16", key) の置き場に置き、JVEvtTimeChange を起こす
     Private Shared Sub TimeChange(ByVal env As AppEnv, ByVal jyo As String, ByVal race As Integer, ByVal before As String, ByVal after As String)
         Dim b() As Byte = NewRec("TC", 45, Today, jyo, race)

@@ -31,4 +31,11 @@ Public Module JvRecords
         Put(b, 697, "1600") : Put(b, 705, "11") : Put(b, 873, hasso) : Put(b, 881, "16") : Put(b, 883, "14")
         Return b
     End Function
+
+    ' 今日のうちに収まる発走時刻 hhmm（分単位）
+    Public Function Hhmm(ByVal t As Date) As String
+        If t < Today Then t = Today
+        If t >= Today.AddDays(1) Then t = Today.AddMinutes(24 * 60 - 1)
+        Return t.ToString("HHmm")
+    End Function
 End Module
