@@ -31,6 +31,7 @@ Public Class frm_Group
         rs.Open(sql, gCon, 0, 1)
         If rs.EOF Then
             MessageBox.Show("現在投票グループはありません")
+            rs.Close()
         Else
             Dim oSheet As SheetView
             oSheet = FpSpread2.ActiveSheet
@@ -89,7 +90,12 @@ Public Class frm_Group
             'MAXのグループNOを取得
             sql = "SELECT MAX(GroupNo) FROM TT_Group"
             rs.Open(sql, gCon, 0, 1)
-            lbl_MaxNo.Text = rs.Fields(0).Value
+            If IsDBNull(rs.Fields(0).Value) Then
+                lbl_MaxNo.Text = 0
+            Else
+                lbl_MaxNo.Text = rs.Fields(0).Value
+            End If
+            rs.Close()
             ' Button4 replaces this value with the TM_Group maximum. Button2 leaves it alone, so
             ' an edit numbers its rows from this value or from whatever an earlier save left.
             lbl_MaxNo.Text = Val(lbl_MaxNo.Text) + 1
@@ -164,6 +170,7 @@ Public Class frm_Group
         Else
             fnc_chkGroupName = False
         End If
+        rs.Close()
 
     End Function
 
@@ -195,6 +202,7 @@ Public Class frm_Group
         ' had.
         If rs.EOF Then
             MessageBox.Show("投票条件項目が存在しません")
+            rs.Close()
             Exit Sub
         Else
             With FpSpread3.ActiveSheet
@@ -536,6 +544,7 @@ Public Class frm_Group
             End If
 
         End If
+        rs_order.Close()
         System.Windows.Forms.Application.DoEvents()
     End Sub
 
@@ -734,6 +743,7 @@ Public Class frm_Group
                         .Button7.Enabled = True
 
                     End If
+                    rs_Gr.Close()
                 End With
 
                 gCon.CommitTrans()
@@ -755,6 +765,9 @@ Public Class frm_Group
             Button6.Enabled = True
 
         Catch ex As Exception
+            gCon.RollbackTrans()
+            Button7.Enabled = True
+            Button5.Enabled = True
             MessageBox.Show("エラー発生　登録失敗 " & Err.Description, "エラー", MessageBoxButtons.AbortRetryIgnore)
 
         End Try
@@ -871,6 +884,8 @@ Public Class frm_Group
 
 
         Catch ex As Exception
+            gCon.RollbackTrans()
+            Button3.Enabled = True
             MessageBox.Show(Err.Description)
 
         End Try

@@ -7,7 +7,8 @@
 ' * A Recordset reads all its rows at Open (the table may change while it is read); Requery reads again.
 ' * Yes/No columns (declared BOOLEAN) come back as Boolean, text as String, whole numbers
 '   as Integer when they fit, NULL as DBNull.Value. Field names are matched case-insensitively.
-' * BeginTrans/CommitTrans nest by counting; only the outermost pair begins and commits in SQLite.
+' * BeginTrans/CommitTrans/RollbackTrans nest by counting; only the outermost level begins, commits
+'   or rolls back in SQLite.
 ' * Errors are COMExceptions carrying ADO's numbers and messages (3021, 3265, 3704, 3705, 3709).
 Imports System.Collections.Generic
 Imports System.Globalization
@@ -93,6 +94,16 @@ Namespace ADODB
             _level -= 1
             If _level = 0 Then
                 _tx.Commit()
+                _tx = Nothing
+            End If
+        End Sub
+
+        Public Sub RollbackTrans()
+            If _db Is Nothing Then Throw Closed()
+            If _level = 0 Then Throw Raise(3246, "No transaction is active.")
+            _level -= 1
+            If _level = 0 Then
+                _tx.Rollback()
                 _tx = Nothing
             End If
         End Sub
