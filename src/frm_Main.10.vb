@@ -49,8 +49,8 @@ Partial Public Class frm_Main
                             Select Case .GetValue(i, JKSColumns.ucShiki)
 
                                 Case "単勝"
-                                    ' Each case passes only the first payout entry (index 0) of
-                                    ' its bet type to sub_BetShCheck.
+                                    ' Each case except 複勝 passes only the first payout entry
+                                    ' (index 0) of its bet type to sub_BetShCheck.
                                     strKumi = pHARAI.PayTansyo(0).Umaban
                                     ' Val yields 0 for a blank or non-numeric popularity, so this
                                     ' field never throws here, unlike the CShort call on the race
@@ -64,9 +64,16 @@ Partial Public Class frm_Main
                                     sub_BetShCheck(pFpRead, strKumi, intNinki, dblHenkan, intNum, CShort(i), pstrBasho, flgKakutei, dblHyouFuku, dblMikakutei, "単勝")
 
                                 Case "複勝"
-                                    strKumi = pHARAI.PayFukusyo(0).Umaban
-                                    intNinki = CShort(Val(pHARAI.PayFukusyo(0).Ninki))
-                                    dblHenkan = pHARAI.PayFukusyo(0).Pay
+                                    Dim intFuku As Short = 0
+                                    For k As Integer = 0 To UBound(pHARAI.PayFukusyo)
+                                        If Val(pHARAI.PayFukusyo(k).Umaban) = Val(strUmaban) Then
+                                            intFuku = CShort(k)
+                                            Exit For
+                                        End If
+                                    Next
+                                    strKumi = pHARAI.PayFukusyo(intFuku).Umaban
+                                    intNinki = CShort(Val(pHARAI.PayFukusyo(intFuku).Ninki))
+                                    dblHenkan = pHARAI.PayFukusyo(intFuku).Pay
                                     intNum = CShort(pHARAI.id.RaceNum)
                                     sub_BetShCheck(pFpRead, strKumi, intNinki, dblHenkan, intNum, CShort(i), pstrBasho, flgKakutei, dblHyouFuku, dblMikakutei, "複勝")
 
