@@ -179,7 +179,7 @@ Partial Class frm_Main
                     '损益计算累计賭金
 
                     .SetValue(pintRow, 9, dblGrKin - dblGetMoney)
-                    frm_Race.spr_job.ActiveSheet.SetValue(CInt(lng_InputCnt), 27, dblGetMoney + dblGrKin)
+                    frm_Race.spr_job.ActiveSheet.SetValue(CInt(lng_InputCnt), 27, dblGrKin - dblGetMoney)
 
                     Call pfnc_MsgLog(enmMsgLogKbn.EvtOnly, Nothing, "的中場合 累計賭金" & dblGrKin - dblGetMoney, Nothing)
                     'FpSpread1 損益金額計算
@@ -214,14 +214,13 @@ Partial Class frm_Main
                                         If .GetValue(int_count, 39) <> "終了" Then
                                             If .GetValue(int_count, 36) = "ON" Then
 
-                                                ' Inside this With, pintRow indexes the race sheet,
-                                                ' not pFpRead. Both totals are read from that row
-                                                ' and written to every matching row.
-                                                dblGrKin = .GetValue(pintRow, 27)
-                                                dblCutKin_Group = .GetValue(pintRow, 28)
+                                                ' Inside this With, both totals are read from the
+                                                ' matching race-sheet row and written back to it.
+                                                dblGrKin = .GetValue(int_count, 27)
+                                                dblCutKin_Group = .GetValue(int_count, 28)
 
                                                 .SetValue(int_count, 27, dblGrKin - dblGetMoney)
-                                                .SetValue(int_count, 28, dblGrKin - dblGetMoney)
+                                                .SetValue(int_count, 28, dblCutKin_Group - dblGetMoney)
 
                                                 Call pfnc_MsgLog(enmMsgLogKbn.EvtOnly, Nothing, "SUBBETCHCK累計賭金1" & dblGrKin - dblGetMoney, Nothing)
                                                 Call pfnc_MsgLog(enmMsgLogKbn.EvtOnly, Nothing, "SUBBETCHCKG累計賭金:" & dblGrKin - dblGetMoney, Nothing)
@@ -330,8 +329,8 @@ Partial Class frm_Main
                                         If .GetValue(int_Row, 9) = strClass Then
                                             If .GetValue(int_Row, 10) = strUmban Then
                                                 '追加
-                                                .SetValue(pintRow, 3, "不的中人的中")
-                                                .Cells(pintRow, 3).ForeColor = Color.YellowGreen
+                                                .SetValue(int_Row, 3, "不的中人的中")
+                                                .Cells(int_Row, 3).ForeColor = Color.YellowGreen
                                             End If
                                         End If
                                     End If
@@ -375,8 +374,8 @@ Partial Class frm_Main
                                         If .GetValue(int_Row, 9) = strClass Then
                                             If .GetValue(int_Row, 10) = strUmban Then
                                                 '追加
-                                                .SetValue(pintRow, 3, "残念")
-                                                .Cells(pintRow, 3).ForeColor = Color.Red
+                                                .SetValue(int_Row, 3, "残念")
+                                                .Cells(int_Row, 3).ForeColor = Color.Red
                                             End If
                                         End If
                                     End If
