@@ -98,6 +98,7 @@ Partial Public Class frm_Main
                     vRtn = AxJVLink1.JVClose()
                     Exit Sub
                 End If
+                If vRtn <> 0 Then Exit Sub
             End If
 
             'データ出力(デバッグ確認用・・・実データでは出力しない)
@@ -166,7 +167,7 @@ Partial Public Class frm_Main
                     End If
 
                     '複勝オッズ
-                    If mBuf.OddsTansyoInfo(i).Umaban <> "  " Then
+                    If mBuf.OddsFukusyoInfo(i).Umaban <> "  " Then
                         '取得済みデータをスプレッドに出力 馬番をキーに気配情報を更新してみる
                         Dim j As Int16
                         With frm_Oz.Spr_Fuku
@@ -291,6 +292,7 @@ Partial Public Class frm_Main
                     vRtn = AxJVLink1.JVClose()
                     Exit Sub
                 End If
+                If vRtn <> 0 Then Exit Sub
             End If
 
             'データ出力(デバッグ確認用・・・実データでは出力しない)
@@ -310,10 +312,9 @@ Partial Public Class frm_Main
 
             uBuf.SetData(dsPub01)
 
-            ' When UmarenFlag is "0" the grid is not cleared, so it keeps whatever rows it had
-            ' from the last fetch.
+            ' When UmarenFlag is "0" the grid is cleared and left empty.
             If uBuf.UmarenFlag = "0" Then
-
+                frm_Oz.Spr_UMA.ActiveSheet.RowCount = 0
             Else
 
                 frm_Oz.Spr_UMA.ActiveSheet.RowCount = 0
@@ -331,7 +332,6 @@ Partial Public Class frm_Main
                             j = i
                             Dim row As Int16 = .ActiveSheet.RowCount
                             .ActiveSheet.RowCount += 1
-                            frm_Oz.Spr_Waku.ActiveSheet.RowCount += 1
                             ' Quinella rank placeholders are three characters long and odds
                             ' placeholders are six.
                             If uBuf.OddsUmarenInfo(j).Ninki = "---" Or uBuf.OddsUmarenInfo(j).Ninki = "***" Then
@@ -411,6 +411,7 @@ Partial Public Class frm_Main
                     vRtn = AxJVLink1.JVClose()
                     Exit Sub
                 End If
+                If vRtn <> 0 Then Exit Sub
             End If
 
             'データ出力(デバッグ確認用・・・実データでは出力しない)
@@ -429,10 +430,9 @@ Partial Public Class frm_Main
             End Select
             wBuf.SetData(dsPub01)
 
-            ' When WideFlag is "0" the grid is not cleared, so it keeps the rows from the last
-            ' fetch.
+            ' When WideFlag is "0" the grid is cleared and left empty.
             If wBuf.WideFlag = "0" Then
-
+                frm_Oz.Spr_Wide.ActiveSheet.RowCount = 0
             Else
                 frm_Oz.Spr_Wide.ActiveSheet.RowCount = 0
                 Dim i As Int16
