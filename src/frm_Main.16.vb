@@ -147,6 +147,7 @@ Partial Public Class frm_Main
                     intRet = AxJVLink1.JVClose()
                     Exit Sub
                 End If
+                If intRet <> 0 Then Exit Sub
             End If
 
             Dim strFilename As String = Nothing
@@ -168,11 +169,10 @@ Partial Public Class frm_Main
             Dim strJyoName As String = Nothing
             Dim dtTime As DateTime
             Dim StrRaceNum As String = Nothing
-            ' Only when the first combination slot is filled is the grid cleared and the venue,
-            ' race and time taken; otherwise new rows are added to the existing ones with empty
-            ' venue and race.
-            If zBuf.OddsUmatanInfo(0).Kumi <> "    " Then
-                frm_Oz.Spr_UTAN.ActiveSheet.RowCount = 0
+            ' The grid is cleared; only when the flag is not "0" are the venue, race and time
+            ' taken, and otherwise no rows are added.
+            frm_Oz.Spr_UTAN.ActiveSheet.RowCount = 0
+            If zBuf.UmatanFlag <> "0" Then
                 strJyoName = objCDCv.GetCodeName("2001", zBuf.id.JyoCD, 4)
                 ' Now is read once so every row from this fetch carries the same fetch time.
                 dtTime = Now
@@ -266,6 +266,7 @@ Partial Public Class frm_Main
                     intRet = AxJVLink1.JVClose()
                     Exit Sub
                 End If
+                If intRet <> 0 Then Exit Sub
             End If
 
             Dim strFilename As String = Nothing
@@ -283,10 +284,9 @@ Partial Public Class frm_Main
 
             xBuf.SetData(strBuffer)
 
-            ' Here the grid is cleared only when the flag is not "0"; with "0" the rows from the
-            ' previous fetch stay.
+            ' The grid is cleared; with "0" it is left empty.
+            frm_Oz.Spr_3RF.ActiveSheet.RowCount = 0
             If xBuf.SanrenpukuFlag <> "0" Then
-                frm_Oz.Spr_3RF.ActiveSheet.RowCount = 0
                 Dim strJyoName As String = objCDCv.GetCodeName("2001", xBuf.id.JyoCD, 4)
                 Dim dtTime As DateTime = Now
                 Dim StrRaceNum As String = xBuf.id.RaceNum
@@ -372,6 +372,7 @@ Partial Public Class frm_Main
                     intRet = AxJVLink1.JVClose()
                     Exit Sub
                 End If
+                If intRet <> 0 Then Exit Sub
             End If
 
             Dim strBuffer As String = Nothing
@@ -389,8 +390,8 @@ Partial Public Class frm_Main
 
             yBuf.SetData(strBuffer)
 
+            frm_Oz.Spr_3RT.ActiveSheet.RowCount = 0
             If yBuf.SanrentanFlag <> "0" Then
-                frm_Oz.Spr_3RT.ActiveSheet.RowCount = 0
                 Dim strJyoName As String = objCDCv.GetCodeName("2001", yBuf.id.JyoCD, 4)
                 Dim dtTime As DateTime = Now
                 Dim StrRaceNum As String = yBuf.id.RaceNum
