@@ -287,10 +287,10 @@ Partial Public Class frm_Main
                         Me.Cursor = Cursors.Default
                         MessageBox.Show("データベースは最新の状態です。")
 
-                        ' Here and at the Return below, Load ends, so the grids, the group list
-                        ' and JVWatchEvent are not reached and the buttons disabled above stay
-                        ' disabled.
-                        Return
+                        ' Here the refresh is left and Load goes on. At the Return below, Load
+                        ' ends, so the grids, the group list and JVWatchEvent are not reached and
+                        ' the buttons disabled above stay disabled.
+                        Exit Try
                     Case Is < 0
                         Me.Cursor = Cursors.Default
 
@@ -423,8 +423,14 @@ Partial Public Class frm_Main
                 barFileCount.Value = 0
                 barReadSize.Value = 0
 
-            Catch
-
+            Catch ex As Exception
+                AxJVLink1.JVClose()
+                Me.Cursor = Cursors.Default
+                btn_Ipat.Enabled = True
+                btnSettingJVLink.Enabled = True
+                cmbYear.Enabled = True
+                btnStopJVData.Enabled = False
+                MessageBox.Show("開催情報の取得でエラーが発生しました：" & ex.Message, "ERR")
             End Try
         End If
 
@@ -432,10 +438,10 @@ Partial Public Class frm_Main
 
         strDateTmp = Nothing
 
-        ' The combo text must hold at least eight characters: the first four are the year and the
-        ' next four the MonthDay.
-        strYear = cmbYear.Text.Substring(0, 4)
-        strNen = cmbYear.Text.Substring(4, 4)
+        ' In the combo text the first four characters are the year and the next four the
+        ' MonthDay.
+        strYear = Strings.Left(cmbYear.Text, 4)
+        strNen = Strings.Mid(cmbYear.Text, 5, 4)
 
         strSQL = "SELECT * FROM RACE WHERE "
         strRACEWhere = SS & "Year" & SE & "='" & strYear & "' AND "
@@ -547,6 +553,9 @@ Partial Public Class frm_Main
                     Case "7"
                         intBuff = structRA(intLoopCount).SyussoTosu
                         '出走
+                    Case Else
+                        intBuff = structRA(intLoopCount).TorokuTosu
+                        '登録
                 End Select
 
                 strDateTmp = Trim(strDateTmp) & structRA(intLoopCount).Kyori & "m "
@@ -591,6 +600,8 @@ Partial Public Class frm_Main
             Button1.Enabled = True
             Button7.Enabled = True
         End If
+
+        rec_Race.Close()
 
 
         ' This starts JV-Link event delivery. On failure, Load returns before the venue labels,
