@@ -225,9 +225,9 @@ Partial Public Class frm_Main
                     flgさか = False
                     intCnt = 0
                     strGRUP = FpRead.GetValue(intIDX - 1, 0)
-                Else
+                ElseIf intCnt = 1 Then
                     '複数投票なし
-                    FpRead.SetValue(intIDX - 1, 7, FpRead.GetValue(intIDX - 1, 6))
+                    FpRead.SetValue(intROW, 7, FpRead.GetValue(intROW, 6))
                 End If
             Else
                 ' An empty sheet is left unchanged. A one-row sheet has column 6 copied into
