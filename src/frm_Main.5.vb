@@ -28,7 +28,7 @@ Partial Public Class frm_Main
             strFileName = strFileName & lbl_Date.Text.Substring(5, 2)
             strFileName = strFileName & lbl_Date.Text.Substring(8, 2)
             strFileName = strFileName & pstrBasho
-            strFileName = "baken.csv"
+            strFileName = strFileName & ".csv"
 
             Dim strBetForm As String = Nothing
             Dim strBetFormW As String = Nothing
@@ -342,8 +342,8 @@ Partial Public Class frm_Main
 
     ''' <summary>
     ''' Runs ipatgo.exe in file mode on vf and returns its exit code. filepath must end with a
-    ''' separator because the exe name is appended directly. If starting the process throws, the
-    ''' return value stays 0.
+    ''' separator because the exe name is appended directly. If starting the process throws, it
+    ''' returns -1.
     ''' </summary>
     Function Vote_file(ByVal filepath As String, ByVal IL As IpatLogin, ByVal vf As String) As Long
 
@@ -365,6 +365,7 @@ Partial Public Class frm_Main
         Catch ex As Exception
             MsgBox("Vote_file " & Err.Description & " " & filepath & "ipatgo.exe * " & stPs.Arguments, MsgBoxStyle.OkOnly)
             pfnc_ErrLog(Err.Description, "Vote_file ")
+            Vote_file = -1
 
         End Try
 
@@ -434,9 +435,10 @@ Partial Public Class frm_Main
             Get_Stat = 0
 
         Catch ex As Exception
-            ' An exception leaves the return value at 0, the same value a completed read returns.
+            ' An exception returns -1, so it is not mistaken for a completed read.
             MsgBox("Get_Stat " & Err.Description & " " & filepath & "ipatgo.exe * " & stPs.Arguments, MsgBoxStyle.OkOnly)
             pfnc_ErrLog(Err.Description, "Get_Stat ")
+            Get_Stat = -1
 
         End Try
     End Function
