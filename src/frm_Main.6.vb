@@ -34,7 +34,7 @@ Partial Public Class frm_Main
         Dim strSentakuKekka As String
 
         '推奨選択時のオッズ
-        Dim dblSuishoOz As Short
+        Dim dblSuishoOz As Double
 
         'メソッド化のためのローカル変数
         Dim lngSiteiOZ_Low_copy1 As Long '指定オッズ(低)
@@ -68,7 +68,7 @@ Partial Public Class frm_Main
                 strModeKbn = CStr(.GetValue(intLoopRow, 10)) '通常モード区分  '''追加
 
                 '推奨選択時のオッズ（選択後にNULLになるワイド※）
-                dblSuishoOz = CShort(JRAKJGET.frm_Race.spr_job.ActiveSheet.GetValue(intLoopRow, 14))
+                dblSuishoOz = CDbl(JRAKJGET.frm_Race.spr_job.ActiveSheet.GetValue(intLoopRow, 14))
                 '選択時のオッズ（順位になることもある・・）
                 dblSiteiOz = Val(.GetValue(intLoopRow, 29))
                 strSiteiOzKbn = CStr(.GetValue(intLoopRow, 23))
