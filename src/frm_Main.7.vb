@@ -53,7 +53,7 @@ Partial Public Class frm_Main
         Dim strHandle As String
         Dim strNew As String
         Dim intOrgRow As Long
-        Dim intOrgCol As System.LoaderOptimization
+        Dim intOrgCol As Long
 
         Dim FpSpreadJob As FarPoint.Win.Spread.SheetView
 
@@ -146,7 +146,11 @@ Partial Public Class frm_Main
                                         .SetValue(.RowCount - 1, 3, "-対象")
                                         .SetValue(.RowCount - 1, 8, intLineID)
                                         .SetValue(.RowCount - 1, 25, pintLoopRow)
-                                        work_1000kin = ((lngLineData + lngdataid) * 0.013) + (intLineID / (dlbOz_Odds - 1)) 'np0
+                                        If dlbOz_Odds > 1 Then
+                                            work_1000kin = ((lngLineData + lngdataid) * 0.013) + (intLineID / (dlbOz_Odds - 1)) 'np0
+                                        Else
+                                            work_1000kin = 0
+                                        End If
                                         work_1000kin = work_1000kin / 100
 
                                         ' A zero or negative result falls back to the line amount
@@ -186,7 +190,7 @@ Partial Public Class frm_Main
                                             ML.ML.pfnc_MsgLog(ML.ML.enmMsgLogKbn.EvtOnly, Nothing, "PaySet-G=累計賭金  " & CStr(lngLineData) & " 賭金:" & work_1000kin + .GetValue(.RowCount - 2, 12) & " GR-2=" & .GetValue(.RowCount - 2, 0) & " GR-1=" & .GetValue(.RowCount - 1, 0), Nothing)
                                         Else
                                             .SetValue(.RowCount - 1, 9, lngLineData)
-                                            .SetValue(.RowCount - 1, 12, Math.Round(plngMoney, 0, MidpointRounding.AwayFromZero)) 'xhokenmoney
+                                            .SetValue(.RowCount - 1, 12, Math.Round(work_1000kin, 0, MidpointRounding.AwayFromZero)) 'xhokenmoney
                                             frm_Race.spr_job.ActiveSheet.SetValue(pintLoopRow, 27, lngLineData)
                                             ML.ML.pfnc_MsgLog(ML.ML.enmMsgLogKbn.EvtOnly, Nothing, "PaySet-G<>累計賭金 " & CStr(lngLineData) & " 賭金:" & plngMoney & " GR-2=" & .GetValue(.RowCount - 2, 0) & " GR-1=" & .GetValue(.RowCount - 1, 0), Nothing)
                                         End If
@@ -259,7 +263,11 @@ Partial Public Class frm_Main
                                         .SetValue(.RowCount - 1, 3, "+ 対象")
                                         .SetValue(.RowCount - 1, 8, intLineID)
                                         .SetValue(.RowCount - 1, 25, pintLoopRow)
-                                        work_1000kin = ((lngLineData + lngdataid) * 0.013) + (intLineID / (dlbOz_Odds - 1)) 'np0
+                                        If dlbOz_Odds > 1 Then
+                                            work_1000kin = ((lngLineData + lngdataid) * 0.013) + (intLineID / (dlbOz_Odds - 1)) 'np0
+                                        Else
+                                            work_1000kin = 0
+                                        End If
                                         work_1000kin = work_1000kin / 100
 
                                         If work_1000kin <= 0 Then
@@ -274,8 +282,9 @@ Partial Public Class frm_Main
                                             work_1000kin = 100
                                         End If
                                         If (.RowCount - 1) < 1 Then
-                                            .SetValue(.RowCount - 1, 9, work_1000kin)
-                                            frm_Race.spr_job.ActiveSheet.SetValue(pintLoopRow, 27, work_1000kin)
+                                            .SetValue(.RowCount - 1, 9, lngLineData)
+                                            .SetValue(.RowCount - 1, 12, Math.Round(work_1000kin, 0, MidpointRounding.AwayFromZero)) 'xhokenmoney
+                                            frm_Race.spr_job.ActiveSheet.SetValue(pintLoopRow, 27, lngLineData)
                                             ML.ML.pfnc_MsgLog(ML.ML.enmMsgLogKbn.EvtOnly, Nothing, "PaySet+RowCount0累計賭金 " & lngLineData & " 賭金:" & work_1000kin, Nothing)
                                         ElseIf .GetValue(.RowCount - 2, 0) = .GetValue(.RowCount - 1, 0) Then
                                             sngLneLen = .GetValue(.RowCount - 2, 9)
