@@ -55,7 +55,7 @@ Partial Public Class frm_Main
                 '遅い、JVClose()してから、再度JVRTOpen()する
                 txt_RealMsg.Text = "再読込evt"
                 ret_code = AxJVLink1.JVClose()
-' This loop ends only on a good read or a second -202/-1; any other result retries with no limit.
+' Ends on a good read, a second -202/-1, or any other result, which closes the feed.
 RE_JVRTOpen2:
                 ret_code = AxJVLink1.JVRTOpen("0B12", e.bstr)
                 txt_RealMsg.Text = "再読inv" & "　結果:" & ret_code
@@ -77,17 +77,18 @@ RE_JVRTOpen2:
                             Exit Sub
                         End If
                     Else
-                        ' Lets the form keep handling messages while the retries go on.
-                        Application.DoEvents()
-                        GoTo RE_JVRTOpen2
+                        ' Any other error closes the feed and ends the handler.
+                        ret_code = AxJVLink1.JVClose()
+                        Exit Sub
                     End If
                 End If
             Else
-' Retries until JVRTOpen returns -114 or the read reports an error.
+' Retries until JVRTOpen fails or the read reports an error.
 RE_JVRTOpenNochu:
                 txt_RealMsg.Text = "人気無再読" & "　結果:" & ret_code
                 ret_code = AxJVLink1.JVRTOpen("0B12", e.bstr)
-                If ret_code = -114 Then
+                If ret_code <> 0 Then
+                    ret_code = AxJVLink1.JVClose()
                     Exit Sub
                 Else
                     ReadData(bolError)
@@ -114,8 +115,8 @@ RE_JVRTOpenFulKurikaesi:
                 ret_code = AxJVLink1.JVRTOpen("0B12", e.bstr)
 
                 If ret_code <> 0 Then
-                    ' Goes on reopening until a reopen after close succeeds.
-                    GoTo RE_JVRTOpenFulKurikaesi
+                    ' A failed reopen after close closes the feed and ends here.
+                    ret_code = AxJVLink1.JVClose()
                 Else
 
                     ReadData(bolError)
