@@ -104,8 +104,10 @@ Public Class frm_Ruikei
                                     vGetRuiVal = .GetValue(s, enmSPCol_Race.G累計賭金) - .GetValue(s, enmSPCol_Race.累計賭金1)
                                     .SetValue(s, enmSPCol_Race.G累計賭金, vGetRuiVal)
                                 Else
+                                    vGetRuiVal = .GetValue(s, enmSPCol_Race.G累計賭金) - vVal
                                     .SetValue(s, enmSPCol_Race.G累計賭金, vGetRuiVal)
                                 End If
+                                vTotal = vGetRuiVal
 
                                 If .GetValue(s, enmSPCol_Race.条件) = sValCond Then
                                     If vVal = .GetValue(s, enmSPCol_Race.累計賭金1) Then
