@@ -120,9 +120,9 @@ Partial Public Class frm_condition
             cmb_Uma1.Items.Add(New ComboItemComboItemcmb_baban1("16"))
             cmb_Uma1.Items.Add(New ComboItemComboItemcmb_baban1("17"))
             cmb_Uma1.Items.Add(New ComboItemComboItemcmb_baban1("18"))
-            cmb_Uma1.Items.Add(New ComboItemComboItemcmb_baban1("1"))
 
             cmb_Uma2.Items.Clear()
+            cmb_Uma2.Items.Add(New ComboItemComboItemcmb_baban1("1"))
             cmb_Uma2.Items.Add(New ComboItemComboItemcmb_baban1("2"))
             cmb_Uma2.Items.Add(New ComboItemComboItemcmb_baban1("3"))
             cmb_Uma2.Items.Add(New ComboItemComboItemcmb_baban1("4"))
