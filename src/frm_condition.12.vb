@@ -125,10 +125,10 @@ Partial Public Class frm_condition
             cmb_WaKu1.Items.Add(New ComboItemComboItemcmb_baban1("16"))
             cmb_WaKu1.Items.Add(New ComboItemComboItemcmb_baban1("17"))
             cmb_WaKu1.Items.Add(New ComboItemComboItemcmb_baban1("18"))
-            cmb_WaKu1.Items.Add(New ComboItemComboItemcmb_baban1("1"))
 
 
             cmb_Waku2.Items.Clear()
+            cmb_Waku2.Items.Add(New ComboItemComboItemcmb_baban1("1"))
             cmb_Waku2.Items.Add(New ComboItemComboItemcmb_baban1("2"))
             cmb_Waku2.Items.Add(New ComboItemComboItemcmb_baban1("3"))
             cmb_Waku2.Items.Add(New ComboItemComboItemcmb_baban1("4"))
