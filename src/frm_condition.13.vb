@@ -169,9 +169,9 @@ Partial Public Class frm_condition
 			cmb_3Rfu1.Items.Add(New ComboItemComboItemcmb_baban1("16"))
 			cmb_3Rfu1.Items.Add(New ComboItemComboItemcmb_baban1("17"))
 			cmb_3Rfu1.Items.Add(New ComboItemComboItemcmb_baban1("18"))
-			cmb_3Rfu1.Items.Add(New ComboItemComboItemcmb_baban1("1"))
 			'3連ワイド2列め指定(複数指定可)
 			cmb_3Rfu2.Items.Clear()
+			cmb_3Rfu2.Items.Add(New ComboItemComboItemcmb_baban1("1"))
 			cmb_3Rfu2.Items.Add(New ComboItemComboItemcmb_baban1("2"))
 			cmb_3Rfu2.Items.Add(New ComboItemComboItemcmb_baban1("3"))
 			cmb_3Rfu2.Items.Add(New ComboItemComboItemcmb_baban1("4"))
@@ -191,6 +191,7 @@ Partial Public Class frm_condition
 			cmb_3Rfu2.Items.Add(New ComboItemComboItemcmb_baban1("18"))
 			'3連ワイド3列め指定(複数指定可)
 			cmb_3Rfu3.Items.Clear()
+			cmb_3Rfu3.Items.Add(New ComboItemComboItemcmb_baban1("1"))
 			cmb_3Rfu3.Items.Add(New ComboItemComboItemcmb_baban1("2"))
 			cmb_3Rfu3.Items.Add(New ComboItemComboItemcmb_baban1("3"))
 			cmb_3Rfu3.Items.Add(New ComboItemComboItemcmb_baban1("4"))
@@ -212,7 +213,7 @@ Partial Public Class frm_condition
 			' the caption label.
 			Group3RT.Visible = True
 			cmb_3Rfu1.Visible = False
-			cmb_3Rfu3.Visible = False
+			cmb_3Rfu2.Visible = False
 			cmb_3Rfu3.Visible = False
 			Label3ren.Visible = False
 		End If
