@@ -169,11 +169,11 @@ Partial Public Class frm_condition
 			Me.cmb_3Rtan1.Items.Add(New ComboItemComboItemcmb_baban1("16"))
 			Me.cmb_3Rtan1.Items.Add(New ComboItemComboItemcmb_baban1("17"))
 			Me.cmb_3Rtan1.Items.Add(New ComboItemComboItemcmb_baban1("18"))
-			Me.cmb_3Rtan1.Items.Add(New ComboItemComboItemcmb_baban1("1"))
 			
 			' These lists are refilled even though they are hidden just below. Their contents
 			' always match the current state of the check box, whether or not they are on screen.
 			Me.cmb_3Rtan2.Items.Clear()
+			Me.cmb_3Rtan2.Items.Add(New ComboItemComboItemcmb_baban1("1"))
 			Me.cmb_3Rtan2.Items.Add(New ComboItemComboItemcmb_baban1("2"))
 			Me.cmb_3Rtan2.Items.Add(New ComboItemComboItemcmb_baban1("3"))
 			Me.cmb_3Rtan2.Items.Add(New ComboItemComboItemcmb_baban1("4"))
@@ -193,6 +193,7 @@ Partial Public Class frm_condition
 			Me.cmb_3Rtan2.Items.Add(New ComboItemComboItemcmb_baban1("18"))
 			
 			Me.cmb_3Rtan3.Items.Clear()
+			Me.cmb_3Rtan3.Items.Add(New ComboItemComboItemcmb_baban1("1"))
 			Me.cmb_3Rtan3.Items.Add(New ComboItemComboItemcmb_baban1("2"))
 			Me.cmb_3Rtan3.Items.Add(New ComboItemComboItemcmb_baban1("3"))
 			Me.cmb_3Rtan3.Items.Add(New ComboItemComboItemcmb_baban1("4"))
@@ -219,7 +220,7 @@ Partial Public Class frm_condition
 			Me.cmb_3Rtan3.Visible = False
 			
 			
-			Me.Label3ren.Visible = False
+			Me.Label3Tan.Visible = False
 			
 		End If
 	End Sub
