@@ -213,6 +213,7 @@ Partial Public Class frm_condition
         Else
             Me.lbl_MaxNo.Text = RsTmp.Fields(0).Value
         End If
+        RsTmp.Close()
 
 
     End Sub
@@ -240,6 +241,7 @@ Partial Public Class frm_condition
             SqlTmp = "SELECT * FROM TM_Group Where GroupNo <> 0 "
 
             RsTmp.Open(SqlTmp, gCon, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
+            Try
 
             ' With no groups, Button6 on the main window is left as it was, while Button10,
             ' Button1 and Button7 are enabled.
@@ -265,6 +267,9 @@ Partial Public Class frm_condition
                 .Button7.Enabled = True
 
             End If
+            Finally
+                RsTmp.Close()
+            End Try
         End With
 
         Me.Close()
