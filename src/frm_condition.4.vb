@@ -346,8 +346,7 @@ Partial Public Class frm_condition
                         cmb_WaKu1.Items.Add(New ComboItemComboItemcmb_baban1("F18"))
 
 
-                        ' cmb_Waku2 is cleared and refilled separately from cmb_WaKu1. Compare the
-                        ' two lists entry by entry before relying on equal indexes.
+                        ' cmb_Waku2 is cleared and refilled separately from cmb_WaKu1.
                         cmb_Waku2.Items.Clear()
                         cmb_Waku2.Items.Add(New ComboItemComboItemcmb_baban1("T1"))
                         cmb_Waku2.Items.Add(New ComboItemComboItemcmb_baban1("T2"))
@@ -366,6 +365,7 @@ Partial Public Class frm_condition
                         cmb_Waku2.Items.Add(New ComboItemComboItemcmb_baban1("T15"))
                         cmb_Waku2.Items.Add(New ComboItemComboItemcmb_baban1("T16"))
                         cmb_Waku2.Items.Add(New ComboItemComboItemcmb_baban1("T17"))
+                        cmb_Waku2.Items.Add(New ComboItemComboItemcmb_baban1("T18"))
 
                         cmb_Waku2.Items.Add(New ComboItemComboItemcmb_baban1("F1"))
                         cmb_Waku2.Items.Add(New ComboItemComboItemcmb_baban1("F2"))
