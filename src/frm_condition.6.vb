@@ -163,7 +163,7 @@ Partial Public Class frm_condition
                         ' 式別変更 for ワイド is always No, added after either path.
                         wSQL = wSQL & "No,"
                     Case RadioButton13.Checked  '枠連
-                        If CheckBox1.Checked = True Then
+                        If CheckWAKU.Checked = True Then
                             wSQL = wSQL & "Yes,"
                             wKiJin = cmb_WaKu1.Text.Substring(0, 1)
                             wNum = Replace(cmb_WaKu1.Text, wKiJin, "", 1, -1)
@@ -510,7 +510,7 @@ Partial Public Class frm_condition
                         End If
                         wSQL = wSQL & "No,"
                     Case RadioButton13.Checked  '枠連
-                        If CheckBox1.Checked = True Then
+                        If CheckWAKU.Checked = True Then
                             wSQL = wSQL & "Yes,"
                             wKiJin = cmb_WaKu1.Text.Substring(0, 1)
                             wNum = Replace(cmb_WaKu1.Text, wKiJin, "", 1, -1)
@@ -716,6 +716,7 @@ Partial Public Class frm_condition
 
                 gCon.BeginTrans()
                 wRace = tajireco(0).Value
+                tajireco.Close()
                 ' Moves every TT_Group row from the old 条件NO to the new number and Condition_ID,
                 ' so groups stay attached to the rewritten rule.
                 wSQL = "Update  TT_Group SET Condition_ID = " & wRace & ",条件NO= " & Val(lbl_MaxNo.Text) + 1 & " WHERE 条件NO= " & wgrconID
@@ -727,6 +728,7 @@ Partial Public Class frm_condition
                 ' starts.
                 System.Windows.Forms.Application.DoEvents()
         End Select
+        Button5.Enabled = False
 
         '条件テーブル抽出データ何時もながら少しキモい　テーブルは何処までフォーマットしていいか
         wSQL = "SELECT * FROM TT_Condition"

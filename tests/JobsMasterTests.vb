@@ -73,13 +73,13 @@ Public Class JobsMasterTests
                End Sub)
     End Sub
 
-    ' 「登録」（確認には Yes）し、メッセージを待つ。登録できたときは一覧の読み直しの終わり（「登録」が押せなくなる）まで待つ
+    ' 「登録」（確認には Yes）し、メッセージを待つ。登録できたときは一覧の読み直しの終わり（区分が空になる）まで待つ
     Private Shared Sub Save(ByVal message As String, Optional ByVal saved As Boolean = True)
         Ui.ClearMessages()
         Ui.Answer = DialogResult.Yes
         Ui.Post(Sub() Cond.Button5.PerformClick())
         Assert.True(Ui.WaitMessage(message), String.Join(" / ", Ui.Messages))
-        If saved Then Assert.True(Ui.WaitFor(Function() Not Cond.Button5.Enabled))
+        If saved Then Assert.True(Ui.WaitFor(Function() Cond.lbl_Kubun.Text = ""))
     End Sub
 
     ' 一覧の一行目を選んで「編集」
