@@ -364,6 +364,13 @@ Partial Public Class frm_condition
                             Exit For
                         End If
                     Next idx
+                    For idx = 0 To cmb_3Rtan3.Items.Count - 1
+                        cmb_3Rtan3.SelectedIndex = idx
+                        Dim item As ComboItemComboItemcmb_baban1 = cmb_3Rtan3.SelectedItem
+                        If (wkWide = item.babanName) Then
+                            Exit For
+                        End If
+                    Next idx
                 Else
                     Check3T.Checked = False
                     For idx = 0 To cmb_3Rtan1.Items.Count - 1
