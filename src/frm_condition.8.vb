@@ -15,6 +15,7 @@ Partial Public Class frm_condition
 
         Dim sStrSQL As String = Nothing
         Dim RecodeSet As New ADODB.Recordset
+        Dim bInTrans As Boolean = False
 
         Try
 
@@ -43,12 +44,14 @@ Partial Public Class frm_condition
                 ' The group check above runs before the transaction begins, so only the delete
                 ' statement is inside it.
                 gCon.BeginTrans()
+                bInTrans = True
 
 
                 sStrSQL = "DELETE FROM  TT_Condition WHERE 条件NO = " & .GetValue(.ActiveRowIndex, 0)
                 gCon.Execute(sStrSQL)
 
                 gCon.CommitTrans()
+                bInTrans = False
 
                 ' This must stay before RemoveRows, because it reads column 1 through the active
                 ' row index that the removal shifts.
@@ -65,6 +68,13 @@ Partial Public Class frm_condition
             ' The VB runtime fills Err from the exception caught here, so this shows the same text
             ' as ex.Message.
             MessageBox.Show(Err.Description)
+            If bInTrans Then
+                gCon.RollbackTrans()
+            End If
+        Finally
+            If RecodeSet.State <> ADODB.ObjectStateEnum.adStateClosed Then
+                RecodeSet.Close()
+            End If
         End Try
 
     End Sub

@@ -37,6 +37,11 @@ Namespace ADODB
         adParamInput = 1
     End Enum
 
+    Public Enum ObjectStateEnum
+        adStateClosed = 0
+        adStateOpen = 1
+    End Enum
+
     Friend Module AdoError
         ' ADO raises its errors as HRESULT &H800A0000 + number.
         Friend Function Raise(number As Integer, message As String) As Exception
@@ -254,6 +259,12 @@ Namespace ADODB
             _rows = Nothing
             Load(_conn, _sql, Nothing)
         End Sub
+
+        Public ReadOnly Property State As ObjectStateEnum
+            Get
+                Return If(_rows Is Nothing, ObjectStateEnum.adStateClosed, ObjectStateEnum.adStateOpen)
+            End Get
+        End Property
 
         Public ReadOnly Property EOF As Boolean
             Get
