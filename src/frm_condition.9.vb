@@ -133,10 +133,10 @@ Partial Public Class frm_condition
             cmb_Wide1.Items.Add(New ComboItemComboItemcmb_baban1("16"))
             cmb_Wide1.Items.Add(New ComboItemComboItemcmb_baban1("17"))
             cmb_Wide1.Items.Add(New ComboItemComboItemcmb_baban1("18"))
-            cmb_Wide1.Items.Add(New ComboItemComboItemcmb_baban1("1"))
 
             cmb_Wide2.Items.Clear()
 
+            cmb_Wide2.Items.Add(New ComboItemComboItemcmb_baban1("1"))
             cmb_Wide2.Items.Add(New ComboItemComboItemcmb_baban1("2"))
             cmb_Wide2.Items.Add(New ComboItemComboItemcmb_baban1("3"))
             cmb_Wide2.Items.Add(New ComboItemComboItemcmb_baban1("4"))
