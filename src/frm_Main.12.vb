@@ -315,10 +315,9 @@ Partial Public Class frm_Main
 
         strText = Nothing
 
-        ' cmbYear must hold an 8-character entry, a 4-character Year followed by a 4-character
-        ' MonthDay. Substring throws on shorter text, and this code is outside the Try.
-        strDataYear = cmbYear.Text.Substring(0, 4)
-        strDataMonth = cmbYear.Text.Substring(4, 4)
+        ' A cmbYear entry is a 4-character Year followed by a 4-character MonthDay.
+        strDataYear = Strings.Left(cmbYear.Text, 4)
+        strDataMonth = Strings.Mid(cmbYear.Text, 5, 4)
 
         '-------------------------------------------------------
         'SELECT文作成
@@ -417,7 +416,7 @@ Partial Public Class frm_Main
 
                 ' 出走頭数セット
                 Select Case structRA(intCtr).head.DataKubun
-                    ' DataKubun 1 to 5 show TorokuTosu and 6 to 7 show SyussoTosu, padded to two
+                    ' DataKubun 6 to 7 show SyussoTosu and any other TorokuTosu, padded to two
                     ' places, for example " 8頭".
                     Case "1"
                         intCtrRaceRow = CInt(structRA(intCtr).TorokuTosu)
@@ -433,6 +432,8 @@ Partial Public Class frm_Main
                         intCtrRaceRow = CInt(structRA(intCtr).SyussoTosu)
                     Case "7"
                         intCtrRaceRow = CInt(structRA(intCtr).SyussoTosu)
+                    Case Else
+                        intCtrRaceRow = CInt(structRA(intCtr).TorokuTosu)
                 End Select
 
                 ' 距離
@@ -703,6 +704,8 @@ ErrorHandle:
                                 intCtrRaceRow = CInt(structRA(intCtr).SyussoTosu)
                             Case "7"
                                 intCtrRaceRow = CInt(structRA(intCtr).SyussoTosu)
+                            Case Else
+                                intCtrRaceRow = CInt(structRA(intCtr).TorokuTosu)
                         End Select
 
                         ' 距離
