@@ -391,8 +391,9 @@ Partial Public Class frm_Main
                                                 Case "単勝"
                                                     ' Hyphens are removed from the stored combination
                                                     ' before comparing, so apart from the hyphens it
-                                                    ' must match the feed field exactly. Only the first
-                                                    ' entry (index 0) of each payout array is compared.
+                                                    ' must match the feed field exactly. Except for 複勝,
+                                                    ' only the first entry (index 0) of each payout
+                                                    ' array is compared.
                                                     If JV_HR.PayTansyo(0).Umaban = Replace(MySheet.GetValue(w_Row2, 18), "-", "") Then
                                                         MySheet.SetValue(w_Row2, 3, "的中")
                                                     Else
@@ -401,7 +402,8 @@ Partial Public Class frm_Main
 
 
                                                 Case "複勝"
-                                                    If JV_HR.PayFukusyo(0).Umaban = Replace(MySheet.GetValue(w_Row2, 18), "-", "") Then
+                                                    Dim strFuku As String = Replace(MySheet.GetValue(w_Row2, 18), "-", "")
+                                                    If Array.Exists(JV_HR.PayFukusyo, Function(p) p.Umaban = strFuku) Then
                                                         MySheet.SetValue(w_Row2, 3, "的中")
                                                     Else
                                                         MySheet.SetValue(w_Row2, 3, "残念")
