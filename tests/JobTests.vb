@@ -28,6 +28,15 @@ Public Class JobTests
         End Using
     End Sub
 
+    ' 読むデータが無い日（JVOpen が -1）も、画面の用意とイベント監視まで進む
+    <Fact>
+    Public Sub J1_読むデータが無くてもイベント監視を始める()
+        Using env As New AppEnv
+            env.StartMain()
+            Assert.Contains("データベースは最新の状態です。", Ui.Messages)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub J10_グループを開催日に置くと条件とジョブが並ぶ()
         Using env As New AppEnv

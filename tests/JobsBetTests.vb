@@ -146,11 +146,29 @@ Public Class JobsBetTests
                            Assert.Equal({"的中", "完全的中"}, {.frm_Race.spr_job.ActiveSheet.GetValue(0, 2), .frm_Race.spr_job.ActiveSheet.GetValue(0, 3)})
                            ' 払戻 350 円 × 1900 円 / 100
                            Assert.Equal({"的中", "6650"}, {.frm_Main.FpSpread1.ActiveSheet.GetValue(0, 7), CStr(.frm_Main.FpSpread1.ActiveSheet.GetValue(0, 8))})
+                           ' 累計賭金は払戻の分だけ減る
+                           Assert.Equal(-6650.0, CDbl(.frm_Race.spr_job.ActiveSheet.GetValue(0, 27)))
                            Assert.Equal(0, .frm_Race.FpSpread1.ActiveSheet.RowCount)
                            With .frm_Log.spr_Log.ActiveSheet
                                Assert.Equal(1, .RowCount)
                                Assert.Equal({"GR1", "02", "1900", "的中", "6650"}, {.GetValue(0, 0), .GetValue(0, 5), CStr(.GetValue(0, 11)), .GetValue(0, 18), CStr(.GetValue(0, 21))})
                            End With
+                       End With
+                   End Sub)
+        End Using
+    End Sub
+
+    ' 複勝は 1 着に限らず、払戻の 2 件目以降の馬番でも的中（1 番人気 02 が 2 着、払戻 120 円 × 1900 円 / 100）
+    <Fact>
+    Public Sub J14_複勝は2着の馬でも払戻が入る()
+        Using env As New AppEnv
+            BetNow(env, "1", Odds3, Sub() env.Sql("UPDATE TT_Condition SET 投票式別 = ?", "複勝"))
+            Dim b() As Byte = HR("03", 500, 2)
+            Put(b, 141, "03000000150020200000012001")
+            Pay(env, b)
+            Ui.Run(Sub()
+                       With JRAKJGET.My.MyProject.Forms.frm_Main.FpSpread1.ActiveSheet
+                           Assert.Equal({"的中", "2280"}, {.GetValue(0, 7), CStr(.GetValue(0, 8))})
                        End With
                    End Sub)
         End Using
