@@ -7,7 +7,8 @@
 ' * A Recordset reads all its rows at Open (the table may change while it is read); Requery reads again.
 ' * Yes/No columns (declared BOOLEAN) come back as Boolean, text as String, whole numbers
 '   as Integer when they fit, NULL as DBNull.Value. Field names are matched case-insensitively.
-' * BeginTrans/CommitTrans nest by counting; only the outermost pair begins and commits in SQLite.
+' * BeginTrans/CommitTrans/RollbackTrans nest by counting; only the outermost level begins, commits
+'   or rolls back in SQLite.
 ' * Errors are COMExceptions carrying ADO's numbers and messages (3021, 3265, 3704, 3705, 3709).
 Imports System.Collections.Generic
 Imports System.Globalization
@@ -34,6 +35,11 @@ Namespace ADODB
 
     Public Enum ParameterDirectionEnum
         adParamInput = 1
+    End Enum
+
+    Public Enum ObjectStateEnum
+        adStateClosed = 0
+        adStateOpen = 1
     End Enum
 
     Friend Module AdoError
@@ -93,6 +99,16 @@ Namespace ADODB
             _level -= 1
             If _level = 0 Then
                 _tx.Commit()
+                _tx = Nothing
+            End If
+        End Sub
+
+        Public Sub RollbackTrans()
+            If _db Is Nothing Then Throw Closed()
+            If _level = 0 Then Throw Raise(3246, "No transaction is active.")
+            _level -= 1
+            If _level = 0 Then
+                _tx.Rollback()
                 _tx = Nothing
             End If
         End Sub
@@ -243,6 +259,12 @@ Namespace ADODB
             _rows = Nothing
             Load(_conn, _sql, Nothing)
         End Sub
+
+        Public ReadOnly Property State As ObjectStateEnum
+            Get
+                Return If(_rows Is Nothing, ObjectStateEnum.adStateClosed, ObjectStateEnum.adStateOpen)
+            End Get
+        End Property
 
         Public ReadOnly Property EOF As Boolean
             Get
