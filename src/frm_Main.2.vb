@@ -664,10 +664,9 @@ Partial Public Class frm_Main
     End Sub
 
     ''' <summary>
-    ''' This handler is wired to btnSettingJVLink.Click despite its name, and any exception is
-    ''' swallowed.
+    ''' Any exception is swallowed.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSettingJVLink.Click
+    Private Sub btnSettingJVLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSettingJVLink.Click
         Try
             'JVSetUiProperties は、Windowsの管理者権限が必要であることから 
             '一般ユーザで起動した場合にはエラーが発生します。
@@ -694,10 +693,7 @@ Partial Public Class frm_Main
         frm_condition.Show()
     End Sub
 
-    ''' <summary>
-    ''' This handler is wired to ButtonLog.Click despite its name.
-    ''' </summary>
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLog.Click
+    Private Sub ButtonLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLog.Click
         frm_Log.Show()
     End Sub
 

@@ -85,10 +85,9 @@ Partial Public Class frm_condition
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handler is wired to CheckOzsa. It enables the OzSa list only while
-    ''' that box is ticked.
+    ''' Enables the OzSa list only while CheckOzsa is ticked.
     ''' </summary>
-    Private Sub CheckBox17_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckOzsa.CheckedChanged
+    Private Sub CheckOzsa_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckOzsa.CheckedChanged
 
         If Me.CheckOzsa.Checked = True Then
 

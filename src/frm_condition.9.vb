@@ -6,7 +6,7 @@ Partial Public Class frm_condition
     'ワイド _chgCheckBox16_CheckStateChangedTimes: :START-------------------------
     'ワイド時
 
-    Private Sub CheckBox16_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckWIDE.CheckedChanged
+    Private Sub CheckWIDE_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckWIDE.CheckedChanged
 
         ' CheckedChanged fires on both tick and untick, and each branch rebuilds both selectors
         ' from empty, so their items always match the current mode.
