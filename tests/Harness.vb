@@ -175,7 +175,7 @@ Public Class AppEnv
         Assert.True(Ui.WaitFor(Function() JRAKJGET.My.MyProject.Forms.frm_Main.lbl_Link.Text = "接続 Event監視中"), String.Join(" / ", Ui.Messages))
     End Sub
 
-    ' 投票条件（frm_condition.6.vb の INSERT と同じ形）。全レース・人気・初期金額 15・利益金額 20
+    ' 投票条件（frm_condition.Save.vb の INSERT と同じ形）。全レース・人気・初期金額 15・利益金額 20
     Public Sub AddCondition(ByVal no As Integer, ByVal name As String, ByVal shiki As String, ByVal kijin As String, ByVal umaban As String)
         Sql("INSERT INTO TT_Condition (条件NO,条件名,全レース,StartRace,EndRace,オッズ取得TIMENO,オッズ取得時間,馬法定式,投票式別,馬番人気,他式別,馬式1,馬番1,馬式2,馬番2,馬式3,馬番3,式別変更," &
             "オッズ制限,OZLIMIT,初期金額,利益金額,累計損益金額,投票金額制限,投票金額制限1,投票金額制限2,利益終了,利益終了金額,損終了,損終了金額,的中後,継続そのまま,継続再設定,オッズ差,オッズ差値,登録日付) VALUES (" &

@@ -12,7 +12,7 @@ Public Class JobsMasterTests
         Return JRAKJGET.My.MyProject.Forms.frm_condition
     End Function
 
-    ' frm_condition.6.vb の INSERT（新規）の形の条件一件（Yes/No は 1/0）：単勝・人気 T3、初期 1・利益 2、利益終了 5000
+    ' frm_condition.Save.vb の INSERT（新規）の形の条件一件（Yes/No は 1/0）：単勝・人気 T3、初期 1・利益 2、利益終了 5000
     Private Shared Sub AddCond(ByVal env As AppEnv, ByVal no As Integer, ByVal name As String)
         env.Sql("INSERT INTO TT_Condition (条件NO,条件名,全レース,StartRace,EndRace,オッズ取得TIMENO,オッズ取得時間,馬法定式,投票式別,馬番人気,他式別,馬式1,馬番1,馬式2,馬番2,馬式3,馬番3,式別変更," &
                 "オッズ制限,OZLIMIT,初期金額,利益金額,累計損益金額,投票金額制限,投票金額制限1,投票金額制限2,利益終了,利益終了金額,損終了,損終了金額,的中後,継続そのまま,継続再設定,オッズ差,オッズ差値,登録日付) " &

@@ -1,7 +1,7 @@
 ' Stand-in for ipatgo.exe, the outside command-line tool of JRA's IPAT betting service.
 ' It places no bet and talks to no service: it checks the vote file that JRAKJGET writes
-' (frm_Main.5.vb sub_IPATGO), records its bets in a ledger file beside itself, and answers the
-' stat call from that ledger. JRAKJGET starts it from Vote_file and Get_Stat (frm_Main.5.vb)
+' (frm_Main.BetFileAndIpatgo.vb sub_IPATGO), records its bets in a ledger file beside itself, and answers the
+' stat call from that ledger. JRAKJGET starts it from Vote_file and Get_Stat (frm_Main.BetFileAndIpatgo.vb)
 ' and only looks at the exit code and at stat.ini.
 '
 '   ipatgo.exe file <inet> <user> <pass> <pars> <votefile>
@@ -51,7 +51,7 @@ Public Module Program
 
     ' Bet type and the shape of its combination: sub_IPATGO passes the two digits of a horse
     ' number as they are, turns 4 digits into NN-NN and 6 into NN-NN-NN; the bracket quinella
-    ' arrives already as a-b (frm_Main.3.vb).
+    ' arrives already as a-b (frm_Main.Timer.vb).
     Private ReadOnly BetTypes As New Dictionary(Of String, String) From {
         {"TANSYO", "horse"}, {"FUKUSYO", "horse"},
         {"WAKUREN", "bracket"},
@@ -151,7 +151,7 @@ Public Module Program
         Return ExitOk
     End Function
 
-    ' The program builds the path as <folder>\IPATGO<date><race>.txt (frm_Main.3.vb). On Mono a
+    ' The program builds the path as <folder>\IPATGO<date><race>.txt (frm_Main.Timer.vb). On Mono a
     ' backslash that still reaches here is read as a separator. But Mono's Process.Start splits
     ' the unquoted argument string shell-style and drops the backslash, so "<folder>IPATGO..."
     ' arrives: then the file is looked for where the program wrote it on Linux (a file named
