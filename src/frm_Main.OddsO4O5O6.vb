@@ -177,9 +177,6 @@ Partial Public Class frm_Main
                 ' Now is read once so every row from this fetch carries the same fetch time.
                 dtTime = Now
                 StrRaceNum = zBuf.id.RaceNum
-            End If
-
-            If zBuf.UmatanFlag <> "0" Then
                 ' Slots 0 to 305, 306 entries in all; slots whose combination is four blanks are
                 ' skipped.
                 For i As Short = 0 To 305
