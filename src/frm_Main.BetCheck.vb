@@ -64,13 +64,7 @@ Partial Public Class frm_Main
                                     sub_BetShCheck(pFpRead, strKumi, intNinki, dblHenkan, intNum, CShort(i), pstrBasho, flgKakutei, dblHyouFuku, dblMikakutei, "単勝")
 
                                 Case "複勝"
-                                    Dim intFuku As Short = 0
-                                    For k As Integer = 0 To UBound(pHARAI.PayFukusyo)
-                                        If Val(pHARAI.PayFukusyo(k).Umaban) = Val(strUmaban) Then
-                                            intFuku = CShort(k)
-                                            Exit For
-                                        End If
-                                    Next
+                                    Dim intFuku As Integer = Math.Max(0, Array.FindIndex(pHARAI.PayFukusyo, Function(p) Val(p.Umaban) = Val(strUmaban)))
                                     strKumi = pHARAI.PayFukusyo(intFuku).Umaban
                                     intNinki = CShort(Val(pHARAI.PayFukusyo(intFuku).Ninki))
                                     dblHenkan = pHARAI.PayFukusyo(intFuku).Pay
