@@ -1,4 +1,5 @@
 Imports System.Text
+Imports System.Security.Cryptography
 
 '****************************************************************************
 '* [ModuleTitle]  共通ユーティリティ
@@ -37,6 +38,20 @@ Public Module basUtility
     Public Function KSJK4(ByVal pstrCode As String) As String
         Dim strName() As String = objCDCv.GetCodeName("2007", pstrCode, 1).Split(" "c)
         Return strName(strName.Length - 1)
+    End Function
+
+    'IPAT の暗証番号・P-ARS 番号はレジストリに平文で置かず、ユーザーごとの DPAPI で暗号化した Base64 で置く
+    Public Function fnc_Protect(ByVal pstrText As String) As String
+        Return Convert.ToBase64String(ProtectedData.Protect(Encoding.UTF8.GetBytes(pstrText), Nothing, DataProtectionScope.CurrentUser))
+    End Function
+
+    'fnc_Protect で置いた値を戻す。以前に平文で置かれた値（と空）はそのまま返す
+    Public Function fnc_Unprotect(ByVal pobjValue As Object) As String
+        Try
+            Return Encoding.UTF8.GetString(ProtectedData.Unprotect(Convert.FromBase64String(CStr(pobjValue)), Nothing, DataProtectionScope.CurrentUser))
+        Catch
+            Return CStr(pobjValue)
+        End Try
     End Function
 
 End Module

@@ -9,8 +9,8 @@ Public Class frm_Ipat
         ' returns Nothing instead of the default, and the text box still shows empty.
         Me.txt_INET.Text = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_NETID", ""))
         Me.txt_KBANGO.Text = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_KBANGO", ""))
-        Me.txt_PassNo.Text = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PassNo", ""))
-        Me.txt_PARS.Text = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PARS", ""))
+        Me.txt_PassNo.Text = fnc_Unprotect(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PassNo", ""))
+        Me.txt_PARS.Text = fnc_Unprotect(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PARS", ""))
     End Sub
 End Class
 

@@ -187,8 +187,8 @@ Partial Public Class frm_Main
         ' IPATGOメイン処理
         gboIPATGO = True
         IL.InetID = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_NETID", "")
-        IL.PassNo = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PassNo", "")
-        IL.ParsNo = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PARS", "")
+        IL.PassNo = fnc_Unprotect(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PassNo", ""))
+        IL.ParsNo = fnc_Unprotect(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PARS", ""))
         IL.UserNo = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_KBANGO", "")
         Dim strBasho As String = Nothing
         Dim strBattleNo As String

@@ -88,8 +88,8 @@ Partial Public Class frm_Main
 
             .txt_INET.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_NETID", "")
             .txt_KBANGO.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_KBANGO", "")
-            .txt_PassNo.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PassNo", "")
-            .txt_PARS.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PARS", "")
+            .txt_PassNo.Text = fnc_Unprotect(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PassNo", ""))
+            .txt_PARS.Text = fnc_Unprotect(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PARS", ""))
         End With
 
         frm_ini.ShowDialog()
@@ -102,8 +102,8 @@ Partial Public Class frm_Main
         ' The login values are read from the registry after the settings dialog has closed, not
         ' from its text boxes.
         structLogin.InetID = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_NETID", "")
-        structLogin.PassNo = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PassNo", "")
-        structLogin.ParsNo = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PARS", "")
+        structLogin.PassNo = fnc_Unprotect(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PassNo", ""))
+        structLogin.ParsNo = fnc_Unprotect(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PARS", ""))
         structLogin.UserNo = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_KBANGO", "")
 
         lbl_Date.Text = Now.Date

@@ -100,8 +100,8 @@ Public Class frm_ini
 
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_NETID", Me.txt_INET.Text)
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_KBANGO", Me.txt_KBANGO.Text)
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PassNo", Me.txt_PassNo.Text)
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PARS", Me.txt_PARS.Text)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PassNo", fnc_Protect(Me.txt_PassNo.Text))
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PARS", fnc_Protect(Me.txt_PARS.Text))
 
             Me.Hide()
         End If
