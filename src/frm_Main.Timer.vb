@@ -321,11 +321,18 @@ Partial Public Class frm_Main
                                     frm_Oz.spr_Rereki.ActiveSheet.SetValue(intMaxRow, 1, strKaisai_KEY)
                                     frm_Oz.spr_Rereki.ActiveSheet.SetValue(intMaxRow, 2, strP_Race)
 
-                                    ' Each odds fetch runs at most once per tick, even if several
-                                    ' rows of the same bet type fall due. Win, place and bracket
-                                    ' quinella share one fetch and one flag. All the flags are
-                                    ' cleared after the row loop.
-                                    If gboTanOz = False Then
+                                    ' Each odds fetch runs once per tick and race, even if several
+                                    ' rows of the same bet type fall due: a row of another race than
+                                    ' the one last fetched for its bet type (strP_RaceKey, read
+                                    ' before the history row is overwritten) fetches again. Win,
+                                    ' place and bracket quinella share one fetch and one flag. The
+                                    ' odds sheets are emptied before each fetch so that rows left
+                                    ' from another race are not read as this race's odds. All the
+                                    ' flags are cleared after the row loop.
+                                    If gboTanOz = False OrElse strP_RaceKey <> strP_Ozkey Then
+                                        frm_Oz.Spr_Tan.ActiveSheet.RowCount = 0
+                                        frm_Oz.Spr_Fuku.ActiveSheet.RowCount = 0
+                                        frm_Oz.Spr_Waku.ActiveSheet.RowCount = 0
 
                                         Call sub_Get_ODDS_TANFUKUWAKU(strC_Date _
                                                                         & strKaisai_KEY, strP_Race)
@@ -444,11 +451,10 @@ Partial Public Class frm_Main
                                     frm_Oz.spr_Rereki.ActiveSheet.SetValue(intMaxRow, 1, strKaisai_KEY)
                                     frm_Oz.spr_Rereki.ActiveSheet.SetValue(intMaxRow, 2, strP_Race)
 
-                                    ' The odds sheet is emptied first so that rows left from
-                                    ' another race are not read as this race's odds.
-                                    frm_Oz.Spr_UMA.ActiveSheet.RowCount = 0
-
-                                    If gboUMAOz = False Then
+                                    ' The odds sheet is emptied before each fetch so that rows
+                                    ' left from another race are not read as this race's odds.
+                                    If gboUMAOz = False OrElse strP_RaceKey <> strP_Ozkey Then
+                                        frm_Oz.Spr_UMA.ActiveSheet.RowCount = 0
 
                                         Call sub_Get_ODDS_ODDS_UMAREN(strC_Date _
                                                                         & strKaisai_KEY, strP_Race)
@@ -483,8 +489,8 @@ Partial Public Class frm_Main
 
                                     'フラグ管理
 
-                                    frm_Oz.Spr_Wide.ActiveSheet.RowCount = 0
-                                    If gboWideOz = False Then
+                                    If gboWideOz = False OrElse strP_RaceKey <> strP_Ozkey Then
+                                        frm_Oz.Spr_Wide.ActiveSheet.RowCount = 0
 
                                         Call sub_Get_ODDS_WIDE_HEAD(strC_Date _
                                                                         & strKaisai_KEY, strP_Race)
@@ -518,8 +524,8 @@ Partial Public Class frm_Main
 
                                     'フラグ管理
 
-                                    frm_Oz.Spr_UTAN.ActiveSheet.RowCount = 0
-                                    If gboUTAnOz = False Then
+                                    If gboUTAnOz = False OrElse strP_RaceKey <> strP_Ozkey Then
+                                        frm_Oz.Spr_UTAN.ActiveSheet.RowCount = 0
 
                                         Call sub_Get_JV_O4_ODDS_UMATAN(strC_Date _
                                                                         & strKaisai_KEY, strP_Race)
@@ -554,8 +560,8 @@ Partial Public Class frm_Main
 
                                     'フラグ管理
 
-                                    frm_Oz.Spr_3RF.ActiveSheet.RowCount = 0
-                                    If gbo3RFOz = False Then
+                                    If gbo3RFOz = False OrElse strP_RaceKey <> strP_Ozkey Then
+                                        frm_Oz.Spr_3RF.ActiveSheet.RowCount = 0
 
                                         Call sub_Get_JV_O5_ODDS_SANREN(strC_Date _
                                                                         & strKaisai_KEY, strP_Race)
@@ -590,8 +596,8 @@ Partial Public Class frm_Main
 
                                     'フラグ管理
 
-                                    frm_Oz.Spr_3RT.ActiveSheet.RowCount = 0
-                                    If gbo3RTOz = False Then
+                                    If gbo3RTOz = False OrElse strP_RaceKey <> strP_Ozkey Then
+                                        frm_Oz.Spr_3RT.ActiveSheet.RowCount = 0
 
                                         Call sub_Get_JV_O6_ODDS_SANRENTAN(strC_Date _
                                                                         & strKaisai_KEY, strP_Race)
@@ -718,19 +724,21 @@ Partial Public Class frm_Main
 
                             ' Group loss limit applies only when column 34 is "ON". The new stake
                             ' plus the cumulative stake plus the group running total in column 28
-                            ' must not exceed column 35. Otherwise the whole group is ended, the
-                            ' timer is restarted and the tick returns without paying.
+                            ' must not exceed column 35. Otherwise the whole group is ended and,
+                            ' as for zero odds, the row scan ends for this tick without paying,
+                            ' so the flags are cleared after the loop.
                             If sSheet_sekori.GetValue(intRow, 34) = "ON" Then
                                 If (dblRiekin + dblUtkin) + sSheet_sekori.GetValue(intRow, 28) > sSheet_sekori.GetValue(intRow, 35) Then
                                     ML.pfnc_MsgLog(ML.enmMsgLogKbn.EvtOnly, "G損切 " & dblRiekin + dblUtkin & ">" & dblUtkin, Nothing, Nothing)
                                     Call sub_Group_END(sSheet_sekori.GetValue(intRow, 9), intRow)
                                     Me.Timer1.Enabled = True
-                                    Exit Sub
+                                    Exit For
                                 End If
                             End If
                             ' Per-condition loss limit applies only when column 30 is "ON". The
                             ' new stake plus the cumulative stake must not exceed column 31,
-                            ' otherwise only this condition is ended.
+                            ' otherwise only this condition is ended and the row scan ends the
+                            ' same way.
                             If sSheet_sekori.GetValue(intRow, 30) = "ON" Then
 
                                 If (dblRiekin + dblUtkin) > sSheet_sekori.GetValue(intRow, 31) Then
@@ -738,7 +746,7 @@ Partial Public Class frm_Main
                                     ML.pfnc_MsgLog(ML.enmMsgLogKbn.EvtOnly, "j損切 " & dblRiekin + dblUtkin & ">" & sSheet_sekori.GetValue(intRow, 31), Nothing, Nothing)
                                     Call sub_Joken_END(sSheet_sekori.GetValue(intRow, 9), intRow, sSheet_sekori.GetValue(intRow, 10))
                                     Me.Timer1.Enabled = True
-                                    Exit Sub
+                                    Exit For
 
 
                                 End If
@@ -959,8 +967,8 @@ Partial Public Class frm_Main
                         ' Login values come from the current user's registry. A missing value
                         ' yields the empty default, and a missing key yields Nothing.
                         objIPAT_Login.InetID = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_NETID", "")
-                        objIPAT_Login.PassNo = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PassNo", "")
-                        objIPAT_Login.ParsNo = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PARS", "")
+                        objIPAT_Login.PassNo = fnc_Unprotect(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PassNo", ""))
+                        objIPAT_Login.ParsNo = fnc_Unprotect(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_PARS", ""))
                         objIPAT_Login.UserNo = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", "IPATGO_KBANGO", "")
 
                         ' Today is turned into text through the current culture. Only with '/'
