@@ -49,8 +49,8 @@ Partial Public Class frm_Main
                             Select Case .GetValue(i, JKSColumns.ucShiki)
 
                                 Case "単勝"
-                                    ' Each case except 複勝 passes only the first payout entry
-                                    ' (index 0) of its bet type to sub_BetShCheck.
+                                    ' Each case except 複勝 and ワイド passes only the first payout
+                                    ' entry (index 0) of its bet type to sub_BetShCheck.
                                     strKumi = pHARAI.PayTansyo(0).Umaban
                                     ' Val yields 0 for a blank or non-numeric popularity, so this
                                     ' field never throws here, unlike the CShort call on the race
@@ -72,9 +72,10 @@ Partial Public Class frm_Main
                                     sub_BetShCheck(pFpRead, strKumi, intNinki, dblHenkan, intNum, CShort(i), pstrBasho, flgKakutei, dblHyouFuku, dblMikakutei, "複勝")
 
                                 Case "ワイド"
-                                    strKumi = pHARAI.PayWide(0).Kumi
-                                    intNinki = CShort(Val(pHARAI.PayWide(0).Ninki))
-                                    dblHenkan = pHARAI.PayWide(0).Pay
+                                    Dim intWide As Integer = Math.Max(0, Array.FindIndex(pHARAI.PayWide, Function(p) p.Kumi = Replace(strUmaban, "-", "")))
+                                    strKumi = pHARAI.PayWide(intWide).Kumi
+                                    intNinki = CShort(Val(pHARAI.PayWide(intWide).Ninki))
+                                    dblHenkan = pHARAI.PayWide(intWide).Pay
                                     intNum = CShort(pHARAI.id.RaceNum)
                                     sub_BetShCheck(pFpRead, strKumi, intNinki, dblHenkan, intNum, CShort(i), pstrBasho, flgKakutei, dblHyouFuku, dblMikakutei, "ワイド")
 

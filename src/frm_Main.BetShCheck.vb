@@ -52,7 +52,6 @@ Partial Class frm_Main
                     str_Class = .GetValue(pintRow, 0)
                     Call pfnc_MsgLog(enmMsgLogKbn.EvtOnly, Nothing, "的中GROUP :" & .GetValue(pintRow, 0), Nothing)
                     .SetValue(pintRow, 18, "的中")
-                    .SetValue(pintRow, 10, plngPay) '払戻金
                     ' An empty cell converts to 0. Non-numeric text throws and ends in the Catch
                     ' below.
                     int_Ninki = CShort(.GetValue(pintRow, 4))
@@ -175,6 +174,7 @@ Partial Class frm_Main
                     curMuch = 0 'INPUT金額
 
                     dblCutKin = .GetValue(pintRow, 10)
+                    .SetValue(pintRow, 10, plngPay) '払戻金
                     dblGrKin = .GetValue(pintRow, 9) '累計賭金初期
                     '损益计算累计賭金
 

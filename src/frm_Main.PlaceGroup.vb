@@ -438,7 +438,7 @@ Partial Public Class frm_Main
                     'すべて終了しました。
                     '指定開催日のデータは終了しました。
                     '次に待機するデータが無い。
-                    If .GetValue(1, 0) > Replace(lbl_Date.Text, "/", "") Then
+                    If .GetValue(0, 0) > Replace(lbl_Date.Text, "/", "") Then
                         MessageBox.Show("指定日のレースを待機しました。")
                         lbl_Next.Text = "指定日のレースを待機しました。"
                         '次のレースなしセット

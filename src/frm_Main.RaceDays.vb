@@ -124,8 +124,8 @@ Partial Public Class frm_Main
         ' 砂時計表示
         Me.Cursor = Cursors.Default
 
-        ' The Catch is empty, so an exception anywhere in the download ends up here with no
-        ' message, and the grid filling below still runs.
+        ' An exception anywhere in the download closes JV-Link, turns the buttons back on and is
+        ' shown; the grid filling below still runs.
         Try
             ' ファイルカウントバーの初期化
             barFileCount.Value = 0
@@ -143,10 +143,12 @@ Partial Public Class frm_Main
 
 
             ' JVOpen returning -1 is treated as nothing new to read, and other negatives as
-            ' errors. Both return with the tables already emptied and nothing loaded.
+            ' errors. Both return with the tables already emptied and nothing loaded, and the date
+            ' combo turned back on.
             If intret = -1 Then
                 ' 砂時計表示
                 Me.Cursor = Cursors.Default
+                cmbYear.Enabled = True
 
                 MessageBox.Show("データベースは最新の状態です。")
                 Exit Sub
@@ -154,6 +156,7 @@ Partial Public Class frm_Main
             ElseIf intret < 0 Then
                 ' 砂時計表示
                 Me.Cursor = Cursors.Default
+                cmbYear.Enabled = True
 
                 MessageBox.Show("JVOpenエラー コード：" & intret & "：", "ERR")
                 Exit Sub
@@ -308,7 +311,13 @@ Partial Public Class frm_Main
             Button1.Enabled = True
             Button6.Enabled = True
             Button7.Enabled = True
-        Catch
+        Catch ex As Exception
+            AxJVLink1.JVClose()
+            btn_Ipat.Enabled = True
+            btnSettingJVLink.Enabled = True
+            cmbYear.Enabled = True
+            btnStopJVData.Enabled = False
+            MessageBox.Show("開催情報の取得でエラーが発生しました：" & ex.Message, "ERR")
         End Try
 
         '---------------------------------------------------------------------
@@ -583,6 +592,17 @@ ErrorHandle:
                 ' The venue grid starts at one row and gains a row at each JyoCD change, so
                 ' RowCount ends equal to the number of venues.
                 Spr_Kaisai.ActiveSheet.RowCount = 1
+                ' 前に表示した日の場とレースが残らないよう、時刻表を空に戻してから埋める
+                With FpSpread2.ActiveSheet
+                    For intRow As Integer = 0 To .RowCount - 1
+                        For intCol As Integer = 0 To .ColumnCount - 1
+                            .SetValue(intRow, intCol, Nothing)
+                        Next
+                    Next
+                    For intCol As Integer = 0 To .ColumnCount - 1 Step 4
+                        .ColumnHeader.Cells(0, intCol).Text = " "
+                    Next
+                End With
 
                 strDataYear = cmbYear.Text.Substring(0, 4)
                 strDataMonth = cmbYear.Text.Substring(4, 4)

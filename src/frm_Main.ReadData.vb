@@ -391,9 +391,9 @@ Partial Public Class frm_Main
                                                 Case "単勝"
                                                     ' Hyphens are removed from the stored combination
                                                     ' before comparing, so apart from the hyphens it
-                                                    ' must match the feed field exactly. Except for 複勝,
-                                                    ' only the first entry (index 0) of each payout
-                                                    ' array is compared.
+                                                    ' must match the feed field exactly. Except for 複勝
+                                                    ' and ワイド, only the first entry (index 0) of each
+                                                    ' payout array is compared.
                                                     If JV_HR.PayTansyo(0).Umaban = Replace(MySheet.GetValue(w_Row2, 18), "-", "") Then
                                                         MySheet.SetValue(w_Row2, 3, "的中")
                                                     Else
@@ -410,7 +410,8 @@ Partial Public Class frm_Main
                                                     End If
 
                                                 Case "ワイド"
-                                                    If JV_HR.PayWide(0).Kumi = Replace(MySheet.GetValue(w_Row2, 18), "-", "") Then
+                                                    Dim strWide As String = Replace(MySheet.GetValue(w_Row2, 18), "-", "")
+                                                    If Array.Exists(JV_HR.PayWide, Function(p) p.Kumi = strWide) Then
                                                         MySheet.SetValue(w_Row2, 3, "的中")
                                                     Else
                                                         MySheet.SetValue(w_Row2, 3, "残念")

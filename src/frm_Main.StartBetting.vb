@@ -117,7 +117,7 @@ Partial Public Class frm_Main
         End If
 
         strDate = lbl_Time.Text.Substring(0, 5)
-        cmb_CloseTime.Enabled = False
+        cmb_CloseTime.Enabled = (Button6.Text = "投票開始")
 
         'ﾚｰｽsheet設定(DB3)
         oRaceSheet = frm_Race.spr_job.ActiveSheet

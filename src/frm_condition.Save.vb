@@ -184,7 +184,7 @@ Partial Public Class frm_condition
                             wSQL = wSQL & "'0','0',"
                             wSQL = wSQL & "'0','0',"
                         End If
-                        If CheckBox12.Checked = True Then
+                        If CheckWAKUETC.Checked = True Then
                             wSQL = wSQL & "Yes,"
                         Else
                             wSQL = wSQL & "No,"
@@ -531,7 +531,7 @@ Partial Public Class frm_condition
                             wSQL = wSQL & "'0','0',"
                             wSQL = wSQL & "'0','0',"
                         End If
-                        If CheckBox12.Checked = True Then
+                        If CheckWAKUETC.Checked = True Then
                             wSQL = wSQL & "Yes,"
                         Else
                             wSQL = wSQL & "No,"
