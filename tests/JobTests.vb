@@ -37,6 +37,21 @@ Public Class JobTests
         End Using
     End Sub
 
+    ' 先の開催日に置くと、ジョブを残してその日のレースを待つ
+    <Fact>
+    Public Sub J10_先の開催日に置くとその日を待つ()
+        Using env As New AppEnv
+            env.AddRaceFile(RA(Today.AddDays(1), "05", 1, "1000"))
+            env.AddCondition(1, "単勝１番人気", "単勝", "T", "1")
+            env.AddGroup(2, "GR1", 1)
+            env.StartMain()
+            Ui.Run(Sub() JRAKJGET.My.MyProject.Forms.frm_Main.cmbYear.SelectedIndex = 0)
+            env.PlaceGroup("GR1", 0)
+            Assert.Contains("指定日のレースを待機しました。", Ui.Messages)
+            Assert.Equal(1, Ui.Run(Function() JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet.RowCount))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub J10_グループを開催日に置くと条件とジョブが並ぶ()
         Using env As New AppEnv

@@ -77,6 +77,11 @@ Public Class JobsBasicTests
             Assert.Contains("ＤＢを初期化しますか？", Ui.Messages)
             Assert.Equal("4", env.Query("SELECT COUNT(*) FROM RACE"))
             Assert.DoesNotContain("2000", env.Query("SELECT group_concat(Year) FROM RACE"))
+            ' 読むファイルが無ければ（JVOpen が -1）「最新」と出し、日付の選択は使えるまま
+            Directory.Delete(Path.Combine(env.JvData, "RACERCOV"), True)
+            Ui.Post(Sub() Main.Button5.PerformClick())
+            Assert.True(Ui.WaitMessage("データベースは最新の状態です。"), String.Join(" / ", Ui.Messages))
+            Assert.True(Ui.Run(Function() Main.cmbYear.Enabled))
         End Using
     End Sub
 
@@ -171,6 +176,10 @@ Public Class JobsBasicTests
                        With JRAKJGET.My.MyProject.Forms.frm_Ipat
                            Assert.Equal({"INET0001", "12345678", "1234", "5678"}, {.txt_INET.Text, .txt_KBANGO.Text, .txt_PassNo.Text, .txt_PARS.Text})
                        End With
+                       ' 暗証番号と P-ARS 番号はレジストリに平文では置かない
+                       For Each name As String In {"IPATGO_PassNo", "IPATGO_PARS"}
+                           Assert.DoesNotContain(CStr(JRAKJGET.My.MyProject.Computer.Registry.GetValue("HKEY_CURRENT_USER\JraJvGetString", name, "")), {"1234", "5678"})
+                       Next
                    End Sub)
             Ui.Post(Sub() JRAKJGET.My.MyProject.Forms.frm_Ipat.Button1.PerformClick())
         End Using

@@ -20,6 +20,16 @@ Public Class JobsBetTests
         Return b
     End Function
 
+    ' 馬連（O2、組 13 文字：組番 4・オッズ 6・人気 3）とワイド（O3、組 17 文字：組番 4・下限 5・上限 5・人気 3）のオッズ
+    Private Shared Function O23(ByVal kind As String, ByVal ParamArray kumi() As String) As Byte()
+        Dim b() As Byte = NewRec(kind, If(kind = "O2", 2042, 2654), Today, "05", 1)
+        Put(b, 39, "7")
+        For i As Integer = 0 To kumi.Length - 1
+            Put(b, 40 + kumi(i).Length * i, kumi(i))
+        Next
+        Return b
+    End Function
+
     ' 払戻（HR）：単勝 1 着の馬番・払戻・人気
     Private Shared Function HR(ByVal umaban As String, ByVal pay As Integer, ByVal ninki As Integer) As Byte()
         Dim b() As Byte = NewRec("HR", 719, Today, "05", 1)
@@ -67,6 +77,18 @@ Public Class JobsBetTests
     Private Shared Sub WaitTick(ByVal cond As Func(Of Boolean), ByVal seconds As Integer)
         Assert.True(Ui.WaitFor(Function() cond() AndAlso JRAKJGET.My.MyProject.Forms.frm_Main.Timer1.Enabled, seconds), String.Join(" / ", Ui.Messages))
     End Sub
+
+    ' ジョブ行をすべて締切の過ぎた行にし、同じ Tick で買わせて、各行の状態を返す
+    Private Shared Function AllDueNow() As String()
+        Dim job As FarPoint.Win.Spread.SheetView = Ui.Run(Function() JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet)
+        Ui.Run(Sub()
+                   For r As Integer = 0 To job.RowCount - 1
+                       job.SetValue(r, 1, Now.AddMinutes(-1).ToString("HH:mm:ss"))
+                   Next
+               End Sub)
+        WaitTick(Function() Enumerable.Range(0, job.RowCount).All(Function(r) CStr(job.GetValue(r, 2)) <> "取得"), 20)
+        Return Ui.Run(Function() Enumerable.Range(0, job.RowCount).Select(Function(r) CStr(job.GetValue(r, 2)) & " " & CStr(job.GetValue(r, 18))).ToArray)
+    End Function
 
     Private Shared Function JobState() As String
         Return CStr(JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet.GetValue(0, 2))
@@ -171,6 +193,56 @@ Public Class JobsBetTests
                            Assert.Equal({"的中", "2280"}, {.GetValue(0, 7), CStr(.GetValue(0, 8))})
                        End With
                    End Sub)
+        End Using
+    End Sub
+
+    ' ワイドは払戻の 2 組目以降でも的中（1 番人気 0102 は 2 組目、払戻 200 円 × 賭金 / 100）
+    <Fact>
+    Public Sub J14_ワイドは2組目でも払戻が入る()
+        Using env As New AppEnv
+            BetNow(env, "1", Nothing, Sub()
+                                          env.Sql("UPDATE TT_Condition SET 投票式別 = ?, 馬式1 = ?", "ワイド", "D")
+                                          AddFile(env, "0B33", OzKey, O23("O3", "01020003000040001", "01030005000060002"))
+                                      End Sub)
+            Dim b() As Byte = HR("03", 500, 2)
+            Put(b, 293, "0103000000150002" & "0102000000200001")
+            Pay(env, b)
+            Ui.Run(Sub()
+                       With JRAKJGET.My.MyProject.Forms.frm_Main.FpSpread1.ActiveSheet
+                           Assert.Equal("的中", .GetValue(0, 7))
+                           Assert.True(CDbl(.GetValue(0, 8)) > 0, CStr(.GetValue(0, 8)))
+                       End With
+                   End Sub)
+        End Using
+    End Sub
+
+    ' 同じ Tick に締切の来た行：別のレースはそのレースのオッズを取り直し（1R は 02、2R は 03 が 1 番人気）、
+    ' 同じレースの馬連二行はどちらも一度取ったオッズで買う
+    <Fact>
+    Public Sub 同じTickの行はそれぞれのレースのオッズで買う()
+        Using env As New AppEnv
+            Dim o As Byte() = O1("01008003", "02005002", "03003501")
+            Put(o, 25, "02")
+            AddFile(env, "0B31", OzKey.Substring(0, 14) & "02", o)
+            AddFile(env, "0B31", OzKey, O1(Odds3))
+            env.AddRaceFile(RA(Today, "05", 1, Hhmm(Now.AddMinutes(10))), RA(Today, "05", 2, Hhmm(Now.AddMinutes(20))))
+            env.AddCondition(1, "単勝人気", "単勝", "T", "1")
+            env.AddGroup(2, "GR1", 1)
+            env.StartMain()
+            env.PlaceGroup("GR1", 0)
+            StartBetting(0)
+            Assert.Equal({"投票 02", "投票 03"}, AllDueNow())
+        End Using
+        Using env As New AppEnv
+            AddFile(env, "0B32", OzKey, O23("O2", "0102000040001", "0103000060002"))
+            env.AddRaceFile(RA(Today, "05", 1, Hhmm(Now.AddMinutes(10))))
+            env.AddCondition(1, "馬連1番人気", "馬連", "U", "1")
+            env.AddCondition(2, "馬連2番人気", "馬連", "U", "2")
+            env.AddGroup(2, "GR1", 1, 2)
+            env.StartMain()
+            env.PlaceGroup("GR1", 0)
+            StartBetting(0)
+            Assert.Equal({"投票 0102", "投票 0103"}, AllDueNow().OrderBy(Function(v) v).ToArray)
         End Using
     End Sub
 

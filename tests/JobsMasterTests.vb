@@ -146,6 +146,25 @@ Public Class JobsMasterTests
         End Using
     End Sub
 
+    ' 枠連の式別変更（枠連発売のない時は馬連として買う）は枠連の欄の印で、利益終了の欄ではない
+    <Fact>
+    Public Sub J8_枠連の式別変更は枠連の欄から取る()
+        Using env As New AppEnv
+            AddToday(env)
+            env.StartMain()
+            OpenCondition()
+            NewTan("枠連1番人気", 0)
+            Ui.Run(Sub()
+                       Cond.RadioButton13.Checked = True
+                       Cond.RadioButton1.Checked = True
+                       Cond.txt_Waku.Text = "1"
+                       Cond.CheckWAKUETC.Checked = True
+                   End Sub)
+            Save("正常に登録されました。")
+            Assert.Equal("枠連|W|1|1|0", env.Query("SELECT 投票式別,馬式1,馬番1,式別変更,利益終了 FROM TT_Condition"))
+        End Using
+    End Sub
+
     ' 入力チェック：組番の未選択（一番目の組番 T1 は選択）、利益終了・損終了の金額なしは断り、利益終了だけなら登録する（損終了の欄は見ない）
     <Theory>
     <InlineData("pick", "指定されていません。", "")>

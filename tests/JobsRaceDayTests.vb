@@ -62,6 +62,8 @@ Public Class JobsRaceDayTests
             Ui.Run(Sub() Main.cmbYear.SelectedIndex = 2)
             Assert.True(Ui.WaitFor(Function() CStr(Main.FpSpread2.ActiveSheet.GetValue(0, 3)) = "開催日外"))
             Ui.Run(Sub() Assert.Equal("阪神", Main.Spr_Kaisai.ActiveSheet.GetValue(0, 1)))
+            ' 一場一レースの日：前の日の 2R と二場目は残らない
+            Ui.Run(Sub() Assert.Equal({Nothing, Nothing}, {Main.FpSpread2.ActiveSheet.GetValue(1, 0), Main.FpSpread2.ActiveSheet.GetValue(0, 4)}))
             Ui.Run(Sub() Main.cmbYear.SelectedIndex = 0)
             Assert.True(Ui.WaitFor(Function() CStr(Main.FpSpread2.ActiveSheet.GetValue(0, 3)) = "開催日前"))
             Ui.Run(Sub() Assert.Equal("京都", Main.Spr_Kaisai.ActiveSheet.GetValue(0, 1)))
@@ -96,6 +98,8 @@ Public Class JobsRaceDayTests
             Ui.Run(Sub()
                        Assert.Equal("中止", Main.FpSpread1.ActiveSheet.GetValue(0, 6))
                        Assert.Equal({"中止", "中止"}, Column(Job, 2))
+                       ' 中止のあとは締切を選び直せる
+                       Assert.True(Main.cmb_CloseTime.Enabled)
                    End Sub)
         End Using
     End Sub
