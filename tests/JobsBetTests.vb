@@ -69,8 +69,7 @@ Public Class JobsBetTests
     Private Shared Sub BetNow(ByVal env As AppEnv, ByVal rank As String, ByVal odds() As String, Optional ByVal setup As Action = Nothing)
         Prepare(env, Now.AddMinutes(10), rank, odds, setup)
         StartBetting(0)
-        Ui.Run(Sub() JRAKJGET.My.MyProject.Forms.frm_Race.spr_job.ActiveSheet.SetValue(0, 1, Now.AddMinutes(-1).ToString("HH:mm:ss")))
-        WaitTick(Function() JobState() <> "取得", 20)
+        AllDueNow()
     End Sub
 
     ' 投票の Tick は途中で DoEvents を挟み、その間 Timer1 は止まっている：Tick が終わるまで待つ
